@@ -1,0 +1,1105 @@
+Imports Engine
+Imports CalsaNexInterfaces
+
+Partial Public Class RotameterClass
+    Inherits ConfiguratorProject
+
+#Region " Constructors "
+
+#End Region
+
+#Region " Public Methods "
+
+    ''' <summary>
+    ''' Recomputes the whole configuration from the current values of this project's fields each
+    ''' time a child field changes. The sender, changed field and old and new values are never read,
+    ''' so the result depends only on the present field state, not on which field changed or in what
+    ''' order. It sets the functionality flag first, then visibility and editability. For standard
+    ''' items it then builds the symbol, part number, description, supplier and drawing names. The
+    ''' flow-direction step at the end runs in every case.
+    ''' </summary>
+    Public Sub Me_OnChildValueChanged(ByVal sender As ConfiguratorProject, ByVal changedField As Engine.IGenericField, ByVal oldValue As Object, ByVal newValue As Object)
+
+
+        'activeaza butoanele radio si check-boxurile pentru selectia optiunii prin care constructorul simbolui.
+        Select Case CType(Me.xFunctionality, Engine.GenericField(Of Integer)).ValueAsType
+
+            ' Maps the functionality code to the xAllowFunctionality flag. Every listed code and
+            ' the Case Else fallback write False, so the flag is True only when the code equals
+            ' MPCFunctionality.Rotameter.
+            Case MPCFunctionality.FlowSwitch
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+
+            Case MPCFunctionality.FlowSwitchAdjustable
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLM
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMAdjustable
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMpneumatic
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMelectric
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMfailsafeClosed
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMnonfailsafeClosed
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMfailsafeOpened
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowSwitchLMnonfailsafeOpened
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            ' Unknown is treated like any other non-rotameter code: the flag is cleared rather
+            ' than left at its previous value.
+            Case MPCFunctionality.Unknown
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowGauge
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowGaugeTransmitter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowGaugeTransmitterV2
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitch
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchAdjustable
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLM
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMAdjustable
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMpneumatic
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMelectric
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowTransmitter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowTransmitterV2
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowTransmitterPressure
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowPressureTransmitter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowGaugeT
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.FlowGaugeR
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.DPFlowGaugeT
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMfailsafeClosed
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMnonfailsafeClosed
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMfailsafeOpened
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.SafetyFlowSwitchLMnonfailsafeOpened
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.TemperatureTransmitter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.TemperatureGauge
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.TemperatureSwitch
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.PressureTransmitter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.TemperaturePressureTransmitter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.PressureGauge
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            Case MPCFunctionality.PressureSwitch
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            ' The one branch that sets the flag. For example, a functionality of Rotameter gives
+            ' True, while FlowGauge or MeteringValve gives False.
+            Case MPCFunctionality.Rotameter
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = True
+
+            Case MPCFunctionality.MeteringValve
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+            ' Any code not named in the cases above also clears the flag, so the flag is never
+            ' left True from an earlier call.
+            Case Else
+
+                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+
+        End Select
+
+
+        ' The "M1 Model" entry of the model list is disabled on every call, whatever the custom
+        ' flag says, so it cannot be picked from the list. The M1 branch further down still runs
+        ' if the field already holds that text.
+        CType(Model, GenericInputField(Of String)).GetValueListItem("M1 Model").IsEnabled = False
+        ' Each standard option field is shown only when IsCustom is False, so in custom mode all
+        ' of them are hidden. For standard items several of these fields are narrowed again inside
+        ' the block below, so this line sets only the first, coarse rule.
+        CType(Model, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.FlowRangeUnits, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        ' These G2 range fields get a provisional visibility here. The standard-item block below
+        ' overwrites it and leaves at most one of them visible.
+        CType(Me.FlowRangeG2AirFtH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.FlowRangeG2AirLh, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        CType(Me.FlowRangeG2WaterGalH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.FlowRangeG2WaterLH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        ' Gasket material keeps this visibility for both models. The G2 limit-switch list next to
+        ' it is narrowed later to the G2 model only.
+        CType(Me.GasketMaterial, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.LimitSwitchesG2, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        CType(Me.LimitSwitchJunctionBoxG2, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        ' The calibration, pressure-test, material-certification, cleaning and metering-valve
+        ' options are not changed again below. In standard mode they therefore stay visible for
+        ' both models.
+        CType(Me.FivePointCalibrationRecord, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.PressureTestCertificate, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.MaterialCertification, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.OilAndGreaseFreeCleaning, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.TopMountedMeteringValve, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        ' Same provisional rule for the M1 range fields. The standard-item block reduces them to
+        ' the single field that matches both the units and the model.
+        CType(Me.FlowRangeM1AirFtH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.FlowRangeM1AirLh, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        CType(Me.FlowRangeM1WaterGalH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.FlowRangeM1WaterLH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        CType(Me.LimitSwitchesM1, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.CertificateOfComplianceM1, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+
+        ' Part number, description and supplier are editable only in custom mode. For standard
+        ' items they are read-only because the block below overwrites them on every call.
+        CType(Me.xPN, GenericInputField(Of String)).Enabled = CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.xDescription, GenericInputField(Of String)).Enabled = CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        CType(Me.xSupplier, GenericInputField(Of String)).Enabled = CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        'constructorul simbolului
+        '------------------------------------------------------------------------	
+
+        CType(Me.xSymbolName, GenericField(Of String)).Value = "Rotameter"
+
+        ' All derived values are built only for standard items. In custom mode the user's part
+        ' number, description and supplier are left as typed, the adapter and drawing-name fields
+        ' are not written, and the symbol name stays at the plain base set just above.
+        If CType(Me.IsCustom, GenericField(Of Boolean)).Value = False Then
+            ' A G2 range field is visible only when both the units text and the model text match
+            ' exactly. Example: units "Water, L/h" with "G2 Model" shows only FlowRangeG2WaterLH.
+            ' With a units text outside the four listed ones, no G2 range field is shown.
+            CType(Me.FlowRangeG2AirFtH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std ft^3/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+            CType(Me.FlowRangeG2AirLh, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std L/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+
+            CType(Me.FlowRangeG2WaterGalH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, U.S. gal/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+            CType(Me.FlowRangeG2WaterLH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, L/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+
+            ' The G2 limit-switch list and junction-box option are shown only for the G2 model.
+            ' They are hidden whenever the model is M1 or any other text.
+            CType(Me.LimitSwitchesG2, GenericInputField(Of String)).Visible = CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+            CType(Me.LimitSwitchJunctionBoxG2, GenericInputField(Of Boolean)).Visible = CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+
+            ' Mirror of the G2 rules for the M1 model. Because each family also checks the model
+            ' text, at most one of the eight range fields is visible at a time.
+            CType(Me.FlowRangeM1AirFtH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std ft^3/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+            CType(Me.FlowRangeM1AirLh, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std L/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+
+            CType(Me.FlowRangeM1WaterGalH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, U.S. gal/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+            CType(Me.FlowRangeM1WaterLH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, L/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+
+            ' The M1 limit-switch list and the M1 certificate of compliance appear only for the M1
+            ' model.
+            CType(Me.LimitSwitchesM1, GenericInputField(Of String)).Visible = CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+            CType(Me.CertificateOfComplianceM1, GenericInputField(Of Boolean)).Visible = CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+
+            ' Only the texts "G2 Model" and "M1 Model" produce a part number. For any other model
+            ' text, the part number, description, supplier and drawing names are not rewritten,
+            ' and the symbol name stays at the base value set above.
+            If CType(Me.Model, GenericField(Of String)).Value = "G2 Model" Then
+                'adaptoarele
+                Select Case CType(Me.ConnectionType, GenericField(Of String)).ValueAsText
+                    ' The connection size fills all four adapter fields: the first two get one
+                    ' identifier and the last two another. A connection text outside these two
+                    ' cases leaves all four fields as they were. Only the G2 branch writes these
+                    ' fields; the M1 branch assigns none.
+                    Case "1/4 in."
+                        CType(Me.xAdapterID, GenericField(Of String)).Value = "Adapter1T4Offset"
+                        CType(Me.xAdapterID2, GenericField(Of String)).Value = "Adapter1T4Offset"
+                        CType(Me.xAdapterID3, GenericField(Of String)).Value = "FittingTubeNPT1/4"
+                        CType(Me.xAdapterID4, GenericField(Of String)).Value = "FittingTubeNPT1/4"
+
+                    Case "6 mm"
+                        CType(Me.xAdapterID, GenericField(Of String)).Value = "Adapter1T6MMOffset"
+                        CType(Me.xAdapterID2, GenericField(Of String)).Value = "Adapter1T6MMOffset"
+                        CType(Me.xAdapterID3, GenericField(Of String)).Value = "FittingTubeNPT6mm"
+                        CType(Me.xAdapterID4, GenericField(Of String)).Value = "FittingTubeNPT6mm"
+                End Select
+
+                ' The symbol name is rebuilt from its base on each call, so the appended parts
+                ' never pile up across repeated events. Example: two switches with no top-mounted
+                ' valve gives "RotameterFlowSwitchOutletValve".
+                CType(Me.xSymbolName, GenericField(Of String)).Value = "Rotameter"
+                ' Any switch choice other than exactly "None" adds the flow-switch part to the
+                ' symbol name.
+                If CType(Me.LimitSwitchesG2, GenericField(Of String)).Value <> "None" Then
+                    CType(Me.xSymbolName, GenericField(Of String)).Value += "FlowSwitch"
+                End If
+
+                ' The valve side is always one of two suffixes: a top-mounted metering valve gives
+                ' the inlet form, otherwise the outlet form. Every G2 symbol therefore ends in one
+                ' of them before the direction step.
+                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                    CType(Me.xSymbolName, GenericField(Of String)).Value += "InletValve"
+                Else
+                    CType(Me.xSymbolName, GenericField(Of String)).Value += "OutletValve"
+                End If
+
+                ' Description and part number are reset to their bases here. All later steps only
+                ' append, so the order of the following blocks is the order of segments in the
+                ' result.
+                CType(Me.xDescription, GenericField(Of String)).Value = "ROTAMETER, " + CType(Me.Model, GenericField(Of String)).Value
+                CType(Me.xSupplier, GenericField(Of String)).Value = "SWAGELOK"
+                ' The G2 part number grows in a fixed order: base, flow-range code, gasket code,
+                ' limit-switch code, then sorted option letters, each joined by a hyphen. Example:
+                ' "Air, std L/h" range "4.0 to 40", FKM, "Two switches", junction box and oil-free
+                ' cleaning gives "VAF-G2-04M-1-2-A-X".
+                CType(Me.xPN, GenericField(Of String)).Value = "VAF-G2"
+
+                ' The units text chooses which of the four range fields supplies both the
+                ' description text and the range code. A units text outside the four cases adds
+                ' neither, and the part number goes straight on to the gasket code.
+                Select Case CType(Me.FlowRangeUnits, GenericField(Of String)).ValueAsText
+                    ' Air ranges in cubic feet per hour use codes ending in S, numbered 01 to 15
+                    ' from the lowest range upward.
+                    Case "Air, std ft^3/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2AirFtH, GenericField(Of String)).Value
+
+                        'completeaza valoarea serviciului in denumirea reperului
+                        Select Case CType(Me.FlowRangeG2AirFtH, GenericField(Of String)).ValueAsText
+
+
+                            ' Each range text is matched exactly. A value not in this list adds no
+                            ' code, so the part number lacks its range segment while the
+                            ' description still shows the chosen text. Example: "0.15 to 1.5"
+                            ' appends "-04S", giving "VAF-G2-04S".
+                            Case "0.018 to 0.18"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-01S"
+
+
+                            Case "0.03 to 0.3"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-02S"
+
+
+                            Case "0.06 to 0.6"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-03S"
+
+
+                            Case "0.15 to 1.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-04S"
+
+
+                            Case "0.22 to 2.2"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-05S"
+
+
+                            Case "0.38 to 3.8"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-06S"
+
+
+                            Case "0.95 to 9.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-07S"
+
+
+                            Case "1.9 to 19"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-08S"
+
+
+                            Case "3.0 to 30"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-09S"
+
+
+                            Case "4.5 to 45"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-10S"
+
+
+                            Case "6.5 to 65"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-11S"
+
+
+                            Case "9.0 to 90"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-12S"
+
+
+                            Case "11 to 110"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-13S"
+
+
+                            Case "14 to 140"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-14S"
+
+
+                            Case "18 to 180"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-15S"
+
+
+                        End Select
+
+                    ' Air ranges in litres per hour reuse the numbers 01 to 15 but end in M. The
+                    ' same number with S or M therefore stands for a different range.
+                    Case "Air, std L/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2AirLh, GenericField(Of String)).Value
+
+
+                        Select Case CType(Me.FlowRangeG2AirLh, GenericField(Of String)).ValueAsText
+
+
+                            Case "0.5 to 5.0"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-01M"
+
+
+                            Case "0.8 to 8.0"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-02M"
+
+
+                            Case "1.6 to 16"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-03M"
+
+
+                            Case "4.0 to 40"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-04M"
+
+
+                            Case "6.0 to 60"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-05M"
+
+
+                            Case "10.0 to 100"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-06M"
+
+
+                            Case "25 to 250"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-07M"
+
+
+                            Case "50 to 500"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-08M"
+
+
+                            Case "80 to 800"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-09M"
+
+
+                            Case "100 to 1000"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-10M"
+
+
+                            Case "180 to 1800"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-11M"
+
+
+                            Case "240 to 2400"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-12M"
+
+
+                            Case "300 to 3000"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-13M"
+
+
+                            Case "400 to 4000"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-14M"
+
+
+                            Case "500 to 5000"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-15M"
+
+
+                        End Select
+
+                    ' Water ranges carry an A before the number, A1 to A9, and end in S for
+                    ' gallons per hour. Example: "1.1 to 11" appends "-A5S".
+                    Case "Water, U.S. gal/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2WaterGalH, GenericField(Of String)).Value
+
+
+                        Select Case CType(Me.FlowRangeG2WaterGalH, GenericField(Of String)).ValueAsText
+
+
+                            Case "0.065 to 0.65"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A1S"
+
+
+                            Case "0.13 to 1.3"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A2S"
+
+
+                            Case "0.30 to 3.0"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A3S"
+
+
+                            Case "0.65 to 6.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A4S"
+
+
+                            Case "1.1 to 11"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A5S"
+
+
+                            Case "1.6 to 16"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A6S"
+
+
+                            Case "2.5 to 25"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A7S"
+
+
+                            Case "3.0 to 30"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A8S"
+
+
+                            Case "4.2 to 42"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A9S"
+
+
+                        End Select
+
+                    ' Water ranges in litres per hour use the same A1 to A9 numbers ending in M.
+                    ' The two water lists share the text "2.5 to 25" but map it to "-A7S" in
+                    ' gallons and "-A4M" in litres, because the outer units case decides which
+                    ' list is read.
+                    Case "Water, L/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2WaterLH, GenericField(Of String)).Value
+
+                        'completeaza valoarea serviciului in denumirea reperului
+                        Select Case CType(Me.FlowRangeG2WaterLH, GenericField(Of String)).ValueAsText
+
+
+                            Case "0.25 to 2.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A1M"
+
+
+                            Case "0.50 to 5.0"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A2M"
+
+
+                            Case "1.2 to 12"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A3M"
+
+
+                            Case "2.5 to 25"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A4M"
+
+
+                            Case "4.0 to 40"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A5M"
+
+
+                            Case "6.0 to 60"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A6M"
+
+
+                            Case "10 to 100"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A7M"
+
+
+                            Case "12 to 120"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A8M"
+
+
+                            Case "16 to 160"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A9M"
+
+
+                        End Select
+
+                End Select
+                ' The units text is appended right after the range text, with no separator added
+                ' here. Example: range "4.0 to 40" with "Air, std L/h" gives "ROTAMETER, G2 Model,
+                ' 4.0 to 40Air, std L/h" before the seals part.
+                CType(Me.xDescription, GenericField(Of String)).Value += CType(Me.FlowRangeUnits, GenericField(Of String)).Value
+
+                ' The gasket code is -1 for FKM and -2 for FFKM. Any other text adds no code,
+                ' though the description below still names it.
+                Select Case CType(Me.GasketMaterial, GenericField(Of String)).ValueAsText
+                    Case "FKM"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+
+                    Case "FFKM"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+
+                End Select
+                ' Example: FKM adds ", FKM SEALS", so the full description reads "ROTAMETER, G2
+                ' Model, 4.0 to 40Air, std L/h, FKM SEALS".
+                CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.GasketMaterial, GenericField(Of String)).Value + " SEALS"
+
+                'completeaza valoarea serviciului in denumirea reperului
+                Select Case CType(Me.LimitSwitchesG2, GenericField(Of String)).ValueAsText
+                    ' The G2 switch code runs from 0 to 6. "None" still writes "-0", so this
+                    ' segment is present for every listed choice and missing only for a text not
+                    ' matched here.
+                    Case "None"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-0"
+
+                    Case "One switch"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+
+                    Case "Two switches"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+
+                    ' Codes 3 to 6 pair the switch count with an amplifier and a supply voltage.
+                    ' Codes 3 and 4 are the 115 V forms for one and two switches; 5 and 6 are the
+                    ' 230 V forms.
+                    Case "One switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-3"
+
+                    Case "Two switches and a two-channel isolated switch amplifier with relay output, 115 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-4"
+
+                    Case "One switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-5"
+
+                    Case "Two switches and a two-channel isolated switch amplifier with relay output, 230 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-6"
+
+                End Select
+
+
+                'completeaza valoarea proprietatii xPN
+                Dim PNSuffixList As New List(Of String)
+                ' Each selected option adds one letter. The list is created anew inside this call,
+                ' so letters from a previous run cannot remain.
+                If CType(Me.LimitSwitchJunctionBoxG2, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("A")
+                End If
+                If CType(Me.FivePointCalibrationRecord, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("G")
+                End If
+                If CType(Me.PressureTestCertificate, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("H")
+                End If
+                If CType(Me.MaterialCertification, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("J")
+                End If
+                If CType(Me.OilAndGreaseFreeCleaning, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("X")
+                End If
+                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("Z")
+                End If
+
+                ' Sorting fixes the letter order whatever the order of the checks above. With
+                ' single capital letters the order is alphabetical, for example A, G, X.
+                PNSuffixList.Sort()
+                ' Each letter becomes its own hyphen-separated segment. With no option selected
+                ' nothing is appended, and the part number ends at the switch code.
+                For Each suffix As String In PNSuffixList
+                    CType(Me.xPN, GenericField(Of String)).Value += "-" + suffix
+                Next
+
+
+            ElseIf CType(Me.Model, GenericField(Of String)).Value = "M1 Model" Then
+
+
+                ' The M1 symbol follows the same rule as G2 but reads the M1 switch list. Example:
+                ' "Minimum switch" with no top valve gives "RotameterFlowSwitchOutletValve".
+                CType(Me.xSymbolName, GenericField(Of String)).Value = "Rotameter"
+                If CType(Me.LimitSwitchesM1, GenericField(Of String)).Value <> "None" Then
+                    CType(Me.xSymbolName, GenericField(Of String)).Value += "FlowSwitch"
+                End If
+
+                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                    CType(Me.xSymbolName, GenericField(Of String)).Value += "InletValve"
+                Else
+                    CType(Me.xSymbolName, GenericField(Of String)).Value += "OutletValve"
+                End If
+
+                ' The M1 description and supplier are built the same way as for G2, starting again
+                ' from fixed bases.
+                CType(Me.xDescription, GenericField(Of String)).Value = "ROTAMETER, " + CType(Me.Model, GenericField(Of String)).Value
+                CType(Me.xSupplier, GenericField(Of String)).Value = "SWAGELOK"
+                ' M1 part numbers share the G2 layout but use their own range lists and switch
+                ' codes 0 to 9. Example: "Water, L/h" range "1.0 to 10", FFKM, "Minimum and
+                ' maximum switch" and a compliance certificate gives "VAF-M1-A3M-2-3-F".
+                CType(Me.xPN, GenericField(Of String)).Value = "VAF-M1"
+
+                ' Same units dispatch as for G2: only the range field of the chosen units is read.
+                ' An unmatched units text adds neither a range code nor a range text.
+                Select Case CType(Me.FlowRangeUnits, GenericField(Of String)).ValueAsText
+                    Case "Air, std ft^3/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1AirFtH, GenericField(Of String)).Value
+
+                        'completeaza valoarea serviciului in denumirea reperului
+                        Select Case CType(Me.FlowRangeM1AirFtH, GenericField(Of String)).ValueAsText
+
+
+                            ' M1 air ranges in cubic feet per hour have nine codes, 01S to 09S.
+                            ' The same text can map to a different number than on G2: "3.0 to 30"
+                            ' is "-05S" here but "-09S" for G2.
+                            Case "0.18 to 1.8"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-01S"
+
+
+                            Case "0.37 to 3.7"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-02S"
+
+
+                            Case "0.55 to 5.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-03S"
+
+
+                            Case "1.5 to 15"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-04S"
+
+
+                            Case "3.0 to 30"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-05S"
+
+
+                            Case "4.5 to 45"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-06S"
+
+
+                            Case "7.5 to 75"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-07S"
+
+
+                            Case "9.5 to 95"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-08S"
+
+
+                            Case "13 to 130"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-09S"
+
+
+                        End Select
+
+                    Case "Air, std L/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1AirLh, GenericField(Of String)).Value
+
+
+                        Select Case CType(Me.FlowRangeM1AirLh, GenericField(Of String)).ValueAsText
+
+
+                            ' Nine litre-per-hour air codes, 01M to 09M. Example: "80 to 800"
+                            ' gives "-05M" here, where G2 uses "-09M".
+                            Case "5.0 to 50"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-01M"
+
+
+                            Case "10 to 100"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-02M"
+
+
+                            Case "15 to 150"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-03M"
+
+
+                            Case "40 to 400"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-04M"
+
+
+                            Case "80 to 800"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-05M"
+
+
+                            Case "125 to 1250"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-06M"
+
+
+                            Case "200 to 2000"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-07M"
+
+
+                            Case "250 to 2500"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-08M"
+
+
+                            Case "340 to 3400"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-09M"
+
+
+                        End Select
+
+                    Case "Water, U.S. gal/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1WaterGalH, GenericField(Of String)).Value
+
+
+                        Select Case CType(Me.FlowRangeM1WaterGalH, GenericField(Of String)).ValueAsText
+
+
+                            ' M1 water ranges in gallons per hour stop at A8S, one code fewer than
+                            ' G2.
+                            Case "0.08 to 0.8"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A1S"
+
+
+                            Case "0.13 to 1.3"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A2S"
+
+
+                            Case "0.25 to 2.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A3S"
+
+
+                            Case "0.65 to 6.5"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A4S"
+
+
+                            Case "1.1 to 11"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A5S"
+
+
+                            Case "1.6 to 16"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A6S"
+
+
+                            Case "2.0 to 20"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A7S"
+
+
+                            Case "2.5 to 25"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A8S"
+
+
+                        End Select
+
+                    Case "Water, L/h"
+                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1WaterLH, GenericField(Of String)).Value
+
+                        'completeaza valoarea serviciului in denumirea reperului
+                        Select Case CType(Me.FlowRangeM1WaterLH, GenericField(Of String)).ValueAsText
+
+
+                            ' Eight litre-per-hour water codes, A1M to A8M. An unmatched range
+                            ' text adds no code.
+                            Case "0.3 to 3.0"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A1M"
+
+
+                            Case "0.5 to 5.0"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A2M"
+
+
+                            Case "1.0 to 10"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A3M"
+
+
+                            Case "2.5 to 25"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A4M"
+
+
+                            Case "4.0 to 40"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A5M"
+
+
+                            Case "6.0 to 60"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A6M"
+
+
+                            Case "8.0 to 80"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A7M"
+
+
+                            Case "10 to 100"
+
+                                CType(Me.xPN, GenericField(Of String)).Value += "-A8M"
+
+
+                        End Select
+
+                End Select
+                ' As for G2, the units text is joined to the range text without a separator.
+                CType(Me.xDescription, GenericField(Of String)).Value += CType(Me.FlowRangeUnits, GenericField(Of String)).Value
+
+                ' The M1 gasket codes are the same as the G2 ones: FKM gives -1 and FFKM gives -2.
+                Select Case CType(Me.GasketMaterial, GenericField(Of String)).ValueAsText
+                    Case "FKM"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+
+                    Case "FFKM"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+
+                End Select
+                CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.GasketMaterial, GenericField(Of String)).Value + " SEALS"
+
+                'completeaza valoarea serviciului in denumirea reperului
+                Select Case CType(Me.LimitSwitchesM1, GenericField(Of String)).ValueAsText
+                    ' M1 switch codes run from 0 to 9. Codes 1 to 3 are a minimum switch, a
+                    ' maximum switch, or both, with no amplifier; 4 to 6 add an amplifier at 115
+                    ' V, and 7 to 9 at 230 V. Each choice is matched as exact text.
+                    Case "None"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-0"
+
+                    Case "Minimum switch"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+
+                    Case "Maximum switch"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+
+                    Case "Minimum and maximum switch"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-3"
+
+                    Case "Minimum switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-4"
+
+                    Case "Maximum switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-5"
+
+                    Case "Minimum and maximum switch and a two-channel isolated switch amplifier with relay output, 115 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-6"
+
+                    Case "minimum switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-7"
+
+                    Case "Maximum switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-8"
+
+                    Case "Minimum and maximum switch and a two-channel isolated switch amplifier with relay output, 230 V (ac)"
+                        CType(Me.xPN, GenericField(Of String)).Value += "-9"
+
+                End Select
+
+
+                'completeaza valoarea proprietatii xPN
+                Dim PNSuffixList As New List(Of String)
+
+                ' The M1 option letters use F for the compliance certificate where G2 uses A for
+                ' the junction box. The G, H, J, X and Z letters are shared with G2.
+                If CType(Me.CertificateOfComplianceM1, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("F")
+                End If
+
+                If CType(Me.FivePointCalibrationRecord, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("G")
+                End If
+
+                If CType(Me.PressureTestCertificate, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("H")
+                End If
+
+                If CType(Me.MaterialCertification, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("J")
+                End If
+
+                If CType(Me.OilAndGreaseFreeCleaning, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("X")
+                End If
+
+                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                    PNSuffixList.Add("Z")
+                End If
+
+                ' Sorting keeps the letters in alphabetical order, so F always comes before the
+                ' shared letters, for example "-F-G-X".
+                PNSuffixList.Sort()
+                For Each suffix As String In PNSuffixList
+                    CType(Me.xPN, GenericField(Of String)).Value += "-" + suffix
+                Next
+
+            End If
+
+
+            ' Drawing names depend only on the model and, for G2, on the valve position. An
+            ' unrecognised model text leaves all three names as they were.
+            Select Case CType(Me.Model, GenericField(Of String)).ValueAsText
+                Case "G2 Model"
+                    ' A top-mounted valve selects the flipped-handle path, the inlet-valve drawing
+                    ' and the 180 assembly; otherwise the plain G2 names are used. This choice is
+                    ' separate from the "180" suffix that the direction step may add.
+                    If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                        CType(Me.xPathName, GenericField(Of String)).Value = "RotoG2HandleFlipped"
+                        CType(Me.xACADName, GenericField(Of String)).Value = "RotoG2InletValve"
+                        CType(Me.xSWName, GenericField(Of String)).Value = "RotameterG2180.sldasm"
+                    Else
+                        CType(Me.xPathName, GenericField(Of String)).Value = "RotoG2"
+                        CType(Me.xACADName, GenericField(Of String)).Value = "RotoG2OutletValve"
+                        CType(Me.xSWName, GenericField(Of String)).Value = "RotameterG2.sldasm"
+                    End If
+
+                ' M1 gets one fixed set of names whatever the valve option.
+                Case "M1 Model"
+                    CType(Me.xPathName, GenericField(Of String)).Value = "RotoM1"
+                    CType(Me.xSWName, GenericField(Of String)).Value = "RotameterM1.sldasm"
+                    CType(Me.xACADName, GenericField(Of String)).Value = "RotoG2NoValve"
+            End Select
+
+        End If
+
+        ' This step runs for custom and standard items alike, after the names above are set, so
+        ' its suffix lands at the end of the final symbol and drawing names. A direction text
+        ' other than the two cases leaves the direction value and the names unchanged.
+        Select Case CType(Me.FlowDirection, GenericField(Of String)).ValueAsType
+            Case "Upstream"
+                CType(Me.xMPCFlowDirection, GenericField(Of Integer)).Value = CalsaNexInterfaces.MPCFlowDirection.Upstream
+                ' Upstream appends "180" to both names. Example: "RotameterFlowSwitchInletValve"
+                ' becomes "RotameterFlowSwitchInletValve180", and "RotoG2InletValve" becomes
+                ' "RotoG2InletValve180". The symbol name is rebuilt from its base earlier in each
+                ' call, before this suffix is added.
+                CType(Me.xSymbolName, GenericField(Of String)).Value += "180"
+                CType(Me.xACADName, GenericField(Of String)).Value += "180"
+
+            ' Downstream only sets the direction value and adds no suffix, so the names keep the
+            ' form they were given above.
+            Case "Downstream"
+                CType(Me.xMPCFlowDirection, GenericField(Of Integer)).Value = CalsaNexInterfaces.MPCFlowDirection.Downstream
+        End Select
+
+    End Sub
+
+#End Region
+
+End Class

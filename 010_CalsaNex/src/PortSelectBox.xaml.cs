@@ -1,0 +1,65 @@
+/*
+ * Shows a Port value as text inside a grey-bordered box. Port is a dependency property registered
+ * on this control with a default of the Port value cast from 1. The XAML's {Binding Port} reads it
+ * through the DataContext that the constructor sets to the control itself.
+ */
+using System.ComponentModel;
+using System.Windows;
+using System.Windows.Controls;
+using Microsoft.Win32;
+using CalsaNexInterfaces;
+
+
+namespace CalsaNex
+{
+    public partial class PortSelectBox : UserControl, INotifyPropertyChanged
+    {
+        #region Properties of the selected block
+
+        #region INotifyPropertyChanged Members and Helper
+
+        public event PropertyChangedEventHandler PropertyChanged;
+
+        /// <summary>
+        /// Raises PropertyChanged for the given name; when no handler is attached, the null check
+        /// skips the call and nothing happens.
+        /// </summary>
+        public void NotifyPropertyChanged(string propertyName)
+        {
+            if (PropertyChanged != null)
+            {
+                PropertyChanged(this, new PropertyChangedEventArgs(propertyName));
+            }
+        }
+        #endregion INotifyPropertyChanged Members and Helper
+
+        //***** Port Property
+        //Port Dependency Property items
+        public static readonly DependencyProperty PortProperty =
+            DependencyProperty.Register("Port", typeof(Port), typeof(PortSelectBox),
+            new PropertyMetadata((Port)1, new PropertyChangedCallback(PortPropertyChanged)));
+
+        //Port Property wrapper
+        public Port Port
+        {
+            get { return (Port)GetValue(PortProperty); }
+            set { SetValue(PortProperty, value); }
+        }
+
+        private static void PortPropertyChanged(DependencyObject obj, DependencyPropertyChangedEventArgs e) {
+            PortSelectBox psb = (PortSelectBox)obj;
+        }
+
+        #endregion
+
+        /// <summary>
+        /// DataContext is set to the control so the inner TextBlock's binding finds this Port
+        /// property.
+        /// </summary>
+        public PortSelectBox()
+        {
+            DataContext = this;
+            this.InitializeComponent();
+        }
+    }
+}

@@ -1,0 +1,158 @@
+using System;
+using System.Windows.Controls;
+using System.Windows.Controls.Primitives;
+using System.Windows;
+using System.Windows.Input;
+using System.Linq;
+using EngineUI;
+#if CODEUTILS
+using RENRILIO.SlickEdit.CodeUtils;
+#else
+using TaldeTec;
+#endif
+
+namespace Engine
+{
+    [KBObject(true, true, false, new string[] { "ParentField" }, "", "", "")]
+    public partial class XComboBoxOld : UserControl, IGenericFieldControl
+    {
+        public event System.ComponentModel.PropertyChangedEventHandler PropertyChanged;
+        public void NotifyPropertyChanged(string propertyName)
+        {
+            if (PropertyChanged != null) { PropertyChanged(this, new System.ComponentModel.PropertyChangedEventArgs(propertyName)); }
+        }
+
+        #region "Properties"
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public IGenericInputField ParentField
+        {
+            set { SetValue(ParentFieldProperty, value); }
+            get { return (IGenericInputField)GetValue(ParentFieldProperty); }
+        }
+        public static readonly DependencyProperty ParentFieldProperty = DependencyProperty.Register("ParentField", typeof(IGenericInputField),
+                                                                             typeof(XComboBoxOld), new FrameworkPropertyMetadata(ParentFieldPropertyChanged));
+        private static void ParentFieldPropertyChanged(DependencyObject obj, DependencyPropertyChangedEventArgs e)
+        {
+            XComboBoxOld xComboBox = (XComboBoxOld)obj;
+
+            xComboBox.NotifyPropertyChanged("ParentField");
+        }
+        public IGenericFieldControl Clone(IGenericInputField parentField)
+        {
+            IGenericFieldControl cloneFieldControl = new XComboBoxOld(parentField);
+
+            return cloneFieldControl;
+        }
+        public IGenericFieldControl Clone()
+        {
+            IGenericFieldControl cloneFieldControl = new XComboBoxOld();
+
+            return cloneFieldControl;
+        }
+        public bool AllowType(FieldTypeEnum type)
+        {
+            switch(type)
+            {
+                case FieldTypeEnum.Boolean:
+                    return true;
+
+                case FieldTypeEnum.Double:
+                    return true;
+
+                case FieldTypeEnum.Integer:
+                    return true;
+
+                case FieldTypeEnum.OBSOLETE_Measurement:
+                    return false;
+
+                case FieldTypeEnum.OBSOLETE_Time:
+                    return false;
+
+                case FieldTypeEnum.String:
+                    return true;
+            }
+
+            return false;
+        }
+        public YesNoEither LimitToList { get { return YesNoEither.Yes; } }
+
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public System.Windows.Controls.ComboBox COMBO { get { return _cb; } }
+        #endregion
+        #region Interface
+        [System.ComponentModel.DefaultValue(-1)]
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public virtual int CodeLineStart { get { return m_codeLineStart; } set { m_codeLineStart = value; NotifyPropertyChanged("CodeLineStart"); } }
+        int m_codeLineStart = -1;
+        
+        [System.ComponentModel.DefaultValue(-1)]
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public virtual int CodeLineEnd { get { return m_codeLineEnd; } set { m_codeLineEnd = value; NotifyPropertyChanged("CodeLineEnd"); } }
+        int m_codeLineEnd = -1;
+        
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public ICodeOwner IncludeRuleEventsFrom { get { return null; } }
+
+        [System.ComponentModel.DefaultValue("")]
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public string Name { get { return ParentField != null ? ParentField.Name + "Control" : ""; } set { } }
+
+        public bool UserDefined { get { return ParentField != null ? ParentField.UserDefined : false; } set { } }
+
+        [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
+        public bool IsWatched { get { return m_isWatched; } set { bool PropertyChanged = !System.Object.Equals(m_isWatched, value); m_isWatched = value; if(PropertyChanged) NotifyPropertyChanged("IsWatched"); } }
+        bool m_isWatched = true;
+        #endregion
+
+        #region "Constructors"
+        public XComboBoxOld(IGenericInputField parentField)
+        {
+            System.Diagnostics.Debug.Assert(parentField != null);
+            ParentField = parentField;
+            ParentField.FieldControl = this;
+            
+           Initialize();
+        }
+        public XComboBoxOld() { Initialize(); }
+        private void Initialize()
+        {
+            this.Resources.MergedDictionaries.Add(EngineUI.SharedResourceDictionaryManager._me.SharedDictionary);
+            
+            this.DataContext = this;
+
+            InitializeComponent();
+        }
+        #endregion
+
+        #region "Events"
+        private void XKeyDown(object sender, KeyEventArgs e)
+        {
+
+        }
+        private void userControl_GotKeyboardFocus(object sender, RoutedEventArgs e)
+        {
+            ParentField.HasFocus = true;
+        }
+
+        private void userControl_LostKeyboardFocus(object sender, RoutedEventArgs e)
+        {
+            if (IsKeyboardFocusWithin)
+            {
+                //If any of the child controls still have the keyboard focus, then ignore the LostKeyboardFocus event from the parent control
+                e.Handled = true;
+                return;
+            }
+
+            ParentField.HasFocus = false;
+        }
+
+        private void userControl_IsEnabledChanged(object sender, DependencyPropertyChangedEventArgs e)
+        {
+            if ((bool)e.OldValue == (bool)e.NewValue)
+                return;
+
+            ParentField.Enabled = (bool)e.NewValue;
+        }
+        #endregion
+    }
+}

@@ -1,0 +1,11 @@
+/*
+ * Mouse-wheel event handler matching the hidden interface method's signature; ComVisible(false)
+ * hides it from COM.
+ */
+using System.Runtime.InteropServices;
+
+namespace EvviZa
+{
+	[ComVisible(false)]
+	public delegate void _CustomConditionEvents_mouseWheelEventHandler([In][MarshalAs(UnmanagedType.IDispatch)] object Parameter0, [In][MarshalAs(UnmanagedType.IDispatch)] object Parameter1);
+}
