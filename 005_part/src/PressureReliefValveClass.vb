@@ -25,7 +25,7 @@ Inherits ConfiguratorProject
     ''' </summary>
     Public WithEvents InterfaceFieldsGroup As Engine.ConfiguratorGroup
     ''' <summary>
-    ''' Integer compared against the Scheme enum in Me_OnChildValueChanged to decide
+    ''' Integer compared against the Schem enum in Me_OnChildValueChanged to decide
     ''' xAllowFunctionality. The constructor bounds it to 0..100.
     ''' </summary>
     Public WithEvents xFunctionality As Engine.IntegerField
@@ -184,7 +184,7 @@ Inherits ConfiguratorProject
         'Enums
         Dim EnumStringClass As New StringClass("CalsaNexInterfaces")
         ' Adds the interfaces namespace to the engine's own import list. This is the namespace
-        ' that provides the Scheme enum used in Me_OnChildValueChanged.
+        ' that provides the Schem enum used in Me_OnChildValueChanged.
         Me.Imports.Add(EnumStringClass)
         ' Encoded script text held by the engine. It is opaque here, and any replacement must
         ' remain a valid encoding of the same kind.
@@ -448,89 +448,89 @@ Inherits ConfiguratorProject
         'Set AllowFunctionality now that Functionality has been set
         Select Case xFunctionality.ValueAsType
             ' Bow, Iso, IsoThru, TBot and TTop schemes set the flag true; every other listed
-            ' scheme sets it false. For example, Scheme.TTopLeft gives True and Scheme.Spool gives
+            ' scheme sets it false. For example, Schem.TTopLeft gives True and Schem.Spool gives
             ' False.
-            Case Scheme.BowBotLeft
+            Case Schem.BowBotLeft
                 xAllowFunctionality.Value = True
-            Case Scheme.BowBotRight
+            Case Schem.BowBotRight
                 xAllowFunctionality.Value = True
-            Case Scheme.BowBotThru
+            Case Schem.BowBotThru
                 xAllowFunctionality.Value = True
-            Case Scheme.BowTopLeft
+            Case Schem.BowTopLeft
                 xAllowFunctionality.Value = True
-            Case Scheme.BowTopRight
+            Case Schem.BowTopRight
                 xAllowFunctionality.Value = True
-            Case Scheme.BowTopThru
+            Case Schem.BowTopThru
                 xAllowFunctionality.Value = True
-            Case Scheme.DownLeft
+            Case Schem.DownLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.DownRight
+            Case Schem.DownRight
                 xAllowFunctionality.Value = False
-            Case Scheme.DownThru
+            Case Schem.DownThru
                 xAllowFunctionality.Value = False
-            Case Scheme.Empty
+            Case Schem.Empty
                 xAllowFunctionality.Value = False
-            Case Scheme.EndDown
+            Case Schem.EndDown
                 xAllowFunctionality.Value = False
-            Case Scheme.EndUp
+            Case Schem.EndUp
                 xAllowFunctionality.Value = False
-            Case Scheme.EndThru
+            Case Schem.EndThru
                 xAllowFunctionality.Value = False
-            Case Scheme.EndLeft
+            Case Schem.EndLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.EndRight
+            Case Schem.EndRight
                 xAllowFunctionality.Value = False
-            Case Scheme.IODown
+            Case Schem.IODown
                 xAllowFunctionality.Value = False
-            Case Scheme.IOLeft
+            Case Schem.IOLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.IORight
+            Case Schem.IORight
                 xAllowFunctionality.Value = False
-            Case Scheme.IOUp
+            Case Schem.IOUp
                 xAllowFunctionality.Value = False
-            Case Scheme.Iso
+            Case Schem.Iso
                 xAllowFunctionality.Value = True
-            Case Scheme.IsoThru
+            Case Schem.IsoThru
                 xAllowFunctionality.Value = True
-            Case Scheme.ManSpool
+            Case Schem.ManSpool
                 xAllowFunctionality.Value = False
-            Case Scheme.PurgeLeft
+            Case Schem.PurgeLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.PurgeRight
+            Case Schem.PurgeRight
                 xAllowFunctionality.Value = False
-            Case Scheme.PurgeThru
+            Case Schem.PurgeThru
                 xAllowFunctionality.Value = False
-            Case Scheme.Spool
+            Case Schem.Spool
                 xAllowFunctionality.Value = False
-            Case Scheme.TBotLeft
+            Case Schem.TBotLeft
                 xAllowFunctionality.Value = True
-            Case Scheme.TBotRight
+            Case Schem.TBotRight
                 xAllowFunctionality.Value = True
-            Case Scheme.TBotThru
+            Case Schem.TBotThru
                 xAllowFunctionality.Value = True
-            Case Scheme.ThreeWayLeft
+            Case Schem.ThreeWayLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.ThreeWayRight
+            Case Schem.ThreeWayRight
                 xAllowFunctionality.Value = False
-            Case Scheme.ThreeWayThru
+            Case Schem.ThreeWayThru
                 xAllowFunctionality.Value = False
-            Case Scheme.ThruLeft
+            Case Schem.ThruLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.ThruRight
+            Case Schem.ThruRight
                 xAllowFunctionality.Value = False
-            Case Scheme.ThruThru
+            Case Schem.ThruThru
                 xAllowFunctionality.Value = False
-            Case Scheme.TTopLeft
+            Case Schem.TTopLeft
                 xAllowFunctionality.Value = True
-            Case Scheme.TTopRight
+            Case Schem.TTopRight
                 xAllowFunctionality.Value = True
-            Case Scheme.TTopThru
+            Case Schem.TTopThru
                 xAllowFunctionality.Value = True
-            Case Scheme.UpLeft
+            Case Schem.UpLeft
                 xAllowFunctionality.Value = False
-            Case Scheme.UpRight
+            Case Schem.UpRight
                 xAllowFunctionality.Value = False
-            Case Scheme.UpThru
+            Case Schem.UpThru
                 xAllowFunctionality.Value = False
             ' Any value that matches none of the listed members also clears the flag, so an
             ' out-of-list value never leaves a stale True.

@@ -1,26 +1,35 @@
 /*
  * Small option sets for port role, flow arrow, IO fitting and top port. In each, the first member
- * is the default value.
+ * is the default value. Members added later follow the original ones, and a member written
+ * "Name = Other" is a second name for Other's number.
  */
 namespace CalsaNexInterfaces
 {
   public enum Port
   {
-    UpstreamPort, ManifoldPort, DownstreamPort
+    UpstreamPort, ManifoldPort, DownstreamPort,
+    NotSet, Open, NA, SideFlowPath, CenterFlowPath,
+    Inlet = UpstreamPort, Manifold = ManifoldPort, Outlet = DownstreamPort
   }
 
   public enum MPCFlowDirection
   {
-    Empty, ArrowDown, ArrowUp
+    Empty, ArrowDown, ArrowUp,
+    Upstream = ArrowUp, Downstream = ArrowDown, RightToLeft = ArrowUp
   }
 
   public enum IOFittingType
   {
-    None, Belvotra0125in, Belvotra0250in, Belvotra3mm, Belvotra6mm
+    None, Belvotra0125in, Belvotra0250in, Belvotra3mm, Belvotra6mm,
+    NotSet = None,
+    QtrInchFitting = Belvotra0125in, HalfInchFitting = Belvotra0250in, ThreeMmFitting = Belvotra3mm, SixMmFitting = Belvotra6mm,
+    Swagelok0125in = Belvotra0125in, Swagelok0250in = Belvotra0250in, Swagelok3mm = Belvotra3mm, Swagelok6mm = Belvotra6mm
   }
 
   public enum TopPortType
   {
-    Either, Center, Side
+    Either, Center, Side,
+    NotSet,
+    SideAndCenter = Either
   }
 }

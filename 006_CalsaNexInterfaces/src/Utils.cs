@@ -3,11 +3,12 @@
  * plain layout to its inline start or inline end form. Each test is an explicit switch, so it
  * matches only the members it lists, and the InlineStart and InlineEnd members never pass any
  * family test. IsComponentReady and Is3Port are built by combining the family tests. No state is
- * shared and the methods can be called in any order.
+ * shared and the methods can be called in any order. The tests the program calls on a value
+ * (schem.IsMultiPosition()) are extension methods; each can still be called as Utils.X(schem).
  */
 namespace CalsaNexInterfaces
 {
-  public class Utils
+  public static class Utils
   {
     /// <summary>
     /// True for the Thru, Left and Right forms of Purge and ThreeWay. The single | evaluates both
@@ -179,7 +180,7 @@ namespace CalsaNexInterfaces
     /// IsoThru, ManSpool, IOLeft, IORight, ChannelContinuation and every inline start or end form.
     /// As a result, Iso and IsoThru give different answers, and so do Spool and ManSpool.
     /// </summary>
-    public static bool IsConnectedToManifold(Schem schem)
+    public static bool IsConnectedToManifold(this Schem schem)
     {
         switch (schem)
         {
@@ -236,7 +237,7 @@ namespace CalsaNexInterfaces
     /// Covers the Thru member of every family that has one, plus IsoThru and ManSpool. Spool, Iso
     /// and the inline forms give false, so some layouts are neither Thru nor Left or Right.
     /// </summary>
-    public static bool IsManifoldThru(Schem schem)
+    public static bool IsManifoldThru(this Schem schem)
     {
             switch (schem)
             {
@@ -258,7 +259,7 @@ namespace CalsaNexInterfaces
             }
       }
 
-    public static bool IsManifoldLeft(Schem schem)
+    public static bool IsManifoldLeft(this Schem schem)
     {
         switch (schem)
         {
@@ -278,7 +279,7 @@ namespace CalsaNexInterfaces
         }
     }
 
-    public static bool IsManifoldRight(Schem schem)
+    public static bool IsManifoldRight(this Schem schem)
     {
         switch (schem)
         {
@@ -302,7 +303,7 @@ namespace CalsaNexInterfaces
     /// Accepts only MultiPosition and SSV. Both are also in the list that IsConnectedToManifold
     /// reports as not connected.
     /// </summary>
-    public static bool IsMultiPosition(Schem schem)
+    public static bool IsMultiPosition(this Schem schem)
     {
         switch (schem)
         {
@@ -320,7 +321,7 @@ namespace CalsaNexInterfaces
     /// themselves. It returns true for exactly the inputs for which both Get methods below return
     /// something other than Empty.
     /// </summary>
-    public static bool IsValidForInlineManifold(Schem schem)
+    public static bool IsValidForInlineManifold(this Schem schem)
     {
       switch (schem)
       {

@@ -6,6 +6,531 @@ Partial Public Class RotameterClass
 
 #Region " Constructors "
 
+    ''' <summary>
+    ''' Creates the page, then the groups, then each field and its control, since every constructor
+    ''' takes its parent object. It next assigns names, captions, value lists, ranges and defaults, and
+    ''' attaches the handlers only at the end, so none of them runs while the defaults are set.
+    ''' </summary>
+    Public Sub New(ByVal parentConfigurator As ConfiguratorProject, ByVal path As String, ByVal owningApp As FileExtensions.KBAppEnum, ByVal name As String)
+        MyBase.New(parentConfigurator, path, owningApp, name)
+
+        '================================================
+        'BEGIN GENERATED CODE SECTION: Fields
+        '================================================
+
+        'Add pages
+        xPageOptions = New ConfiguratorPage(Me, "xPageOptions")
+        xPageOptionsControl = New XPage(xPageOptions)
+
+        'Add groups
+        InterfaceFields = New ConfiguratorGroup(xPageOptions, "InterfaceFields")
+
+        'Add fields
+        xFunctionality = New IntegerField(InterfaceFields, "xFunctionality")
+        xFunctionalityControl = New XTextBox(xFunctionality)
+        xAllowFunctionality = New BooleanField(InterfaceFields, "xAllowFunctionality")
+        xActuator = New IntegerField(InterfaceFields, "xActuator")
+        xActuatorControl = New XTextBox(xActuator)
+        xMPCFlowDirection = New IntegerField(InterfaceFields, "xMPCFlowDirection")
+        xMPCFlowDirectionControl = New XTextBox(xMPCFlowDirection)
+        xNormallyOpen = New BooleanField(InterfaceFields, "xNormallyOpen")
+        xNormallyOpenControl = New XCheckBox(xNormallyOpen)
+        xCommonPort = New IntegerField(InterfaceFields, "xCommonPort")
+        xCommonPortControl = New XTextBox(xCommonPort)
+        xControlPort = New IntegerField(InterfaceFields, "xControlPort")
+        xControlPortControl = New XTextBox(xControlPort)
+        xTitle = New TextField(InterfaceFields, "xTitle")
+        xTitleControl = New XTextBox(xTitle)
+        xSymbolName = New TextField(InterfaceFields, "xSymbolName")
+        xSymbolNameControl = New XTextBox(xSymbolName)
+        xPositions = New IntegerField(InterfaceFields, "xPositions")
+        xIsControlComponent = New BooleanField(InterfaceFields, "xIsControlComponent")
+        xIOFitting = New IntegerField(InterfaceFields, "xIOFitting")
+        xTopPort = New IntegerField(InterfaceFields, "xTopPort")
+        xAdapterID = New TextField(InterfaceFields, "xAdapterID")
+        xAdapterID2 = New TextField(InterfaceFields, "xAdapterID2")
+        xAdapterID3 = New TextField(InterfaceFields, "xAdapterID3")
+        xAdapterID4 = New TextField(InterfaceFields, "xAdapterID4")
+        xSWName = New TextField(InterfaceFields, "xSWName")
+        xACADName = New TextField(InterfaceFields, "xACADName")
+        xPathName = New TextField(InterfaceFields, "xPathName")
+        xWeight = New DoubleField(InterfaceFields, "xWeight")
+        xVolume = New DoubleField(InterfaceFields, "xVolume")
+        xCv = New DoubleField(InterfaceFields, "xCv")
+
+        OptionsGroup = New ConfiguratorGroup(xPageOptions, "OptionsGroup")
+
+        'Add fields
+        FlowDirection = New TextField(OptionsGroup, "FlowDirection")
+        FlowDirectionControl = New XCardBox(FlowDirection)
+        Model = New TextField(OptionsGroup, "Model")
+        ModelControl = New XComboBox(Model)
+        FlowRangeUnits = New TextField(OptionsGroup, "FlowRangeUnits")
+        FlowRangeUnitsControl = New XComboBox(FlowRangeUnits)
+        FlowRangeG2AirFtH = New TextField(OptionsGroup, "FlowRangeG2AirFtH")
+        FlowRangeG2AirFtHControl = New XComboBox(FlowRangeG2AirFtH)
+        FlowRangeM1AirFtH = New TextField(OptionsGroup, "FlowRangeM1AirFtH")
+        FlowRangeM1AirFtHControl = New XComboBox(FlowRangeM1AirFtH)
+        FlowRangeG2AirLh = New TextField(OptionsGroup, "FlowRangeG2AirLh")
+        FlowRangeG2AirLhControl = New XComboBox(FlowRangeG2AirLh)
+        FlowRangeM1AirLh = New TextField(OptionsGroup, "FlowRangeM1AirLh")
+        FlowRangeM1AirLhControl = New XComboBox(FlowRangeM1AirLh)
+        FlowRangeG2WaterGalH = New TextField(OptionsGroup, "FlowRangeG2WaterGalH")
+        FlowRangeG2WaterGalHControl = New XComboBox(FlowRangeG2WaterGalH)
+        FlowRangeM1WaterGalH = New TextField(OptionsGroup, "FlowRangeM1WaterGalH")
+        FlowRangeM1WaterGalHControl = New XComboBox(FlowRangeM1WaterGalH)
+        FlowRangeG2WaterLH = New TextField(OptionsGroup, "FlowRangeG2WaterLH")
+        FlowRangeG2WaterLHControl = New XComboBox(FlowRangeG2WaterLH)
+        FlowRangeM1WaterLH = New TextField(OptionsGroup, "FlowRangeM1WaterLH")
+        FlowRangeM1WaterLHControl = New XComboBox(FlowRangeM1WaterLH)
+        ConnectionType = New TextField(OptionsGroup, "ConnectionType")
+        ConnectionTypeControl = New XComboBox(ConnectionType)
+        GasketMaterial = New TextField(OptionsGroup, "GasketMaterial")
+        GasketMaterialControl = New XComboBox(GasketMaterial)
+        LimitSwitchesG2 = New TextField(OptionsGroup, "LimitSwitchesG2")
+        LimitSwitchesG2Control = New XComboBox(LimitSwitchesG2)
+        LimitSwitchesM1 = New TextField(OptionsGroup, "LimitSwitchesM1")
+        LimitSwitchesM1Control = New XComboBox(LimitSwitchesM1)
+        LimitSwitchJunctionBoxG2 = New BooleanField(OptionsGroup, "LimitSwitchJunctionBoxG2")
+        LimitSwitchJunctionBoxG2Control = New XCheckBox(LimitSwitchJunctionBoxG2)
+        CertificateOfComplianceM1 = New BooleanField(OptionsGroup, "CertificateOfComplianceM1")
+        CertificateOfComplianceM1Control = New XCheckBox(CertificateOfComplianceM1)
+        FivePointCalibrationRecord = New BooleanField(OptionsGroup, "FivePointCalibrationRecord")
+        FivePointCalibrationRecordControl = New XCheckBox(FivePointCalibrationRecord)
+        PressureTestCertificate = New BooleanField(OptionsGroup, "PressureTestCertificate")
+        PressureTestCertificateControl = New XCheckBox(PressureTestCertificate)
+        MaterialCertification = New BooleanField(OptionsGroup, "MaterialCertification")
+        MaterialCertificationControl = New XCheckBox(MaterialCertification)
+        OilAndGreaseFreeCleaning = New BooleanField(OptionsGroup, "OilAndGreaseFreeCleaning")
+        OilAndGreaseFreeCleaningControl = New XCheckBox(OilAndGreaseFreeCleaning)
+        TopMountedMeteringValve = New BooleanField(OptionsGroup, "TopMountedMeteringValve")
+        TopMountedMeteringValveControl = New XCheckBox(TopMountedMeteringValve)
+        xPN = New TextField(OptionsGroup, "xPN")
+        xPNControl = New XTextBox(xPN)
+        xDescription = New TextField(OptionsGroup, "xDescription")
+        xDescriptionControl = New XMultilineTextBox(xDescription)
+        xSupplier = New TextField(OptionsGroup, "xSupplier")
+        xSupplierControl = New XTextBox(xSupplier)
+        IsCustom = New BooleanField(OptionsGroup, "IsCustom")
+        IsCustomControl = New XCheckBox(IsCustom)
+        '================================================
+        'END GENERATED CODE SECTION: Fields
+        '================================================
+        'Set field properties
+        Dim xItem As XComboBoxItem
+        '================================================
+        'BEGIN GENERATED CODE SECTION: FieldProperties
+        '================================================
+        Dim SystemItem1 As New StringClass("CalsaNexInterfaces")
+        [Imports].Add(SystemItem1)
+
+        Dim ReferencedAssembliesItem2 As New StringClass("<ConfiguratorDirectory>\CalsaNexInterfaces.dll")
+        ReferencedAssemblyPaths.Add(ReferencedAssembliesItem2)
+
+        PropertiesPage.NextPageName = "xPageOptions"
+        PropertiesPage.IconFilename = "PROPERTY_32x32.png"
+
+        ConfigurationCode.Value = ""
+        Author.Value = ""
+        Description.Value = ""
+        CustomerSelection.Value = "Custom..."
+        Customer.Value = ""
+        CustomerID.Value = ""
+        CustomerAddress.Value = ""
+        CustomerPhoneNumber.Value = ""
+        Note.Value = ""
+
+        FinishPage.IconFilename = "GREEN_CHECK_32.png"
+
+        PathToResults.Value = ""
+        CreateConfigurationFolder.Value = True
+
+        Dim xLocalizedCaption_xPageOptions_0 As New LanguageTag("Rotameter Options", "eng")
+        xPageOptions.LocalizedCaptions.Add(xLocalizedCaption_xPageOptions_0)
+        Dim xLocalizedDescription_xPageOptions_0 As New LanguageTag("A rotameter measures the flow rate of a gas or liquid by the height of a float in a tapered tube", "eng")
+        xPageOptions.LocalizedDescriptions.Add(xLocalizedDescription_xPageOptions_0)
+
+        xPageOptions.UseCustomCaption = True
+        xPageOptions.Name = "xPageOptions"
+        xPageOptions.NextPageName = "FinishPage"
+        xPageOptions.Index = 2
+
+        ' Hides the whole interface group; only code changes these values.
+        InterfaceFields.Visible = False
+
+        xFunctionality.Name = "xFunctionality"
+        xFunctionality.Max = 100
+        xFunctionality.Min = 0
+        xFunctionality.Value = 0
+        xAllowFunctionality.Name = "xAllowFunctionality"
+        xAllowFunctionality.Value = False
+        xActuator.Name = "xActuator"
+        xActuator.Max = 4
+        xActuator.Min = 0
+        xActuator.Value = 0
+        xMPCFlowDirection.Name = "xMPCFlowDirection"
+        xMPCFlowDirection.Max = 2
+        xMPCFlowDirection.Min = 0
+        xMPCFlowDirection.Value = 0
+        xNormallyOpen.Name = "xNormallyOpen"
+        xNormallyOpen.Value = False
+        xCommonPort.Name = "xCommonPort"
+        xCommonPort.Max = 2
+        xCommonPort.Min = 0
+        xCommonPort.Value = 0
+        xControlPort.Name = "xControlPort"
+        xControlPort.Max = 2
+        xControlPort.Min = 0
+        xControlPort.Value = 0
+        xTitle.Name = "xTitle"
+        xTitle.Value = "Rotameter"
+        xSymbolName.Name = "xSymbolName"
+        xSymbolName.Value = "Rotameter"
+        ' Four positions keep the custom choice open; xPositions_ValueChanged forces a custom part for
+        ' any other count.
+        xPositions.Name = "xPositions"
+        xPositions.Value = 4
+        xIsControlComponent.Name = "xIsControlComponent"
+        xIsControlComponent.Value = False
+        xIOFitting.Name = "xIOFitting"
+        xIOFitting.Max = 4
+        xIOFitting.Min = 0
+        xIOFitting.Value = 0
+        xTopPort.Name = "xTopPort"
+        xTopPort.Max = 2
+        xTopPort.Min = 0
+        xTopPort.Value = 0
+        xAdapterID.Name = "xAdapterID"
+        xAdapterID.Value = ""
+        xAdapterID2.Name = "xAdapterID2"
+        xAdapterID2.Value = ""
+        xAdapterID3.Name = "xAdapterID3"
+        xAdapterID3.Value = ""
+        xAdapterID4.Name = "xAdapterID4"
+        xAdapterID4.Value = ""
+        ' The drawing names start as Me_OnChildValueChanged writes them for the default G2 model
+        ' without a top-mounted valve.
+        xSWName.Name = "xSWName"
+        xSWName.Value = "RotameterG2.sldasm"
+        xACADName.Name = "xACADName"
+        xACADName.Value = "RotoG2OutletValve"
+        xPathName.Name = "xPathName"
+        xPathName.Value = "RotoG2"
+        xWeight.Name = "xWeight"
+        xWeight.Value = 0
+        xVolume.Name = "xVolume"
+        xVolume.Value = 0
+        xCv.Name = "xCv"
+        xCv.Value = 0
+        InterfaceFields.Name = "InterfaceFields"
+
+        Dim xLocalizedCaption_OptionsGroup_0 As New LanguageTag("Options", "eng")
+        OptionsGroup.LocalizedCaptions.Add(xLocalizedCaption_OptionsGroup_0)
+        xItem = New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
+        xItem = New XComboBoxItem(FlowDirection, "Downstream", "arrow_down_blue.png")
+        FlowDirection.Name = "FlowDirection"
+        Dim xLocalizedCaption_FlowDirection_0 As New LanguageTag("Flow Direction", "eng")
+        FlowDirection.LocalizedCaptions.Add(xLocalizedCaption_FlowDirection_0)
+        FlowDirection.LimitToList = True
+        FlowDirection.ValueListImageHeight = 24
+        FlowDirection.UseCustomCaption = True
+        FlowDirection.Value = "Downstream"
+        ' Me_OnChildValueChanged disables the M1 entry on every change, so it stays in the list but
+        ' cannot be picked.
+        xItem = New XComboBoxItem(Model, "G2 Model", "")
+        xItem = New XComboBoxItem(Model, "M1 Model", "")
+        Model.Name = "Model"
+        Dim xLocalizedCaption_Model_0 As New LanguageTag("Model", "eng")
+        Model.LocalizedCaptions.Add(xLocalizedCaption_Model_0)
+        Model.LimitToList = True
+        Model.ValueListImageHeight = 0
+        Model.UseCustomCaption = True
+        Model.Value = "G2 Model"
+        xItem = New XComboBoxItem(FlowRangeUnits, "Air, std ft^3/h", "")
+        xItem = New XComboBoxItem(FlowRangeUnits, "Air, std L/h", "")
+        xItem = New XComboBoxItem(FlowRangeUnits, "Water, U.S. gal/h", "")
+        xItem = New XComboBoxItem(FlowRangeUnits, "Water, L/h", "")
+        FlowRangeUnits.Name = "FlowRangeUnits"
+        Dim xLocalizedDescription_FlowRangeUnits_0 As New LanguageTag("Select the fluid and the units of the flow range", "eng")
+        FlowRangeUnits.LocalizedDescriptions.Add(xLocalizedDescription_FlowRangeUnits_0)
+        Dim xLocalizedCaption_FlowRangeUnits_0 As New LanguageTag("Flow Range Units", "eng")
+        FlowRangeUnits.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeUnits_0)
+        FlowRangeUnits.LimitToList = True
+        FlowRangeUnits.ValueListImageHeight = 0
+        FlowRangeUnits.UseCustomCaption = True
+        FlowRangeUnits.Value = "Air, std ft^3/h"
+        ' One range list for each model, fluid and units; Me_OnChildValueChanged shows only the one that
+        ' matches the chosen model and units.
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.018 to 0.18", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.03 to 0.3", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.06 to 0.6", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.15 to 1.5", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.22 to 2.2", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.38 to 3.8", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "0.95 to 9.5", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "1.9 to 19", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "3.0 to 30", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "4.5 to 45", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "6.5 to 65", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "9.0 to 90", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "11 to 110", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "14 to 140", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirFtH, "18 to 180", "")
+        FlowRangeG2AirFtH.Name = "FlowRangeG2AirFtH"
+        Dim xLocalizedCaption_FlowRangeG2AirFtH_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeG2AirFtH.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeG2AirFtH_0)
+        FlowRangeG2AirFtH.LimitToList = True
+        FlowRangeG2AirFtH.ValueListImageHeight = 0
+        FlowRangeG2AirFtH.UseCustomCaption = True
+        FlowRangeG2AirFtH.Value = "0.018 to 0.18"
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "0.18 to 1.8", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "0.37 to 3.7", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "0.55 to 5.5", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "1.5 to 15", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "3.0 to 30", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "4.5 to 45", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "7.5 to 75", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "9.5 to 95", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirFtH, "13 to 130", "")
+        FlowRangeM1AirFtH.Name = "FlowRangeM1AirFtH"
+        Dim xLocalizedCaption_FlowRangeM1AirFtH_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeM1AirFtH.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeM1AirFtH_0)
+        FlowRangeM1AirFtH.LimitToList = True
+        FlowRangeM1AirFtH.ValueListImageHeight = 0
+        FlowRangeM1AirFtH.UseCustomCaption = True
+        FlowRangeM1AirFtH.Value = "0.18 to 1.8"
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "0.5 to 5.0", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "0.8 to 8.0", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "1.6 to 16", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "4.0 to 40", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "6.0 to 60", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "10.0 to 100", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "25 to 250", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "50 to 500", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "80 to 800", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "100 to 1000", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "180 to 1800", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "240 to 2400", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "300 to 3000", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "400 to 4000", "")
+        xItem = New XComboBoxItem(FlowRangeG2AirLh, "500 to 5000", "")
+        FlowRangeG2AirLh.Name = "FlowRangeG2AirLh"
+        Dim xLocalizedCaption_FlowRangeG2AirLh_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeG2AirLh.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeG2AirLh_0)
+        FlowRangeG2AirLh.LimitToList = True
+        FlowRangeG2AirLh.ValueListImageHeight = 0
+        FlowRangeG2AirLh.UseCustomCaption = True
+        FlowRangeG2AirLh.Value = "0.5 to 5.0"
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "5.0 to 50", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "10 to 100", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "15 to 150", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "40 to 400", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "80 to 800", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "125 to 1250", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "200 to 2000", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "250 to 2500", "")
+        xItem = New XComboBoxItem(FlowRangeM1AirLh, "340 to 3400", "")
+        FlowRangeM1AirLh.Name = "FlowRangeM1AirLh"
+        Dim xLocalizedCaption_FlowRangeM1AirLh_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeM1AirLh.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeM1AirLh_0)
+        FlowRangeM1AirLh.LimitToList = True
+        FlowRangeM1AirLh.ValueListImageHeight = 0
+        FlowRangeM1AirLh.UseCustomCaption = True
+        FlowRangeM1AirLh.Value = "5.0 to 50"
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "0.065 to 0.65", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "0.13 to 1.3", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "0.30 to 3.0", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "0.65 to 6.5", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "1.1 to 11", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "1.6 to 16", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "2.5 to 25", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "3.0 to 30", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterGalH, "4.2 to 42", "")
+        FlowRangeG2WaterGalH.Name = "FlowRangeG2WaterGalH"
+        Dim xLocalizedCaption_FlowRangeG2WaterGalH_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeG2WaterGalH.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeG2WaterGalH_0)
+        FlowRangeG2WaterGalH.LimitToList = True
+        FlowRangeG2WaterGalH.ValueListImageHeight = 0
+        FlowRangeG2WaterGalH.UseCustomCaption = True
+        FlowRangeG2WaterGalH.Value = "0.065 to 0.65"
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "0.08 to 0.8", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "0.13 to 1.3", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "0.25 to 2.5", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "0.65 to 6.5", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "1.1 to 11", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "1.6 to 16", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "2.0 to 20", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterGalH, "2.5 to 25", "")
+        FlowRangeM1WaterGalH.Name = "FlowRangeM1WaterGalH"
+        Dim xLocalizedCaption_FlowRangeM1WaterGalH_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeM1WaterGalH.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeM1WaterGalH_0)
+        FlowRangeM1WaterGalH.LimitToList = True
+        FlowRangeM1WaterGalH.ValueListImageHeight = 0
+        FlowRangeM1WaterGalH.UseCustomCaption = True
+        FlowRangeM1WaterGalH.Value = "0.08 to 0.8"
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "0.25 to 2.5", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "0.50 to 5.0", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "1.2 to 12", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "2.5 to 25", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "4.0 to 40", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "6.0 to 60", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "10 to 100", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "12 to 120", "")
+        xItem = New XComboBoxItem(FlowRangeG2WaterLH, "16 to 160", "")
+        FlowRangeG2WaterLH.Name = "FlowRangeG2WaterLH"
+        Dim xLocalizedCaption_FlowRangeG2WaterLH_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeG2WaterLH.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeG2WaterLH_0)
+        FlowRangeG2WaterLH.LimitToList = True
+        FlowRangeG2WaterLH.ValueListImageHeight = 0
+        FlowRangeG2WaterLH.UseCustomCaption = True
+        FlowRangeG2WaterLH.Value = "0.25 to 2.5"
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "0.3 to 3.0", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "0.5 to 5.0", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "1.0 to 10", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "2.5 to 25", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "4.0 to 40", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "6.0 to 60", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "8.0 to 80", "")
+        xItem = New XComboBoxItem(FlowRangeM1WaterLH, "10 to 100", "")
+        FlowRangeM1WaterLH.Name = "FlowRangeM1WaterLH"
+        Dim xLocalizedCaption_FlowRangeM1WaterLH_0 As New LanguageTag("Flow Range", "eng")
+        FlowRangeM1WaterLH.LocalizedCaptions.Add(xLocalizedCaption_FlowRangeM1WaterLH_0)
+        FlowRangeM1WaterLH.LimitToList = True
+        FlowRangeM1WaterLH.ValueListImageHeight = 0
+        FlowRangeM1WaterLH.UseCustomCaption = True
+        FlowRangeM1WaterLH.Value = "0.3 to 3.0"
+        xItem = New XComboBoxItem(ConnectionType, "1/4 in.", "")
+        xItem = New XComboBoxItem(ConnectionType, "6 mm", "")
+        ConnectionType.Name = "ConnectionType"
+        Dim xLocalizedCaption_ConnectionType_0 As New LanguageTag("End Connection", "eng")
+        ConnectionType.LocalizedCaptions.Add(xLocalizedCaption_ConnectionType_0)
+        ConnectionType.LimitToList = True
+        ConnectionType.ValueListImageHeight = 0
+        ConnectionType.UseCustomCaption = True
+        ConnectionType.Value = "1/4 in."
+        xItem = New XComboBoxItem(GasketMaterial, "FKM", "")
+        xItem = New XComboBoxItem(GasketMaterial, "FFKM", "")
+        GasketMaterial.Name = "GasketMaterial"
+        Dim xLocalizedCaption_GasketMaterial_0 As New LanguageTag("Gasket Material", "eng")
+        GasketMaterial.LocalizedCaptions.Add(xLocalizedCaption_GasketMaterial_0)
+        GasketMaterial.LimitToList = True
+        GasketMaterial.ValueListImageHeight = 0
+        GasketMaterial.UseCustomCaption = True
+        GasketMaterial.Value = "FKM"
+        xItem = New XComboBoxItem(LimitSwitchesG2, "None", "")
+        xItem = New XComboBoxItem(LimitSwitchesG2, "One switch", "")
+        xItem = New XComboBoxItem(LimitSwitchesG2, "Two switches", "")
+        xItem = New XComboBoxItem(LimitSwitchesG2, "One switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesG2, "Two switches and a two-channel isolated switch amplifier with relay output, 115 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesG2, "One switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesG2, "Two switches and a two-channel isolated switch amplifier with relay output, 230 V (ac)", "")
+        LimitSwitchesG2.Name = "LimitSwitchesG2"
+        Dim xLocalizedCaption_LimitSwitchesG2_0 As New LanguageTag("Limit Switches", "eng")
+        LimitSwitchesG2.LocalizedCaptions.Add(xLocalizedCaption_LimitSwitchesG2_0)
+        LimitSwitchesG2.LimitToList = True
+        LimitSwitchesG2.ValueListImageHeight = 0
+        LimitSwitchesG2.UseCustomCaption = True
+        LimitSwitchesG2.Value = "None"
+        xItem = New XComboBoxItem(LimitSwitchesM1, "None", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Minimum switch", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Maximum switch", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Minimum and maximum switch", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Minimum switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Maximum switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Minimum and maximum switch and a two-channel isolated switch amplifier with relay output, 115 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "minimum switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Maximum switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)", "")
+        xItem = New XComboBoxItem(LimitSwitchesM1, "Minimum and maximum switch and a two-channel isolated switch amplifier with relay output, 230 V (ac)", "")
+        LimitSwitchesM1.Name = "LimitSwitchesM1"
+        Dim xLocalizedCaption_LimitSwitchesM1_0 As New LanguageTag("Limit Switches", "eng")
+        LimitSwitchesM1.LocalizedCaptions.Add(xLocalizedCaption_LimitSwitchesM1_0)
+        LimitSwitchesM1.LimitToList = True
+        LimitSwitchesM1.ValueListImageHeight = 0
+        LimitSwitchesM1.UseCustomCaption = True
+        LimitSwitchesM1.Value = "None"
+        LimitSwitchJunctionBoxG2.Name = "LimitSwitchJunctionBoxG2"
+        Dim xLocalizedCaption_LimitSwitchJunctionBoxG2_0 As New LanguageTag("Limit Switch Junction Box", "eng")
+        LimitSwitchJunctionBoxG2.LocalizedCaptions.Add(xLocalizedCaption_LimitSwitchJunctionBoxG2_0)
+        LimitSwitchJunctionBoxG2.UseCustomCaption = True
+        LimitSwitchJunctionBoxG2.Value = False
+        CertificateOfComplianceM1.Name = "CertificateOfComplianceM1"
+        Dim xLocalizedCaption_CertificateOfComplianceM1_0 As New LanguageTag("Certificate of Compliance", "eng")
+        CertificateOfComplianceM1.LocalizedCaptions.Add(xLocalizedCaption_CertificateOfComplianceM1_0)
+        CertificateOfComplianceM1.UseCustomCaption = True
+        CertificateOfComplianceM1.Value = False
+        FivePointCalibrationRecord.Name = "FivePointCalibrationRecord"
+        Dim xLocalizedCaption_FivePointCalibrationRecord_0 As New LanguageTag("5-Point Calibration Record", "eng")
+        FivePointCalibrationRecord.LocalizedCaptions.Add(xLocalizedCaption_FivePointCalibrationRecord_0)
+        FivePointCalibrationRecord.UseCustomCaption = True
+        FivePointCalibrationRecord.Value = False
+        PressureTestCertificate.Name = "PressureTestCertificate"
+        Dim xLocalizedCaption_PressureTestCertificate_0 As New LanguageTag("Pressure Test Certificate", "eng")
+        PressureTestCertificate.LocalizedCaptions.Add(xLocalizedCaption_PressureTestCertificate_0)
+        PressureTestCertificate.UseCustomCaption = True
+        PressureTestCertificate.Value = False
+        MaterialCertification.Name = "MaterialCertification"
+        Dim xLocalizedCaption_MaterialCertification_0 As New LanguageTag("Material Certification", "eng")
+        MaterialCertification.LocalizedCaptions.Add(xLocalizedCaption_MaterialCertification_0)
+        MaterialCertification.UseCustomCaption = True
+        MaterialCertification.Value = False
+        OilAndGreaseFreeCleaning.Name = "OilAndGreaseFreeCleaning"
+        Dim xLocalizedCaption_OilAndGreaseFreeCleaning_0 As New LanguageTag("Oil and Grease Free Cleaning", "eng")
+        OilAndGreaseFreeCleaning.LocalizedCaptions.Add(xLocalizedCaption_OilAndGreaseFreeCleaning_0)
+        OilAndGreaseFreeCleaning.UseCustomCaption = True
+        OilAndGreaseFreeCleaning.Value = False
+        TopMountedMeteringValve.Name = "TopMountedMeteringValve"
+        Dim xLocalizedCaption_TopMountedMeteringValve_0 As New LanguageTag("Top Mounted Metering Valve", "eng")
+        TopMountedMeteringValve.LocalizedCaptions.Add(xLocalizedCaption_TopMountedMeteringValve_0)
+        TopMountedMeteringValve.UseCustomCaption = True
+        TopMountedMeteringValve.Value = False
+        ' Disabled to match IsCustom's default of False; Me_OnChildValueChanged re-derives Enabled from
+        ' IsCustom on every change.
+        xPN.Enabled = False
+        xPN.Name = "xPN"
+        Dim xLocalizedCaption_xPN_0 As New LanguageTag("PN", "eng")
+        xPN.LocalizedCaptions.Add(xLocalizedCaption_xPN_0)
+        xPN.UseCustomCaption = True
+        xPN.Value = ""
+        xDescription.Enabled = False
+        xDescription.Name = "xDescription"
+        Dim xLocalizedCaption_xDescription_0 As New LanguageTag("Description", "eng")
+        xDescription.LocalizedCaptions.Add(xLocalizedCaption_xDescription_0)
+        xDescription.UseCustomCaption = True
+        xDescription.Value = ""
+        xSupplier.Enabled = False
+        xSupplier.Name = "xSupplier"
+        Dim xLocalizedDescription_xSupplier_0 As New LanguageTag("The supplier of the component", "eng")
+        xSupplier.LocalizedDescriptions.Add(xLocalizedDescription_xSupplier_0)
+        Dim xLocalizedCaption_xSupplier_0 As New LanguageTag("Supplier", "eng")
+        xSupplier.LocalizedCaptions.Add(xLocalizedCaption_xSupplier_0)
+        xSupplier.UseCustomCaption = True
+        xSupplier.Value = "SWAGELOK"
+
+        IsCustom.Name = "IsCustom"
+        Dim xLocalizedDescription_IsCustom_0 As New LanguageTag("Select to enter a custom 3rd party Rotameter", "eng")
+        IsCustom.LocalizedDescriptions.Add(xLocalizedDescription_IsCustom_0)
+        Dim xLocalizedCaption_IsCustom_0 As New LanguageTag("Custom", "eng")
+        IsCustom.LocalizedCaptions.Add(xLocalizedCaption_IsCustom_0)
+        IsCustom.UseCustomCaption = True
+        IsCustom.Value = False
+        OptionsGroup.UseCustomCaption = True
+        OptionsGroup.Name = "OptionsGroup"
+
+        '================================================
+        'END GENERATED CODE SECTION: FieldProperties
+        '================================================
+        ' Handlers are attached only after every default has been assigned above; OnUpdateSQLs is bound
+        ' by the Handles clause on Me_UpdateReferencedFields.
+        AddHandler xPositions.ValueChanged, AddressOf xPositions_ValueChanged
+        AddHandler IsCustom.ValueChanged, AddressOf IsCustom_ValueChanged
+        AddHandler xPageOptions.OnLoadPage, AddressOf xPageOptions_OnLoadPage
+        AddHandler Me.OnCodify, AddressOf Me_OnCodify
+        AddHandler Me.OnChildValueChanged, AddressOf Me_OnChildValueChanged
+        ' Cleared as the last step, after every field, property and handler is in place.
+        Initializing = False
+    End Sub
+
+
 #End Region
 
 #Region " Public Methods "

@@ -44,7 +44,7 @@ namespace CalsaNex
                     {
                         // A fresh ConfiguratorProject for each grid, named and coded after the
                         // grid, so every grid produces its own package and build.
-                        ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", FileExtensions.KBAppEnum.Classic3D, grid.Name);
+                        ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, grid.Name);
                         configuratorProject.PathToResults.Value = Path.Combine(grid.GetPathToResults(), "Solidworks");
                         // A failure here returns at once, so the grids after this one are never
                         // processed.
@@ -134,7 +134,7 @@ namespace CalsaNex
                 {
                     if (!grid.IsEmpty)
                     {
-                        ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", FileExtensions.KBAppEnum.Classic3D, grid.Name);
+                        ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, grid.Name);
                         configuratorProject.PathToResults.Value = Path.Combine(grid.GetPathToResults(), "AutoCAD");
                         if (!UtilityFunctions.CreateFolder(configuratorProject.PathToResults.ValueAsType))
                         {
@@ -293,7 +293,7 @@ namespace CalsaNex
                 {
                     if (!grid.IsEmpty)
                     {
-                        ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", FileExtensions.KBAppEnum.Classic3D, grid.Name);
+                        ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, grid.Name);
                         configuratorProject.PathToResults.Value = Path.Combine(grid.GetPathToResults(), "AutoCAD Schematic");
                         if (!UtilityFunctions.CreateFolder(configuratorProject.PathToResults.ValueAsType))
                         {
@@ -546,7 +546,7 @@ namespace CalsaNex
             try
             {
                 bool result = true;
-                ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", FileExtensions.KBAppEnum.Classic3D, project.Name);
+                ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, project.Name);
                 // The results go directly into the project's results folder, with no subfolder.
                 configuratorProject.PathToResults.Value = project.GetPathToResults();
                 if (!UtilityFunctions.CreateFolder(configuratorProject.PathToResults.ValueAsType))

@@ -737,7 +737,7 @@ namespace CalsaNex
         {
             this.Flush();
             ConfiguratorIO cio = new ConfiguratorIO();
-            ConfiguratorProject config = cio.GetConfiguratorFromPath(null, loadFrom, FileExtensions.KBAppEnum.MPC_Component_Configurator, compName,false,false);
+            ConfiguratorProject config = cio.GetConfiguratorFromPath(null, loadFrom, Engine.FileExtensions.KBAppEnum.MPC_Component_Configurator, compName,false,false);
             string err;
             if (!IsMPCComponentConfiguratorValid(config, out err))
             {

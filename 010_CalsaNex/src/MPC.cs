@@ -2144,12 +2144,12 @@ namespace CalsaNex
                 if (node != null) part.Category = node.Value;
 
                 node = element.Element(Properties.Resources.xmlLotSize);
-                // Lot size and weight are parsed with Convert.ToInt32, so non-integer text in the
-                // catalog throws a FormatException and aborts the whole run.
+                // Lot size is parsed with Convert.ToInt32, so non-integer text in the catalog
+                // throws a FormatException and aborts the whole run.
                 if (node != null) part.LotSize = Convert.ToInt32(node.Value);
 
                 node = element.Element(Properties.Resources.xmlWeight);
-                if (node != null) part.Weight = Convert.ToInt32(node.Value);
+                if (node != null) part.Weight = Convert.ToDouble(node.Value, System.Globalization.CultureInfo.InvariantCulture);
             }
             // Runs on both paths, which keeps the parts-list count independent of whether the
             // catalog entry was found.

@@ -358,7 +358,7 @@ namespace CalsaNex
       string NewName = "";
 
       // Remove invalid characters
-      StartingName = UtilityFunctions.NamifyString(StartingName, "_");
+      StartingName = Engine.UtilityFunctions.NamifyString(StartingName, "_");
 
       NewName = StartingName;
       while (IsUnique == false)

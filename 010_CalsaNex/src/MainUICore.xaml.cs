@@ -1744,7 +1744,9 @@ namespace CalsaNex
         // LIVE FLOW MODE
         public void LiveFlowModeCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            // Toggles the active grid's live flow, which traces the flow from each source.
+            if (App.Shared.ActiveGrid != null)
+                App.Shared.ActiveGrid.LiveFlow = !App.Shared.ActiveGrid.LiveFlow;
         }
 
         public void LiveFlowModeCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)

@@ -48,9 +48,9 @@ namespace CalsaNex
                     m_TTops = new ObservableCollection<SchematicCell>();
                     // Each sample cell is built with 0, 0 and null and has only Functionality set;
                     // nothing in this control reads any other member of the cell.
-                    m_TTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TForward});
-                    m_TTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TLeft});
-                    m_TTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TRight});
+                    m_TTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TTopThru});
+                    m_TTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TTopLeft});
+                    m_TTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TTopRight});
                 }
                 return m_TTops;
             }
@@ -68,7 +68,7 @@ namespace CalsaNex
                 if (m_TBots == null)
                 {
                     m_TBots = new ObservableCollection<SchematicCell>();
-                    m_TBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TBotForward});
+                    m_TBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TBotThru});
                     m_TBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TBotLeft});
                     m_TBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.TBotRight});
                 }
@@ -88,8 +88,8 @@ namespace CalsaNex
                 if (m_ISOs == null)
                 {
                     m_ISOs = new ObservableCollection<SchematicCell>();
-                    m_ISOs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ISOForward});
-                    m_ISOs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ISOLeft});
+                    m_ISOs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.IsoThru});
+                    m_ISOs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.Iso});
                     m_ISOs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ISOOff});
                     m_ISOs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ISONo});
                 }
@@ -144,9 +144,9 @@ namespace CalsaNex
                 if (m_BOWTops == null)
                 {
                     m_BOWTops = new ObservableCollection<SchematicCell>();
-                    m_BOWTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BOWTopForward});
-                    m_BOWTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BOWTopLeft});
-                    m_BOWTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BOWTopRight});
+                    m_BOWTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BowTopThru});
+                    m_BOWTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BowTopLeft});
+                    m_BOWTops.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BowTopRight});
                 }
                 return m_BOWTops;
             }
@@ -160,9 +160,9 @@ namespace CalsaNex
                 if (m_BOWBots == null)
                 {
                     m_BOWBots = new ObservableCollection<SchematicCell>();
-                    m_BOWBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BOWBotForward});
-                    m_BOWBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BOWBotLeft});
-                    m_BOWBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BOWBotRight});
+                    m_BOWBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BowBotThru});
+                    m_BOWBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BowBotLeft});
+                    m_BOWBots.Add(new SchematicCell(0, 0, null) {Functionality = Schem.BowBotRight});
                 }
                 return m_BOWBots;
             }
@@ -176,9 +176,9 @@ namespace CalsaNex
                 if (m_PURGEs == null)
                 {
                     m_PURGEs = new ObservableCollection<SchematicCell>();
-                    m_PURGEs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.PURGEForward});
-                    m_PURGEs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.PURGELeft});
-                    m_PURGEs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.PURGERight});
+                    m_PURGEs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.PurgeThru});
+                    m_PURGEs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.PurgeLeft});
+                    m_PURGEs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.PurgeRight});
                 }
                 return m_PURGEs;
             }
@@ -192,9 +192,9 @@ namespace CalsaNex
                 if (m_THREEWAYs == null)
                 {
                     m_THREEWAYs = new ObservableCollection<SchematicCell>();
-                    m_THREEWAYs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.THREEWAYForward});
-                    m_THREEWAYs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.THREEWAYLeft});
-                    m_THREEWAYs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.THREEWAYRight});
+                    m_THREEWAYs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ThreeWayThru});
+                    m_THREEWAYs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ThreeWayLeft});
+                    m_THREEWAYs.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ThreeWayRight});
                 }
                 return m_THREEWAYs;
             }
@@ -226,9 +226,9 @@ namespace CalsaNex
                 if (m_ConnectorUps == null)
                 {
                     m_ConnectorUps = new ObservableCollection<SchematicCell>();
-                    m_ConnectorUps.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorUpNO_CAP});
-                    m_ConnectorUps.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorUpLeft});
-                    m_ConnectorUps.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorUpRight});
+                    m_ConnectorUps.Add(new SchematicCell(0, 0, null) {Functionality = Schem.UpThru});
+                    m_ConnectorUps.Add(new SchematicCell(0, 0, null) {Functionality = Schem.UpLeft});
+                    m_ConnectorUps.Add(new SchematicCell(0, 0, null) {Functionality = Schem.UpRight});
                 }
                 return m_ConnectorUps;
             }
@@ -242,9 +242,9 @@ namespace CalsaNex
                 if (m_connectorDowns == null)
                 {
                     m_connectorDowns = new ObservableCollection<SchematicCell>();
-                    m_connectorDowns.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorDownNO_CAP});
-                    m_connectorDowns.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorDownLeft});
-                    m_connectorDowns.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorDownRight});
+                    m_connectorDowns.Add(new SchematicCell(0, 0, null) {Functionality = Schem.DownThru});
+                    m_connectorDowns.Add(new SchematicCell(0, 0, null) {Functionality = Schem.DownLeft});
+                    m_connectorDowns.Add(new SchematicCell(0, 0, null) {Functionality = Schem.DownRight});
                 }
                 return m_connectorDowns;
             }
@@ -258,9 +258,9 @@ namespace CalsaNex
                 if (m_connectorThrus == null)
                 {
                     m_connectorThrus = new ObservableCollection<SchematicCell>();
-                    m_connectorThrus.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorThruNO_CAP});
-                    m_connectorThrus.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorThruLeft});
-                    m_connectorThrus.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ConnectorThruRight});
+                    m_connectorThrus.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ThruThru});
+                    m_connectorThrus.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ThruLeft});
+                    m_connectorThrus.Add(new SchematicCell(0, 0, null) {Functionality = Schem.ThruRight});
                 }
                 return m_connectorThrus;
             }

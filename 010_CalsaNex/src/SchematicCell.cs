@@ -193,7 +193,7 @@ namespace CalsaNex
                     {
                         // The warning is shown from inside coercion, so it appears before the
                         // caller's assignment returns.
-                        IXVOTRAMessageBox.Show(Resources.WarningFunctionalityOutsideGrid, Resources.AppName);
+                        MPCMessageBox.Show(Resources.WarningFunctionalityOutsideGrid, Resources.AppName);
                         // Returning the current value makes the assignment a no-op: WPF sees no
                         // change, the changed callback does not run and the project is not marked
                         // dirty.
@@ -209,7 +209,7 @@ namespace CalsaNex
                     // 4 - 1 = 10, so the change is refused on a grid with fewer than 10 columns.
                     if (cell.Column + 2 + dummies + cell.Streams - 1 > cell.ParentGrid.Columns)
                     {
-                        IXVOTRAMessageBox.Show(Resources.WarningFunctionalityOutsideGrid, Resources.AppName);
+                        MPCMessageBox.Show(Resources.WarningFunctionalityOutsideGrid, Resources.AppName);
                         return cell.Functionality;
                     }
                 }
@@ -1282,23 +1282,22 @@ namespace CalsaNex
         /// <summary>
         /// Defines the FlowDirection property
         /// </summary>
-        public static readonly DependencyProperty IXVOTRAFlowDirectionProperty =
-            DependencyProperty.Register("IXVOTRAFlowDirection", typeof(IXVOTRAFlowDirection), typeof(SchematicCell),
-                new PropertyMetadata(IXVOTRAFlowDirection.NotSet, IXVOTRAFlowDirectionPropertyChanged));
+        public static readonly DependencyProperty MPCFlowDirectionProperty =
+            DependencyProperty.Register("MPCFlowDirection", typeof(MPCFlowDirection), typeof(SchematicCell),
+                new PropertyMetadata(MPCFlowDirection.Empty, MPCFlowDirectionPropertyChanged));
 
         /// <summary>
         /// The direction the flow of fluid goes in a cell.
-        /// This has been deprecated and shouldn't be used.
         /// </summary>
-        public IXVOTRAFlowDirection IXVOTRAFlowDirection
+        public MPCFlowDirection MPCFlowDirection
         {
-            // Nothing in this class reads this value; Reset clears it back to NotSet and CloneTo
+            // Nothing in this class reads this value; Reset clears it back to Empty and CloneTo
             // copies it.
-            get { return (IXVOTRAFlowDirection)GetValue(IXVOTRAFlowDirectionProperty); }
-            set { SetValue(IXVOTRAFlowDirectionProperty, value); }
+            get { return (MPCFlowDirection)GetValue(MPCFlowDirectionProperty); }
+            set { SetValue(MPCFlowDirectionProperty, value); }
         }
 
-        private static void IXVOTRAFlowDirectionPropertyChanged(
+        private static void MPCFlowDirectionPropertyChanged(
             DependencyObject d, DependencyPropertyChangedEventArgs e)
         {
             App.Shared.IsDirty = true;
@@ -1866,7 +1865,7 @@ namespace CalsaNex
                 // announced again so listeners hear about it after the refused change.
                 if (cell.Row + ret - 1 > cell.ParentGrid.Rows)
                 {
-                    IXVOTRAMessageBox.Show(Resources.WarningMCOutsideGrid, Resources.AppName);
+                    MPCMessageBox.Show(Resources.WarningMCOutsideGrid, Resources.AppName);
                     cell.NotifyPropertyChanged(PositionsProperty);
                     return cell.Positions;
                 }
@@ -1950,7 +1949,7 @@ namespace CalsaNex
                 // current Streams is returned.
                 if (cell.Column + streams + 2 + dummies - 1> cell.ParentGrid.Columns)
                 {
-                    IXVOTRAMessageBox.Show(Resources.WarningMCOutsideGrid, Resources.AppName);
+                    MPCMessageBox.Show(Resources.WarningMCOutsideGrid, Resources.AppName);
                     cell.NotifyPropertyChanged(StreamsProperty);
                     return cell.Streams;
                 }
@@ -2046,7 +2045,7 @@ namespace CalsaNex
 
                 if (cell.Column + cell.Streams + 2 + arvVal - 1 > cell.ParentGrid.Columns)
                 {
-                    IXVOTRAMessageBox.Show(Resources.WarningMCOutsideGrid, Resources.AppName);
+                    MPCMessageBox.Show(Resources.WarningMCOutsideGrid, Resources.AppName);
                     cell.NotifyPropertyChanged(SSVARVProperty);
                     return cell.SSVARV;
                 }
@@ -2361,7 +2360,7 @@ namespace CalsaNex
                 {
                     // Start and end cells are tested with IsValidForInlineManifold; the message
                     // offers only an OK button, so the user cannot cancel the removal.
-                    IXVOTRAMessageBox.Show(
+                    MPCMessageBox.Show(
                         String.Format(Resources.InlineManifoldWillBeDeleted, Row.ToString(), Column.ToString()),
                         Resources.AppName, MessageBoxButton.OK);
 
@@ -2378,7 +2377,7 @@ namespace CalsaNex
                 {
                     // Through cells use a different test from the ends: they are treated as
                     // breaking the spool when their new functionality is connected to a manifold.
-                    IXVOTRAMessageBox.Show(
+                    MPCMessageBox.Show(
                         String.Format(Resources.InlineManifoldWillBeDeleted, Row.ToString(), Column.ToString()),
                         Resources.AppName, MessageBoxButton.OK);
 
@@ -2525,7 +2524,7 @@ namespace CalsaNex
             ClearValue(MCRootProperty);
             ClearValue(MCUpstreamFunctionalityProperty);
             ClearValue(MCUpstreamPortProperty);
-            ClearValue(IXVOTRAFlowDirectionProperty); 
+            ClearValue(MPCFlowDirectionProperty); 
             ClearValue(NormallyOpenProperty); 
             ClearValue(OpenProperty);
             ClearValue(OutletFlowSourceProperty);
@@ -2603,7 +2602,7 @@ namespace CalsaNex
             target.MCDownstreamPort = this.MCDownstreamPort;
             target.MCUpstreamFunctionality = this.MCUpstreamFunctionality;
             target.MCUpstreamPort = this.MCUpstreamPort;
-            target.IXVOTRAFlowDirection = this.IXVOTRAFlowDirection;
+            target.MPCFlowDirection = this.MPCFlowDirection;
             target.Open = this.Open;
             target.OutletFlowSource = this.OutletFlowSource;
             target.OutsideColor = this.OutsideColor;

@@ -26,7 +26,7 @@ using CalsaNex.Properties;
 
 namespace CalsaNex
 {
-    public class UtilityFunctions
+    public static class UtilityFunctions
     {
         /// <summary>
         /// make sure the decimal separator value we use in cofigurator
@@ -178,7 +178,7 @@ namespace CalsaNex
         /// return SSVFunctionality based on the position of the cell on MC
         /// </summary>
         /// <returns></returns>
-        public static SSVFunctionality GetSSVFunctionality(SchematicCell cell)
+        public static SSVFunctionality GetSSVFunctionality(this SchematicCell cell)
         {
             // Cells that are not SSVABCX, or that belong to no group, are always treated as
             // MainBody.
@@ -315,7 +315,7 @@ namespace CalsaNex
         /// Get MC Functionality based on the position (row) of the association cell
         /// </summary>
         /// <returns></returns>
-        public static Schem GetMultiPositionFunctionality(SchematicCell cell)
+        public static Schem GetMultiPositionFunctionality(this SchematicCell cell)
         {
             // Cells outside a group keep their own functionality.
             if (cell.MCRoot == null)
@@ -626,7 +626,7 @@ namespace CalsaNex
             catch (Exception exp)
             {
                 // The error is shown to the user, and false lets callers stop their save.
-                IXVOTRAMessageBox.Show(exp.Message, Properties.Resources.AppName, MessageBoxButton.OK, MessageBoxImage.Exclamation);
+                MPCMessageBox.Show(exp.Message, Properties.Resources.AppName, MessageBoxButton.OK, MessageBoxImage.Exclamation);
                 return false;   // some bad happened.
             }
         }

@@ -1620,7 +1620,7 @@ namespace CalsaNex
 
             // DesiredSize includes the Zoom LayoutTransform, so the snapshots are taken at the
             // current zoom.
-            ImageSource image = UtilityFunctions.GetBitmapFromUIElement(ccRowHeaders, ccRowHeaders.DesiredSize.Width, ccRowHeaders.DesiredSize.Height, res, res);
+            ImageSource image = Engine.UtilityFunctions.GetBitmapFromUIElement(ccRowHeaders, ccRowHeaders.DesiredSize.Width, ccRowHeaders.DesiredSize.Height, res, res);
             Image imgRowHeader = new Image();
             imgRowHeader.Source = image;
             imgRowHeader.Width = image.Width;
@@ -1630,7 +1630,7 @@ namespace CalsaNex
             imgRowHeader.SetValue(Grid.ColumnProperty, 0);
             alignedGrid.Children.Add(imgRowHeader);
 
-            image = UtilityFunctions.GetBitmapFromUIElement(ccColHeaders, ccColHeaders.DesiredSize.Width, ccColHeaders.DesiredSize.Height, res, res);
+            image = Engine.UtilityFunctions.GetBitmapFromUIElement(ccColHeaders, ccColHeaders.DesiredSize.Width, ccColHeaders.DesiredSize.Height, res, res);
             Image imgColHeader = new Image();
             imgColHeader.Source = image;
             imgColHeader.Width = image.Width;
@@ -1642,7 +1642,7 @@ namespace CalsaNex
 
             // The cell bitmap uses the column header width and the row header height, so it covers
             // exactly the span the headers label.
-            image = UtilityFunctions.GetBitmapFromUIElement(gridCells, ccColHeaders.DesiredSize.Width, ccRowHeaders.DesiredSize.Height, res, res);
+            image = Engine.UtilityFunctions.GetBitmapFromUIElement(gridCells, ccColHeaders.DesiredSize.Width, ccRowHeaders.DesiredSize.Height, res, res);
             Image imgGrid = new Image();
             imgGrid.Source = image;
             imgGrid.Width = image.Width;

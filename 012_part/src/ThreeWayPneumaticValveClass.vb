@@ -30,7 +30,7 @@ xPageOptionsControl = New XPage(xPageOptions)
 ' Values in this group are exchanged with the surrounding program rather than edited by the user;
 ' the group is hidden further down.
 InterfaceFields = New ConfiguratorGroup(xPageOptions, "InterfaceFields")
-' The integer in xFunctionality is compared against Scheme members in Me_OnChildValueChanged to
+' The integer in xFunctionality is compared against Schem members in Me_OnChildValueChanged to
 ' set xAllowFunctionality.
 xFunctionality = New IntegerField(InterfaceFields, "xFunctionality")
 xFunctionalityControl = New XTextBox(xFunctionality)
@@ -137,7 +137,7 @@ xPageOptions.Index = 2
 InterfaceFields.Visible = False
 xFunctionality.Name = "xFunctionality"
 ' xFunctionality accepts 0 to 100 and starts at 0. The allow flag stays False unless the value
-' equals one of the three ThreeWay Scheme members.
+' equals one of the three ThreeWay Schem members.
 xFunctionality.Max = 100
 xFunctionality.Min = 0
 xFunctionality.Value = 0
@@ -346,90 +346,90 @@ Public Sub Me_OnChildValueChanged(sender As ConfiguratorProject, changedField As
 ' Only the three ThreeWay members give True. Every other listed member, and any unlisted value via
 ' Case Else, gives False.
 Select Case xFunctionality.ValueAsType
-    Case Scheme.BowBotLeft
+    Case Schem.BowBotLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.BowBotRight
+	Case Schem.BowBotRight
 		xAllowFunctionality.Value = False
-	Case Scheme.BowBotThru
+	Case Schem.BowBotThru
 		xAllowFunctionality.Value = False
-	Case Scheme.BowTopLeft
+	Case Schem.BowTopLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.BowTopRight
+	Case Schem.BowTopRight
 		xAllowFunctionality.Value = False
-	Case Scheme.BowTopThru
+	Case Schem.BowTopThru
 		xAllowFunctionality.Value = False
-	Case Scheme.DownLeft
+	Case Schem.DownLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.DownRight
+	Case Schem.DownRight
 		xAllowFunctionality.Value = False
-	Case Scheme.DownThru
+	Case Schem.DownThru
 		xAllowFunctionality.Value = False
-	Case Scheme.Empty
+	Case Schem.Empty
 		xAllowFunctionality.Value = False
-	Case Scheme.EndDown
+	Case Schem.EndDown
 		xAllowFunctionality.Value = False
-	Case Scheme.EndUp
+	Case Schem.EndUp
 		xAllowFunctionality.Value = False
-	Case Scheme.EndThru		
+	Case Schem.EndThru		
 		xAllowFunctionality.Value = False
-	Case Scheme.EndLeft		
+	Case Schem.EndLeft		
 		xAllowFunctionality.Value = False
-	Case Scheme.EndRight
+	Case Schem.EndRight
 		xAllowFunctionality.Value = False
-	Case Scheme.IODown
+	Case Schem.IODown
 		xAllowFunctionality.Value = False
-	Case Scheme.IOLeft
+	Case Schem.IOLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.IORight
+	Case Schem.IORight
 		xAllowFunctionality.Value = False
-	Case Scheme.IOUp
+	Case Schem.IOUp
 		xAllowFunctionality.Value = False
-	Case Scheme.Iso
+	Case Schem.Iso
 		xAllowFunctionality.Value = False
-	Case Scheme.IsoThru
+	Case Schem.IsoThru
 		xAllowFunctionality.Value = False
-	Case Scheme.ManSpool
+	Case Schem.ManSpool
 		xAllowFunctionality.Value = False
-	Case Scheme.PurgeLeft
+	Case Schem.PurgeLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.PurgeRight
+	Case Schem.PurgeRight
 		xAllowFunctionality.Value = False
-	Case Scheme.PurgeThru
+	Case Schem.PurgeThru
 		xAllowFunctionality.Value = False
-	Case Scheme.Spool
+	Case Schem.Spool
 		xAllowFunctionality.Value = False
-	Case Scheme.TBotLeft
+	Case Schem.TBotLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.TBotRight
+	Case Schem.TBotRight
 		xAllowFunctionality.Value = False
-	Case Scheme.TBotThru 	
+	Case Schem.TBotThru 	
 		xAllowFunctionality.Value = False
 	' These are the only branches that set the allow flag to True.
-	Case Scheme.ThreeWayLeft
+	Case Schem.ThreeWayLeft
 		xAllowFunctionality.Value = True
-	Case Scheme.ThreeWayRight
+	Case Schem.ThreeWayRight
 		xAllowFunctionality.Value = True
-	Case Scheme.ThreeWayThru
+	Case Schem.ThreeWayThru
 		xAllowFunctionality.Value = True
-	Case Scheme.ThruLeft	
+	Case Schem.ThruLeft	
 		xAllowFunctionality.Value = False
-	Case Scheme.ThruRight
+	Case Schem.ThruRight
 		xAllowFunctionality.Value = False
-	Case Scheme.ThruThru		
+	Case Schem.ThruThru		
 		xAllowFunctionality.Value = False
-	Case Scheme.TTopLeft
+	Case Schem.TTopLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.TTopRight
+	Case Schem.TTopRight
 		xAllowFunctionality.Value = False
-	Case Scheme.TTopThru
+	Case Schem.TTopThru
 		xAllowFunctionality.Value = False
-	Case Scheme.UpLeft
+	Case Schem.UpLeft
 		xAllowFunctionality.Value = False
-	Case Scheme.UpRight
+	Case Schem.UpRight
 		xAllowFunctionality.Value = False
-	Case Scheme.UpThru
+	Case Schem.UpThru
 		xAllowFunctionality.Value = False
-	' Any xFunctionality value outside the listed Scheme members also gives False.
+	' Any xFunctionality value outside the listed Schem members also gives False.
 	Case Else
 		xAllowFunctionality.Value = False
 End Select

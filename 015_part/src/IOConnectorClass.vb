@@ -511,13 +511,13 @@ Public Class IOConnectorClass
         Select Case TubeFitting.ValueAsText
 
             Case "1/8 inch"
-                xIOFitting.Value = IOFittingType.Swagelok0125in
+                xIOFitting.Value = IOFittingType.Belvotra0125in
             Case "1/4 inch"
-                xIOFitting.Value = IOFittingType.Swagelok0250in
+                xIOFitting.Value = IOFittingType.Belvotra0250in
             Case "3 mm"
-                xIOFitting.Value = IOFittingType.Swagelok3mm
+                xIOFitting.Value = IOFittingType.Belvotra3mm
             Case "6 mm"
-                xIOFitting.Value = IOFittingType.Swagelok6mm
+                xIOFitting.Value = IOFittingType.Belvotra6mm
         End Select
 
 #End Region

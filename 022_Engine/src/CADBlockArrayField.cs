@@ -5,8 +5,6 @@
  * views bound to them are not told when they change.
  */
 using System.ComponentModel;
-using KBCommon;
-using KnowledgeBuilder.Interfaces;
 
 namespace Engine
 {

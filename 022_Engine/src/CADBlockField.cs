@@ -11,7 +11,6 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Media.Imaging;
-using Engine.Input_Fields;
 using Engine.Output_Fields;
 
 namespace Engine

@@ -6,8 +6,6 @@
  */
 using System.ComponentModel;
 using System.Linq;
-using KnowledgeBuilder.Interfaces;
-using KBCommon;
 using System.Windows.Media;
 
 namespace Engine

@@ -17,7 +17,6 @@ using System.Windows.Data;
 using System.Windows.Media;
 using System.Windows.Media.Animation;
 using System.Threading;
-using KBCommon;
 using SolidWorks;
 
 

@@ -5,7 +5,6 @@
  */
 using System.ComponentModel;
 using System.Windows;
-using Engine.Input_Fields;
 using Engine.Output_Fields;
 
 namespace Engine

@@ -18,7 +18,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Data;
 using Engine.Properties;
-using ConfiguratorModel;
 using Colors = System.Windows.Media.Colors;
 using Controls = System.Windows.Controls;
 using DataFormats = System.Windows.DataFormats;
@@ -29,7 +28,7 @@ using ImageSource = System.Windows.Media.ImageSource;
 // ReSharper disable ExplicitCallerInfoArgument
 namespace Engine {
     [KBObject(true, true, false, new string[] { "ParentPage", "Name" }, "", "", "")]
-    public class ConfiguratorGroup : DependencyObject, ITreeviewInterop, ICodeOwner {
+    public class ConfiguratorGroup : DependencyObject, ITreeviewInterop, IHierarchicalObject, ICodeOwner {
         #region Declarations
         // Name defaults to an empty string. Its callback raises both Name and Caption, and its
         // coerce callback runs on every set to keep the name unique within the parent

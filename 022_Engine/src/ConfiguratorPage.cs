@@ -22,7 +22,6 @@ using System.Windows.Media.Effects;
 using System.ComponentModel;
 using System.Collections.Specialized;
 using System.Diagnostics;
-using ColorPicker;
 using Microsoft.Win32;
 using ACET = System.Windows.Media;
 using Inventor;

@@ -21,7 +21,6 @@ using System.Windows.Media;
 using System.Collections.ObjectModel;
 using System.Collections.Specialized;
 using System.Diagnostics;
-using EvviZaInterop;
 using System.Reflection;
 
 namespace Engine

@@ -125,7 +125,12 @@ namespace Engine
             None,
             Error,
             Warning,
-            Question
+            Question,
+            Info,
+            Exclamation,
+            Critical,
+            Stop,
+            Max
         }
         #endregion
     }

@@ -168,7 +168,9 @@ namespace Engine
             DriverHub,
             SWAddIn,
             ExcelAddIn,
-            WordAddIn
+            WordAddIn,
+            MPC_Component_Configurator,
+            Classic3D
         }
 
         /// <summary>

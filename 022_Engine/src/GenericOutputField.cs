@@ -16,7 +16,6 @@ using System.ComponentModel;
 using System.Collections.ObjectModel;
 using System.Windows;
 using System.Windows.Media;
-using Walkabout.Configurator;
 
 namespace Engine
 {

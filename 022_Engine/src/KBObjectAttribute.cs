@@ -2,8 +2,8 @@
  * Attribute placed on engine object classes to record how each class is generated into project
  * code. It records whether the object adds itself to its parent collection, whether it is declared
  * publicly, whether a class is defined, which properties feed its constructor, and the inheritance
- * and constructor-argument strings for a generated class. The constructor takes all seven values
- * positionally, and each property raises a change notification when set.
+ * and constructor-argument strings for a generated class. The constructor takes the seven values
+ * positionally (the later ones may be left out), and each property raises a change notification when set.
  */
 using System;
 using System.ComponentModel;
@@ -18,11 +18,11 @@ namespace Engine
     public class KBObjectAttribute : Attribute, INotifyPropertyChanged
     {
         /// <summary>
-        /// All seven arguments are required and are assigned through the property setters. For
-        /// example, XImageOld passes (true, true, false, {"ParentField"}, "", "", ""), which leaves
-        /// ClassDefMyBaseNewArgumentString as an empty string rather than its null initializer.
+        /// The arguments are assigned through the property setters; those left out take their
+        /// defaults. For example, XImageOld passes (true, true, false, {"ParentField"}, "", "", ""),
+        /// which leaves ClassDefMyBaseNewArgumentString as an empty string rather than null.
         /// </summary>
-        public KBObjectAttribute(bool doIAddMyselfToParentCollection, bool publicDeclaration, bool defineClass, string[] constructorArgumentProperties, string classDefInheritFrom, string classDefConstructorArgumentString, string classDefMyBaseNewArgumentString)
+        public KBObjectAttribute(bool doIAddMyselfToParentCollection = false, bool publicDeclaration = false, bool defineClass = false, string[] constructorArgumentProperties = null, string classDefInheritFrom = "", string classDefConstructorArgumentString = null, string classDefMyBaseNewArgumentString = null)
         {
             // No handler can be attached during construction, so these notifications reach no one.
             DoIAddMyselfToParentCollection = doIAddMyselfToParentCollection;
@@ -154,6 +154,75 @@ namespace Engine
                 NotifyPropertyChanged("ClassDefMyBaseNewArgumentString");
             }
         }
+
+        #endregion
+
+
+        #region Named Properties
+
+        /// <summary>
+        /// The names some classes give the first four constructor values when they set them by
+        /// name: Saveable is DoIAddMyselfToParentCollection, Loadable is PublicDeclaration,
+        /// PassByValue is DefineClass and DefaultLoadProperties is ConstructorArgumentProperties.
+        /// </summary>
+        public bool Saveable
+        {
+            get { return DoIAddMyselfToParentCollection; }
+            set { DoIAddMyselfToParentCollection = value; }
+        }
+
+        public bool Loadable
+        {
+            get { return PublicDeclaration; }
+            set { PublicDeclaration = value; }
+        }
+
+        public bool PassByValue
+        {
+            get { return DefineClass; }
+            set { DefineClass = value; }
+        }
+
+        public string[] DefaultLoadProperties
+        {
+            get { return ConstructorArgumentProperties; }
+            set { ConstructorArgumentProperties = value; }
+        }
+
+        /// <summary>
+        /// Describe the class for tools and help: its icons, help page and toolbox folder, the
+        /// helper attributes it takes, and whether its type information and a file header are
+        /// written with it.
+        /// </summary>
+        private string m_iconModule = "";
+        public string IconModule { get { return m_iconModule; } set { m_iconModule = value; NotifyPropertyChanged("IconModule"); } }
+
+        private string m_classImage16 = "";
+        public string ClassImage16 { get { return m_classImage16; } set { m_classImage16 = value; NotifyPropertyChanged("ClassImage16"); } }
+
+        private string m_classImage24 = "";
+        public string ClassImage24 { get { return m_classImage24; } set { m_classImage24 = value; NotifyPropertyChanged("ClassImage24"); } }
+
+        private string m_iconUri = "";
+        public string IconUri { get { return m_iconUri; } set { m_iconUri = value; NotifyPropertyChanged("IconUri"); } }
+
+        private string m_helpURL = "";
+        public string HelpURL { get { return m_helpURL; } set { m_helpURL = value; NotifyPropertyChanged("HelpURL"); } }
+
+        private string m_toolboxFolderName = "";
+        public string ToolboxFolderName { get { return m_toolboxFolderName; } set { m_toolboxFolderName = value; NotifyPropertyChanged("ToolboxFolderName"); } }
+
+        private string[] m_attributeHelpers = null;
+        public string[] AttributeHelpers { get { return m_attributeHelpers; } set { m_attributeHelpers = value; NotifyPropertyChanged("AttributeHelpers"); } }
+
+        private bool m_writeTypeInfoToFile = true;
+        public bool WriteTypeInfoToFile { get { return m_writeTypeInfoToFile; } set { m_writeTypeInfoToFile = value; NotifyPropertyChanged("WriteTypeInfoToFile"); } }
+
+        private bool m_writeTypeInfoToString = true;
+        public bool WriteTypeInfoToString { get { return m_writeTypeInfoToString; } set { m_writeTypeInfoToString = value; NotifyPropertyChanged("WriteTypeInfoToString"); } }
+
+        private bool m_writeFileHeaderForObject = true;
+        public bool WriteFileHeaderForObject { get { return m_writeFileHeaderForObject; } set { m_writeFileHeaderForObject = value; NotifyPropertyChanged("WriteFileHeaderForObject"); } }
 
         #endregion
 

@@ -6,7 +6,6 @@
 using System.Collections.ObjectModel;
 using System.Windows;
 using System.Globalization;
-using EngineUI;
 
 namespace Engine
 {

@@ -8,10 +8,8 @@
  */
 using System;
 using System.ComponentModel;
-using KBCommon;
 using System.Xml.Schema;
 using System.Windows;
-using KnowledgeBuilder.Interfaces;
 using System.Windows.Media;
 using System.Windows.Controls;
 using System.Data;

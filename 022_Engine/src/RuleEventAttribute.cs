@@ -29,7 +29,7 @@ namespace Engine
         private bool m_defaultRule;
         public bool DefaultRule { get { return m_defaultRule; } set { m_defaultRule = value; } }
 
-        public RuleEventAttribute(string argumentString, string descriptionResourceName, bool defaultRule)
+        public RuleEventAttribute(string argumentString, string descriptionResourceName, bool defaultRule = false)
         {
             // ResourceManager.GetString returns null when no resource has this name, so an unknown
             // key leaves Description null rather than throwing.

@@ -5,8 +5,6 @@
  * only when the value actually differs.
  */
 using System.ComponentModel;
-using KBCommon;
-using KnowledgeBuilder.Interfaces;
 
 namespace Engine
 {

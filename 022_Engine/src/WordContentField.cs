@@ -5,7 +5,6 @@
 using System.Drawing;
 using System.Windows;
 using System.Windows.Media;
-using Engine.Input_Fields;
 using Engine.Output_Fields;
 
 namespace Engine

@@ -13,7 +13,6 @@ using System.Collections.Specialized;
 using System.Diagnostics;
 using System.Linq;
 using System.Runtime.CompilerServices;
-using ColorPicker;
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Controls;
@@ -22,9 +21,8 @@ using System.Windows.Input;
 using System.Windows.Media;
 using System.Windows.Media.Animation;
 using System.Windows.Controls.Primitives;
-using Microsoft.Windows.Controls;
-using DataGridTextColumn = Microsoft.Windows.Controls.DataGridTextColumn;
-using DataGridTemplateColumn = Microsoft.Windows.Controls.DataGridTemplateColumn;
+using DataGridTextColumn = System.Windows.Controls.DataGridTextColumn;
+using DataGridTemplateColumn = System.Windows.Controls.DataGridTemplateColumn;
 
 namespace Engine
 {
@@ -158,7 +156,7 @@ namespace Engine
 		/// </summary>
 		private void MyPreviewDeleteCommandHandler(object sender, ExecutedRoutedEventArgs e)
 		{
-            if (Microsoft.Windows.Controls.DataGrid.DeleteCommand.Equals(e.Command))
+            if (System.Windows.Controls.DataGrid.DeleteCommand.Equals(e.Command))
             {
                 for (int i = gridSchema.SelectedItems.Count - 1; i >= 0; i--)
                 {

@@ -4,11 +4,9 @@ using System.Windows.Controls.Primitives;
 using System.Windows;
 using System.Windows.Input;
 using System.Linq;
-using EngineUI;
 #if CODEUTILS
 using RENRILIO.SlickEdit.CodeUtils;
 #else
-using TaldeTec;
 #endif
 
 namespace Engine
@@ -116,7 +114,7 @@ namespace Engine
         public XComboBoxOld() { Initialize(); }
         private void Initialize()
         {
-            this.Resources.MergedDictionaries.Add(EngineUI.SharedResourceDictionaryManager._me.SharedDictionary);
+            this.Resources.MergedDictionaries.Add(SharedResourceDictionaryManager._me.SharedDictionary);
             
             this.DataContext = this;
 

@@ -13,7 +13,7 @@ using System.Windows.Controls;
 using System.Windows.Documents;
 using System.Windows.Input;
 using System.Windows.Media;
-using DataGridRow = Microsoft.Windows.Controls.DataGridRow;
+using DataGridRow = System.Windows.Controls.DataGridRow;
 
 namespace Engine
 {

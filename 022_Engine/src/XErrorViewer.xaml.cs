@@ -11,7 +11,6 @@ using System.Windows.Controls;
 using System.Collections.ObjectModel;
 using System.Collections.Generic;
 using System.Runtime.CompilerServices;
-using ColorPicker;
 using System.ComponentModel;
 using System.Windows.Data;
 using System.Windows.Markup;
@@ -124,7 +123,7 @@ namespace Engine
         /// <summary>
         /// Gets the grid showing the messages.
         /// </summary>
-        public Microsoft.Windows.Controls.DataGrid DataGrid
+        public System.Windows.Controls.DataGrid DataGrid
         {
             // Returns the grid created from the markup under the name grid.
             get { return grid; }

@@ -1,11 +1,9 @@
 using System;
 using System.Windows.Controls;
 using System.Windows;
-using EngineUI;
 #if CODEUTILS
 using RENRILIO.SlickEdit.CodeUtils;
 #else
-using TaldeTec;
 #endif
 
 namespace Engine
@@ -97,7 +95,7 @@ namespace Engine
         public XLocalizeStringBox() { Initialize(); }
         private void Initialize()
         {
-            Resources.MergedDictionaries.Add(EngineUI.SharedResourceDictionaryManager._me.SharedDictionary);
+            Resources.MergedDictionaries.Add(SharedResourceDictionaryManager._me.SharedDictionary);
             
             InitializeComponent();
         }

@@ -18,7 +18,7 @@ using System.Windows.Documents;
 using System.ComponentModel;
 using System.Diagnostics;
 using System.Collections.ObjectModel;
-using DataGridRow = Microsoft.Windows.Controls.DataGridRow;
+using DataGridRow = System.Windows.Controls.DataGridRow;
 
 
 namespace Engine

@@ -22,8 +22,6 @@ namespace Engine
     using System.Text;
 
     using ActiproSoftware.SyntaxEditor;
-    using Utils;
-    using Proj;
     using Microsoft.Win32;
     using System.Diagnostics.CodeAnalysis;
     using System.Windows.Threading;

@@ -61,8 +61,8 @@ namespace Engine
         private IGenericInputField m_parentField;
 
         [RuleFunction("ReferencedFieldValue",
-    new string[1] { "Name" }, new string[1] { "" },
-    new string[1] { "DataType" }, new string[1] { "RuleFunctionReferencedFieldValue" }, new string[1] { "OKToAdd" }, true)]
+    "Name", "",
+    "DataType", "RuleFunctionReferencedFieldValue", "OKToAdd", true)]
         [DefaultValueAttribute("")]
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
         public string ReferencedFieldValueCode

@@ -12,6 +12,7 @@ namespace EvviZa {
     using System.Runtime.InteropServices;
     
     
+#if DUPLICATE_COPIES // a fuller copy of this type is built from _LANDAFENTimerEvents.cs
     /// <summary>
     /// Declares no members of its own. It is named as the event source by the ComSourceInterfaces
     /// attributes, which find it through the string EvviZa._LANDAFENTimerEvents. Renaming the
@@ -21,20 +22,19 @@ namespace EvviZa {
     [Guid("9C080EE8-D4AF-4026-89AE-67855D748AA3")]
     public interface _LANDAFENTimerEvents{
     }
+#endif
     
     /// <summary>
     /// Adds nothing to its two bases, so one reference reaches both the methods of _LANDAFENTimer
     /// and the event members of _LANDAFENTimerEvents_Event. CoClass names LANDAFENTimerClass as the
-    /// implementing class. ComSourceInterfaces takes a null-separated list of fully qualified
-    /// interface names, here holding one name, and each name must match the declared interface
-    /// exactly.
+    /// implementing class.
     /// </summary>
     [CoClass(typeof(LANDAFENTimerClass))]
     [Guid("9C080EE8-D4AF-4026-89AE-67855D748AA3")]
-    [ComSourceInterfaces("EvviZa._LANDAFENTimerEvents\0")]
     public interface LANDAFENTimer : _LANDAFENTimer, _LANDAFENTimerEvents_Event {
     }
     
+#if DUPLICATE_COPIES // a fuller copy of this type is built from _LANDAFENTimer.cs
     /// <summary>
     /// Lists every member a caller can reach on the component. Each DispId is the member id passed
     /// to IDispatch for late-bound calls, and LANDAFENTimerClass carries the same ids. Changing a
@@ -1336,6 +1336,7 @@ namespace EvviZa {
         [MethodImpl(MethodImplOptions.PreserveSig)]
         void bringToFront();
     }
+#endif
     
     /// <summary>
     /// ComImport makes this a wrapper around a COM class: new LANDAFENTimerClass() asks COM to

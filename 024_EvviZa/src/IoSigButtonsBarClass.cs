@@ -598,7 +598,7 @@ namespace EvviZa
         /// reached through DispId 232.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(232)]
-        public virtual extern void setLANDAFENPar([In, MarshalAs(UnmanagedType.IDispatch)] object Parameter0);
+        public virtual extern void setDBWPar([In, MarshalAs(UnmanagedType.IDispatch)] object Parameter0);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(233)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object getOwnedForms();

@@ -23,8 +23,8 @@ namespace EvviZa
     /// one here. Implementing the _Event interface is what lets .NET code attach handlers to those
     /// events with +=.
     /// </summary>
-    [ComImport, Guid("8543A51A-37E1-4ACB-AE55-3AF5E28D3417"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ComSourceInterfaces("EvviZa._LANDAFENGridEvents\0\0")]
-    public class LANDAFENGridClass : _LANDAFENGrid, LANDAFENGrid, _LANDAFENGridEvents_Event
+    [ComImport, Guid("8543A51A-37E1-4ACB-AE55-3AF5E28D3417"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ComSourceInterfaces("EvviZa._DBWGridEvents\0\0")]
+    public class LANDAFENGridClass : _DBWGrid, LANDAFENGrid, _DBWGridEvents_Event
     {
         /// <summary>
         /// Every member uses InternalCall and extern, so the runtime routes the call to the native

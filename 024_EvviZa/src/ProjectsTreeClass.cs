@@ -437,7 +437,7 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(168)]
-		public virtual extern void populateWelviVioXmlTreeSynchronously();
+		public virtual extern void populateDBWorksXmlTreeSynchronously();
         /// <summary>
         /// The returned BSTR is copied into a managed string, and the marshaler then frees it; a
         /// null BSTR becomes null. The class does not override ToString, so the managed ToString of
@@ -745,7 +745,7 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(231)]
-		public virtual extern void setLANDAFENPar([MarshalAs(UnmanagedType.IDispatch), In] object Parameter0);
+		public virtual extern void setDBWPar([MarshalAs(UnmanagedType.IDispatch), In] object Parameter0);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(232)]
 		[return: MarshalAs(UnmanagedType.Struct)]
@@ -756,7 +756,7 @@ namespace EvviZa
 		public virtual extern object pointToScreen([MarshalAs(UnmanagedType.IDispatch), In] object Parameter0);
         /// <summary>
         /// A no-argument loading call alongside populateTree and
-        /// populateWelviVioXmlTreeSynchronously. The proxy treats all three identically apart from
+        /// populateDBWorksXmlTreeSynchronously. The proxy treats all three identically apart from
         /// their dispatch IDs.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

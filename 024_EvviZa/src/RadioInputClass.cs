@@ -13,6 +13,7 @@ namespace EvviZa {
     using System.Runtime.CompilerServices;
     
     
+#if DUPLICATE_COPIES // RadioInput_Dispatch is built from Interop.EvviZa.3.cs, beside its RadioInput and RadioInputClass
     /// <summary>
     /// The Guid is the IID the runtime requests when a COM object is cast to this interface.
     /// InterfaceIsIDispatch routes every call through IDispatch::Invoke by DispId, so declaration
@@ -183,6 +184,7 @@ namespace EvviZa {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         bool hasCanceled();
     }
+#endif
     
     /// <summary>
     /// The Guid is the CLSID; with ComImport and FCanCreate, new RemoteSaveWizardClass() creates

@@ -14,7 +14,7 @@ namespace EvviZa
     using System.Runtime.InteropServices;
     using System.Threading;
 
-    internal sealed partial class _DBWTimerEvents_EventProvider : _DBWTimerEvents_Event, IDisposable
+    internal sealed partial class _DBWTimerEvents_EventProvider : _LANDAFENTimerEvents_Event, IDisposable
     {
         /// <summary>
         /// Set only by the constructor. Init asks it for the connection point each time the
@@ -61,7 +61,7 @@ namespace EvviZa
         /// delegate is added twice. Two adds of one handler give two helpers with two cookies, and
         /// each remove_click call takes away only one of them.
         /// </summary>
-        public void add_click(_DBWTimerEvents_clickEventHandler clickEvent)
+        public void add_click(_LANDAFENTimerEvents_clickEventHandler clickEvent)
         {
             // Locks on the provider itself, so concurrent adds and removes on one provider run one
             // at a time. The finally block releases the lock even when Init or Advise throws.
@@ -99,7 +99,7 @@ namespace EvviZa
         /// method fills no other delegate field on the helper, and remove_doubleClick compares only
         /// that field.
         /// </summary>
-        public void add_doubleClick(_DBWTimerEvents_doubleClickEventHandler doubleClickEvent)
+        public void add_doubleClick(_LANDAFENTimerEvents_doubleClickEventHandler doubleClickEvent)
         {
             Monitor.Enter(this);
             try
@@ -128,7 +128,7 @@ namespace EvviZa
         /// m_ConnectionPoint is non-null, Init is skipped, and the list grows from one helper to
         /// two, each with its own cookie.
         /// </summary>
-        public void add_help(_DBWTimerEvents_helpEventHandler helpEvent)
+        public void add_help(_LANDAFENTimerEvents_helpEventHandler helpEvent)
         {
             Monitor.Enter(this);
             try
@@ -155,7 +155,7 @@ namespace EvviZa
         /// here: a helper is still advised and stored. Because remove_keyDown skips helpers whose
         /// keyDown field is null, no remove_keyDown call matches that helper.
         /// </summary>
-        public void add_keyDown(_DBWTimerEvents_keyDownEventHandler keyDownEvent)
+        public void add_keyDown(_LANDAFENTimerEvents_keyDownEventHandler keyDownEvent)
         {
             Monitor.Enter(this);
             try
@@ -182,7 +182,7 @@ namespace EvviZa
         /// Advise, Advise before the cookie is recorded, and the list add comes last, so the list
         /// never holds a helper without a cookie.
         /// </summary>
-        public void add_keyPress(_DBWTimerEvents_keyPressEventHandler keyPressEvent)
+        public void add_keyPress(_LANDAFENTimerEvents_keyPressEventHandler keyPressEvent)
         {
             Monitor.Enter(this);
             try
@@ -209,7 +209,7 @@ namespace EvviZa
         /// connection point, m_ConnectionPoint is null again. This call then goes back through Init
         /// and gets a fresh connection point and list from the container stored by the constructor.
         /// </summary>
-        public void add_keyUp(_DBWTimerEvents_keyUpEventHandler keyUpEvent)
+        public void add_keyUp(_LANDAFENTimerEvents_keyUpEventHandler keyUpEvent)
         {
             Monitor.Enter(this);
             try
@@ -235,7 +235,7 @@ namespace EvviZa
         /// Subscribes a layout handler. The helper is stored only after Advise returns, so a
         /// throwing Advise leaves the list and its count exactly as before.
         /// </summary>
-        public void add_layout(_DBWTimerEvents_layoutEventHandler layoutEvent)
+        public void add_layout(_LANDAFENTimerEvents_layoutEventHandler layoutEvent)
         {
             Monitor.Enter(this);
             try
@@ -261,7 +261,7 @@ namespace EvviZa
         /// Subscribes a move handler. It returns nothing and hands the caller no cookie, so the
         /// delegate itself is what remove_move must later receive to find this subscription.
         /// </summary>
-        public void add_move(_DBWTimerEvents_moveEventHandler moveEvent)
+        public void add_move(_LANDAFENTimerEvents_moveEventHandler moveEvent)
         {
             Monitor.Enter(this);
             try
@@ -288,7 +288,7 @@ namespace EvviZa
         /// mouseDown subscription also keeps the connection point alive when, for example, the only
         /// click subscription is removed.
         /// </summary>
-        public void add_mouseDown(_DBWTimerEvents_mouseDownEventHandler mouseDownEvent)
+        public void add_mouseDown(_LANDAFENTimerEvents_mouseDownEventHandler mouseDownEvent)
         {
             Monitor.Enter(this);
             try
@@ -317,7 +317,7 @@ namespace EvviZa
         /// and resize, Init is skipped and this helper becomes index 3, the last place a remove_
         /// scan reaches.
         /// </summary>
-        public void add_mouseEnter(_DBWTimerEvents_mouseEnterEventHandler mouseEnterEvent)
+        public void add_mouseEnter(_LANDAFENTimerEvents_mouseEnterEventHandler mouseEnterEvent)
         {
             Monitor.Enter(this);
             try
@@ -344,7 +344,7 @@ namespace EvviZa
         /// other code that locks the same provider instance also waits on these calls, and they
         /// wait on it.
         /// </summary>
-        public void add_mouseLeave(_DBWTimerEvents_mouseLeaveEventHandler mouseLeaveEvent)
+        public void add_mouseLeave(_LANDAFENTimerEvents_mouseLeaveEventHandler mouseLeaveEvent)
         {
             Monitor.Enter(this);
             try
@@ -371,7 +371,7 @@ namespace EvviZa
         /// helper connected. Teardown depends on the list count, not on which events are
         /// subscribed.
         /// </summary>
-        public void add_mouseMove(_DBWTimerEvents_mouseMoveEventHandler mouseMoveEvent)
+        public void add_mouseMove(_LANDAFENTimerEvents_mouseMoveEventHandler mouseMoveEvent)
         {
             Monitor.Enter(this);
             try
@@ -398,7 +398,7 @@ namespace EvviZa
         /// remove on this provider cannot release the connection point between the null check and
         /// Advise.
         /// </summary>
-        public void add_mouseUp(_DBWTimerEvents_mouseUpEventHandler mouseUpEvent)
+        public void add_mouseUp(_LANDAFENTimerEvents_mouseUpEventHandler mouseUpEvent)
         {
             Monitor.Enter(this);
             try
@@ -425,7 +425,7 @@ namespace EvviZa
         /// decides whether Init runs; Init sets both fields and teardown clears both, so the one
         /// test covers both.
         /// </summary>
-        public void add_mouseWheel(_DBWTimerEvents_mouseWheelEventHandler mouseWheelEvent)
+        public void add_mouseWheel(_LANDAFENTimerEvents_mouseWheelEventHandler mouseWheelEvent)
         {
             Monitor.Enter(this);
             try
@@ -451,7 +451,7 @@ namespace EvviZa
         /// Subscribes a paint handler. The initial 0 in pdwCookie is always overwritten, because
         /// Advise assigns its out parameter before the cookie is recorded on the helper.
         /// </summary>
-        public void add_paint(_DBWTimerEvents_paintEventHandler paintEvent)
+        public void add_paint(_LANDAFENTimerEvents_paintEventHandler paintEvent)
         {
             Monitor.Enter(this);
             try
@@ -477,7 +477,7 @@ namespace EvviZa
         /// Subscribes a resize handler, following the same lock, lazy Init, Advise, record and
         /// store order as the other add_ methods.
         /// </summary>
-        public void add_resize(_DBWTimerEvents_resizeEventHandler resizeEvent)
+        public void add_resize(_LANDAFENTimerEvents_resizeEventHandler resizeEvent)
         {
             Monitor.Enter(this);
             try
@@ -503,7 +503,7 @@ namespace EvviZa
         /// Subscribes a TimerOff handler; the helper stores it in m_TimerOffDelegate, the only
         /// field remove_TimerOff matches against.
         /// </summary>
-        public void add_TimerOff(_DBWTimerEvents_TimerOffEventHandler TimerOffEvent)
+        public void add_TimerOff(_LANDAFENTimerEvents_TimerOffEventHandler TimerOffEvent)
         {
             Monitor.Enter(this);
             try
@@ -531,7 +531,7 @@ namespace EvviZa
         /// created delegate for the same method on the same object also matches. If nothing
         /// matches, or no handler was ever added, the call changes nothing.
         /// </summary>
-        public void remove_click(_DBWTimerEvents_clickEventHandler clickEvent)
+        public void remove_click(_LANDAFENTimerEvents_clickEventHandler clickEvent)
         {
             Monitor.Enter(this);
             try
@@ -597,7 +597,7 @@ namespace EvviZa
         /// doubleClick, paint], the scan skips index 0, matches at index 1, removes it, and leaves
         /// two helpers and the connection in place.
         /// </summary>
-        public void remove_doubleClick(_DBWTimerEvents_doubleClickEventHandler doubleClickEvent)
+        public void remove_doubleClick(_LANDAFENTimerEvents_doubleClickEventHandler doubleClickEvent)
         {
             Monitor.Enter(this);
             try
@@ -644,7 +644,7 @@ namespace EvviZa
         /// If the same help handler was added twice, one call removes only the earlier helper; a
         /// second call is needed for the other.
         /// </summary>
-        public void remove_help(_DBWTimerEvents_helpEventHandler helpEvent)
+        public void remove_help(_LANDAFENTimerEvents_helpEventHandler helpEvent)
         {
             Monitor.Enter(this);
             try
@@ -690,7 +690,7 @@ namespace EvviZa
         /// argument never matches: null fields are skipped, and Equals on a non-null delegate
         /// returns false for null.
         /// </summary>
-        public void remove_keyDown(_DBWTimerEvents_keyDownEventHandler keyDownEvent)
+        public void remove_keyDown(_LANDAFENTimerEvents_keyDownEventHandler keyDownEvent)
         {
             Monitor.Enter(this);
             try
@@ -735,7 +735,7 @@ namespace EvviZa
         /// Removing a keyPress handler that was never added scans all count helpers, finds no
         /// match, and leaves the list and the connection point unchanged.
         /// </summary>
-        public void remove_keyPress(_DBWTimerEvents_keyPressEventHandler keyPressEvent)
+        public void remove_keyPress(_LANDAFENTimerEvents_keyPressEventHandler keyPressEvent)
         {
             Monitor.Enter(this);
             try
@@ -783,7 +783,7 @@ namespace EvviZa
         /// Index-based removal works here because the loop breaks right after RemoveAt, so the
         /// shifted indexes of later helpers are never read.
         /// </summary>
-        public void remove_keyUp(_DBWTimerEvents_keyUpEventHandler keyUpEvent)
+        public void remove_keyUp(_LANDAFENTimerEvents_keyUpEventHandler keyUpEvent)
         {
             Monitor.Enter(this);
             try
@@ -828,7 +828,7 @@ namespace EvviZa
         /// Holds the instance lock for the whole scan, so an add_ on another thread cannot append a
         /// helper beyond the captured count while this loop runs.
         /// </summary>
-        public void remove_layout(_DBWTimerEvents_layoutEventHandler layoutEvent)
+        public void remove_layout(_LANDAFENTimerEvents_layoutEventHandler layoutEvent)
         {
             Monitor.Enter(this);
             try
@@ -874,7 +874,7 @@ namespace EvviZa
         /// Equals at index 0 and matches at index 1. count was 2, so the connection point is kept
         /// for A.
         /// </summary>
-        public void remove_move(_DBWTimerEvents_moveEventHandler moveEvent)
+        public void remove_move(_LANDAFENTimerEvents_moveEventHandler moveEvent)
         {
             Monitor.Enter(this);
             try
@@ -919,7 +919,7 @@ namespace EvviZa
         /// Unadvise runs only for the matched helper; helpers for other events keep their cookies
         /// and stay connected.
         /// </summary>
-        public void remove_mouseDown(_DBWTimerEvents_mouseDownEventHandler mouseDownEvent)
+        public void remove_mouseDown(_LANDAFENTimerEvents_mouseDownEventHandler mouseDownEvent)
         {
             Monitor.Enter(this);
             try
@@ -964,7 +964,7 @@ namespace EvviZa
         /// The list is an untyped ArrayList; in the code shown, only the add_ methods insert into
         /// it, and they insert only sink helpers, which this cast relies on.
         /// </summary>
-        public void remove_mouseEnter(_DBWTimerEvents_mouseEnterEventHandler mouseEnterEvent)
+        public void remove_mouseEnter(_LANDAFENTimerEvents_mouseEnterEventHandler mouseEnterEvent)
         {
             Monitor.Enter(this);
             try
@@ -1009,7 +1009,7 @@ namespace EvviZa
         /// After teardown m_aEventSinkHelpers is null, so a further remove_mouseLeave returns at
         /// the null check without scanning.
         /// </summary>
-        public void remove_mouseLeave(_DBWTimerEvents_mouseLeaveEventHandler mouseLeaveEvent)
+        public void remove_mouseLeave(_LANDAFENTimerEvents_mouseLeaveEventHandler mouseLeaveEvent)
         {
             Monitor.Enter(this);
             try
@@ -1050,7 +1050,7 @@ namespace EvviZa
             }
         }
 
-        public void remove_mouseMove(_DBWTimerEvents_mouseMoveEventHandler mouseMoveEvent)
+        public void remove_mouseMove(_LANDAFENTimerEvents_mouseMoveEventHandler mouseMoveEvent)
         {
             Monitor.Enter(this);
             try
@@ -1097,7 +1097,7 @@ namespace EvviZa
         /// Unadvise uses the helper's own cookie. The release below comes only after it, so the
         /// connection point is still live when Unadvise runs.
         /// </summary>
-        public void remove_mouseUp(_DBWTimerEvents_mouseUpEventHandler mouseUpEvent)
+        public void remove_mouseUp(_LANDAFENTimerEvents_mouseUpEventHandler mouseUpEvent)
         {
             Monitor.Enter(this);
             try
@@ -1142,7 +1142,7 @@ namespace EvviZa
         /// The match uses Equals on the stored delegate, so a multicast delegate matches only an
         /// equal multicast delegate, not one of the handlers it combines.
         /// </summary>
-        public void remove_mouseWheel(_DBWTimerEvents_mouseWheelEventHandler mouseWheelEvent)
+        public void remove_mouseWheel(_LANDAFENTimerEvents_mouseWheelEventHandler mouseWheelEvent)
         {
             Monitor.Enter(this);
             try
@@ -1187,7 +1187,7 @@ namespace EvviZa
         /// Teardown is triggered by the list size, not by event kind: removing the last paint
         /// handler keeps the connection point while any helper for another event remains.
         /// </summary>
-        public void remove_paint(_DBWTimerEvents_paintEventHandler paintEvent)
+        public void remove_paint(_LANDAFENTimerEvents_paintEventHandler paintEvent)
         {
             Monitor.Enter(this);
             try
@@ -1228,7 +1228,7 @@ namespace EvviZa
             }
         }
 
-        public void remove_resize(_DBWTimerEvents_resizeEventHandler resizeEvent)
+        public void remove_resize(_LANDAFENTimerEvents_resizeEventHandler resizeEvent)
         {
             Monitor.Enter(this);
             try
@@ -1275,7 +1275,7 @@ namespace EvviZa
         /// Like the other remove_ methods, it releases the lock in finally, so an exception from
         /// Unadvise or ReleaseComObject does not leave the lock held.
         /// </summary>
-        public void remove_TimerOff(_DBWTimerEvents_TimerOffEventHandler TimerOffEvent)
+        public void remove_TimerOff(_LANDAFENTimerEvents_TimerOffEventHandler TimerOffEvent)
         {
             Monitor.Enter(this);
             try

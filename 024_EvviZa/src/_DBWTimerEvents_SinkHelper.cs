@@ -1,5 +1,5 @@
 /*
- * Receives the timer control's events through the _DBWTimerEvents interface and passes each one to
+ * Receives the timer control's events through the _LANDAFENTimerEvents interface and passes each one to
  * the .NET delegate in the field of the same name. Every event method follows one rule: if its
  * delegate field is non-null, that delegate is called with the two arguments unchanged; otherwise
  * the call does nothing. Handlers are attached or detached just by assigning the public fields.
@@ -14,51 +14,51 @@ using Microsoft.Win32;
 namespace EvviZa {
     /// <summary>
     /// ClassInterfaceType.None stops an automatic class interface from being generated, so callers
-    /// reach this object only through _DBWTimerEvents. FHidden marks the type as hidden in type
+    /// reach this object only through _LANDAFENTimerEvents. FHidden marks the type as hidden in type
     /// library browsers.
     /// </summary>
     [ClassInterface(ClassInterfaceType.None)]
     [TypeLibType(TypeLibTypeFlags.FHidden)]
-    public sealed class _DBWTimerEvents_SinkHelper : _DBWTimerEvents {
+    public sealed class _DBWTimerEvents_SinkHelper : _LANDAFENTimerEvents {
         
         /// <summary>
         /// Each delegate field is public and may be null. Assigning a field replaces any handler
         /// already stored there, so combine delegates (for example with +=) to keep more than one.
         /// A combined multicast delegate runs all its handlers in order for one event.
         /// </summary>
-        public _DBWTimerEvents_clickEventHandler m_clickDelegate;
+        public _LANDAFENTimerEvents_clickEventHandler m_clickDelegate;
         
-        public _DBWTimerEvents_helpEventHandler m_helpDelegate;
+        public _LANDAFENTimerEvents_helpEventHandler m_helpDelegate;
         
-        public _DBWTimerEvents_moveEventHandler m_moveDelegate;
+        public _LANDAFENTimerEvents_moveEventHandler m_moveDelegate;
         
-        public _DBWTimerEvents_keyUpEventHandler m_keyUpDelegate;
+        public _LANDAFENTimerEvents_keyUpEventHandler m_keyUpDelegate;
         
-        public _DBWTimerEvents_paintEventHandler m_paintDelegate;
+        public _LANDAFENTimerEvents_paintEventHandler m_paintDelegate;
         
-        public _DBWTimerEvents_keyDownEventHandler m_keyDownDelegate;
+        public _LANDAFENTimerEvents_keyDownEventHandler m_keyDownDelegate;
         
-        public _DBWTimerEvents_doubleClickEventHandler m_doubleClickDelegate;
+        public _LANDAFENTimerEvents_doubleClickEventHandler m_doubleClickDelegate;
         
-        public _DBWTimerEvents_layoutEventHandler m_layoutDelegate;
+        public _LANDAFENTimerEvents_layoutEventHandler m_layoutDelegate;
         
-        public _DBWTimerEvents_mouseDownEventHandler m_mouseDownDelegate;
+        public _LANDAFENTimerEvents_mouseDownEventHandler m_mouseDownDelegate;
         
-        public _DBWTimerEvents_mouseMoveEventHandler m_mouseMoveDelegate;
+        public _LANDAFENTimerEvents_mouseMoveEventHandler m_mouseMoveDelegate;
         
-        public _DBWTimerEvents_keyPressEventHandler m_keyPressDelegate;
+        public _LANDAFENTimerEvents_keyPressEventHandler m_keyPressDelegate;
         
-        public _DBWTimerEvents_resizeEventHandler m_resizeDelegate;
+        public _LANDAFENTimerEvents_resizeEventHandler m_resizeDelegate;
         
-        public _DBWTimerEvents_mouseEnterEventHandler m_mouseEnterDelegate;
+        public _LANDAFENTimerEvents_mouseEnterEventHandler m_mouseEnterDelegate;
         
-        public _DBWTimerEvents_mouseLeaveEventHandler m_mouseLeaveDelegate;
+        public _LANDAFENTimerEvents_mouseLeaveEventHandler m_mouseLeaveDelegate;
         
-        public _DBWTimerEvents_mouseWheelEventHandler m_mouseWheelDelegate;
+        public _LANDAFENTimerEvents_mouseWheelEventHandler m_mouseWheelDelegate;
         
-        public _DBWTimerEvents_mouseUpEventHandler m_mouseUpDelegate;
+        public _LANDAFENTimerEvents_mouseUpEventHandler m_mouseUpDelegate;
         
-        public _DBWTimerEvents_TimerOffEventHandler m_TimerOffDelegate;
+        public _LANDAFENTimerEvents_TimerOffEventHandler m_TimerOffDelegate;
         
         /// <summary>
         /// Starts at 0 from the constructor; nothing in this class reads or changes it afterward.

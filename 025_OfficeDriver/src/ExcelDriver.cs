@@ -487,13 +487,13 @@ namespace OfficeDriver
         }
         private static uint GetRowHumanIndexFromToken(string strAddress)
         {
-            Regex regex = new Regex(@"(?<=\D)(?=\d)|(?<=\d)(?=\D)");
+            Regex regex = new Regex(@"\d+");
             Match match = regex.Match(strAddress);
             return (uint.Parse(match.Value));
         }
         private static string GetColumnIndexFromToken(string strAddress)
         {
-            Regex regex = new Regex(@"[A-Za-z]");
+            Regex regex = new Regex(@"[A-Za-z]+");
             Match match = regex.Match(strAddress);
             return (match.Value);
         }

@@ -230,11 +230,11 @@ namespace OfficeDriver
 				{
 					runProperties.Append(new DocumentFormat.OpenXml.Wordprocessing.FontSizeComplexScript()
 					{
-						Val = new DocumentFormat.OpenXml.UInt32Value((uint)wordLineField.FontSize)
+						Val = wordLineField.FontSize.ToString()
 					});
 					runProperties.Append(new DocumentFormat.OpenXml.Wordprocessing.FontSize()
 					{
-						Val = new DocumentFormat.OpenXml.UInt32Value((uint)wordLineField.FontSize)
+						Val = wordLineField.FontSize.ToString()
 					});
 				}
 				// Color is used as given, as a Word colour value.
@@ -557,7 +557,7 @@ namespace OfficeDriver
 			}
 
 			// The width type is always Auto, whatever width value is passed.
-			properties.TableWidth = new DocumentFormat.OpenXml.Wordprocessing.TableWidth() { Width = width, Type = DocumentFormat.OpenXml.Wordprocessing.TableWidthUnitValues.Auto };
+			properties.TableWidth = new DocumentFormat.OpenXml.Wordprocessing.TableWidth() { Width = width.ToString(), Type = DocumentFormat.OpenXml.Wordprocessing.TableWidthUnitValues.Auto };
 
 			table.AppendChild(properties);
 			#endregion
@@ -609,7 +609,7 @@ namespace OfficeDriver
 			// Cell width is in Dxa (twentieths of a point), so 1440 gives a one-inch column; a
 			// cellWidth of 0 or less leaves the width to Word.
 			if (cellWidth > 0)
-				tableCellPropertiesHead.Append(new DocumentFormat.OpenXml.Wordprocessing.TableCellWidth() { Type = DocumentFormat.OpenXml.Wordprocessing.TableWidthUnitValues.Dxa, Width = cellWidth });
+				tableCellPropertiesHead.Append(new DocumentFormat.OpenXml.Wordprocessing.TableCellWidth() { Type = DocumentFormat.OpenXml.Wordprocessing.TableWidthUnitValues.Dxa, Width = cellWidth.ToString() });
 
 			// Clear shading with this fill gives the cell background; a table style supplies it
 			// instead.
@@ -648,7 +648,7 @@ namespace OfficeDriver
 		{
 			//http://stackoverflow.com/questions/4119716/openxml-create-a-style-to-add-to-a-document
 
-			Uri oUri = new Uri("Wisej.Office;component/Word/OpenXML/Styles.xml", UriKind.Absolute);
+			Uri oUri = new Uri("pack://application:,,,/OfficeDriver;component/Word/OpenXML/Styles.docx", UriKind.Absolute);
 			// The resource is loaded with the WPF resource API and opened read-only, so it serves
 			// only as a source of style definitions.
 			System.Windows.Resources.StreamResourceInfo sInfo = System.Windows.Application.GetResourceStream(oUri);

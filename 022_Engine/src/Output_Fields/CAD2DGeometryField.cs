@@ -1,5 +1,4 @@
 using System.Windows;
-using Engine.Input_Fields;
 
 namespace Engine.Output_Fields
 {
