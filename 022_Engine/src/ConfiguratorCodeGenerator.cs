@@ -63,7 +63,7 @@ namespace Engine
         /// Only stores the settings; no text is generated until one of the Get methods or
         /// WriteToFile is called.
         /// </summary>
-        public ConfiguratorCodeGenerator(ConfiguratorProject configurator, IncludeInFileAttribute.FileTypeEnum fileType, Boolean addAllRules)
+        public ConfiguratorCodeGenerator(ConfiguratorProject configurator, IncludeInFileAttribute.FileTypeEnum fileType, Boolean addAllRules = false)
         {
             m_fileType = fileType;
             m_addAllRules = addAllRules;

@@ -31,7 +31,7 @@ namespace Engine
     /// has to be mirrored in all three attribute strings.
     /// </summary>
     [KBObject(true, false, true, new string[] { "ParentConfigurator", "ConfiguratorPath", "$OwningApp", "Name" }, "ConfiguratorProject", "parentConfigurator as ConfiguratorProject, path as String, owningApp as FileExtensions.KBAppEnum, name as String", "parentConfigurator, path, owningApp, name")]
-    public class ConfiguratorProject : DependencyObject, INotifyPropertyChanged, INamedObject, ITreeviewInterop, ICodeOwner, IDisposable
+    public class ConfiguratorProject : DependencyObject, INotifyPropertyChanged, INamedObject, ITreeviewInterop, IHierarchicalObject, ICodeOwner, IDisposable
     {
         #region Public Events
 
@@ -1587,7 +1587,7 @@ namespace Engine
 
             if (parent.Children != null)
             {
-                foreach (ITreeviewInterop iti in parent.Children)
+                foreach (ITreeviewInterop iti in (System.Collections.IEnumerable)parent.Children)
                 {
                     mainList.Add(iti);
                     mainList.AddRange(GetChildrenTreeViewInterops(iti));
@@ -1595,7 +1595,7 @@ namespace Engine
             }
             if (parent.Children2 != null)
             {
-                foreach (ITreeviewInterop iti in parent.Children2)
+                foreach (ITreeviewInterop iti in (System.Collections.IEnumerable)parent.Children2)
                 {
                     mainList.Add(iti);
                     mainList.AddRange(GetChildrenTreeViewInterops(iti));

@@ -1,9 +1,10 @@
 /*
  * Holds the look of the configurator pages that the running program sets once and every field,
  * group and page control reads: brushes and colours, control height and corner radius, the
- * company logo and the default results folder. There is one instance, _me; each change raises
+ * company logo, the default results folder, the author's name and the customers. There is one instance, _me; each change raises
  * PropertyChanged with the property's name so that controls listening to it can update.
  */
+using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Runtime.CompilerServices;
 using System.Windows.Media;
@@ -357,6 +358,26 @@ namespace Engine
         {
             get { return m_defaultPathToResults; }
             set { SetField(ref m_defaultPathToResults, value); }
+        }
+
+        private string m_contactName = "";
+        /// <summary>
+        /// The name of the person who makes configurators here; new configurators take it as
+        /// their author.
+        /// </summary>
+        public string ContactName
+        {
+            get { return m_contactName; }
+            set { SetField(ref m_contactName, value); }
+        }
+
+        private ObservableCollection<Contact> m_customers = new ObservableCollection<Contact>();
+        /// <summary>
+        /// The customers a new configuration can be made for.
+        /// </summary>
+        public ObservableCollection<Contact> Customers
+        {
+            get { return m_customers; }
         }
         #endregion
     }

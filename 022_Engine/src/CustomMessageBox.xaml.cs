@@ -21,7 +21,7 @@ namespace Engine
         /// must not be null, because the foreach would throw. Buttons appear left to right in array
         /// order, each with a 5-pixel right margin.
         /// </summary>
-        public CustomMessageBox(string message, string title, CustomMessageBoxIconEnum messageBoxIcon, string[] buttonTitles, Exception theException)
+        public CustomMessageBox(string message, string title, CustomMessageBoxIconEnum messageBoxIcon, string[] buttonTitles, Exception theException = null)
         {
             this.Resources.MergedDictionaries.Add(SharedResourceDictionaryManager._me.SharedDictionary);
             this.DataContext = this;

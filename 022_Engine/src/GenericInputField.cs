@@ -53,7 +53,7 @@ namespace Engine
             catch (Exception ex)
             {
                 string str = String.Format(Engine.Properties.Resources.RuleError, this.Name, "ValueChanged", ex.Message);
-                KBMessage.ShowError(str, Engine.Properties.Resources.OK, ex);
+                KBMessage.ShowError(str, new string[] { Engine.Properties.Resources.OK }, ex);
             }
         }
 
@@ -1108,7 +1108,7 @@ namespace Engine
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
         public ICodeOwner IncludeRuleEventsFrom
         {
-            get { return FieldControl; }
+            get { return FieldControl as ICodeOwner; }
         }
         #endregion
 
@@ -1324,13 +1324,13 @@ namespace Engine
                     newMe = new TextField(newParent);
                     break;
                 case Engine.FieldTypeEnum.BooleanField:
-                    newMe = new BooleanField.BooleanField(newParent);
+                    newMe = new BooleanField(newParent);
                     break;
                 case Engine.FieldTypeEnum.ColorField:
-                    newMe = new ColorField.ColorField(newParent);
+                    newMe = new ColorField(newParent);
                     break;
                 case Engine.FieldTypeEnum.ObjectField:
-                    newMe = new ObjectField.ObjectField(newParent);
+                    newMe = new ObjectField(newParent);
                     break;
                 case Engine.FieldTypeEnum.WizardResultField:
                     newMe = new WizardResult(newParent);

@@ -283,7 +283,7 @@ namespace Engine
                     // initialization, the user is asked to confirm. Cancel returns before
                     // m_bindToField changes, so both the binding and the custom code are kept.
                     if ((this.ParentConfigurator != null) &&
-                        ParentConfigurator.OwningApp == ConfiguratorProject.OwningAppEnum.SolidWorks &&
+                        ParentConfigurator.OwningApp == FileExtensions.KBAppEnum.SWAddIn &&
                         (ParentConfigurator.Initializing == false) && (!String.IsNullOrEmpty(ValueRuleCode)) &&
                         (BindToField == Properties.Resources.CustomRule))
                     {

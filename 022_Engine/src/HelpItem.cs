@@ -45,7 +45,7 @@ namespace Engine
         /// Assigns through the properties. The parameterless constructor below leaves all three
         /// strings null, so callers set them afterwards.
         /// </summary>
-        public HelpItem(string title, string description, string imageName)
+        public HelpItem(string title, string description, string imageName = null)
         {
             Title = title;
             Description = description;

@@ -43,6 +43,7 @@ namespace Engine
     public interface IHierarchicalObject : INamedObject
     {
         INotifyChildrenChanged HierarchicalChildren { get; }
+        IHierarchicalObject RootParent { get; }
     }
 
     /// <summary>
@@ -65,6 +66,7 @@ namespace Engine
         string Description { get; set; }
         string ArgumentString { get; set; }
         bool IsEnabled { get; set; }
+        bool IsFromFriend { get; set; }
         bool DefaultRule { get; set; }
     }
 

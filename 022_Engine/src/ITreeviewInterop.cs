@@ -54,6 +54,44 @@ namespace Engine
         ConfiguratorPage ParentPage { get; }
         ConfiguratorProject ParentConfigurator { get; }
         IGenericFieldControl FieldControl { get; set; }
+        ObservableCollection<BreakPoint> BreakPoints { get; }
+        string Caption { get; }
+        string DBConnectionString { get; }
+        DataTable DBDataTable { get; }
+        string DataSourceName { get; set; }
+        string DataSourceValuePath { get; set; }
+        string Description { get; }
+        bool EasySQL { get; set; }
+        ObservableCollectionItemEvents<ReferencedField> EasySQLReferencedFields { get; set; }
+        bool EasySQLShowAllColumns { get; set; }
+        String EasySQLTableName { get; set; }
+        bool Enabled { get; set; }
+        string EncodedValueChangedCode { get; set; }
+        DataSourceInfo GetDataSourceInfoObject();
+        bool HasFocus { get; set; }
+        double Height { get; set; }
+        String IconFilename { get; set; }
+        string InvalidReason { get; set; }
+        bool IsDBReady { get; }
+        double Left { get; set; }
+        ObservableCollectionItemEvents<LanguageTag> LocalizedCaptions { get; set; }
+        ObservableCollectionItemEvents<LanguageTag> LocalizedDescriptions { get; set; }
+        double Max { get; set; }
+        double Min { get; set; }
+        void OnConfiguratorDoneInitializing();
+        int Precision { get; set; }
+        void RaiseValueChangedEvent(object oldValue, object newValue, bool fireConfiguratorChildValueChanged);
+        void ReplaceField(IGenericInputField fieldToReplace);
+        string SQLQuery { get; set; }
+        double Top { get; set; }
+        bool UseCustomCaption { get; set; }
+        bool Valid { get; set; }
+        ObservableCollectionItemEvents<XComboBoxItem> ValueList { get; set; }
+        int ValueListImageHeight { get; set; }
+        string ValueListValuePath { get; set; }
+        string ViewerFilename { get; set; }
+        bool Visible { get; set; }
+        double Width { get; set; }
     }
     #endregion
 
@@ -68,6 +106,9 @@ namespace Engine
         Type DataType { get; }
         IOutput ParentOutput { get; set; }
         ConfiguratorProject ParentConfigurator { get; }
+        string FullName { get; set; }
+        string ValueRuleCode { get; set; }
+        string ValueRuleName { get; }
     }
     #endregion
 
@@ -96,6 +137,7 @@ namespace Engine
     public interface IGenericFieldControl
     {
         IGenericInputField ParentField { get; set; }
+        bool IsWatched { get; set; }
         IGenericFieldControl Clone(IGenericInputField parentField);
         IGenericFieldControl Clone();
         bool AllowType(FieldTypeEnum type);
@@ -106,7 +148,7 @@ namespace Engine
     /// <summary>
     /// The control that shows a configurator page.
     /// </summary>
-    public interface IPageControl
+    public interface IPageControl : ICodeOwner
     {
         ConfiguratorPage ParentPage { get; set; }
         UIElementCollection Children { get; }
@@ -121,6 +163,7 @@ namespace Engine
     public interface IMasterListCell : IKBObject, ICodeOwner
     {
         string ColumnName { get; set; }
+        string MasterListCellRuleCode { get; set; }
         string FunctionName { get; }
         bool HasRule { get; }
         object ValueAsObject { get; }

@@ -29,7 +29,7 @@ namespace Engine
         /// <param name="buttons"></param>
         /// <param name="ex"></param>
         /// <returns></returns>
-        public static string Show( string message, string title, CustomMessageBox.CustomMessageBoxIconEnum icon, string[] buttons, Exception ex )
+        public static string Show( string message, string title, CustomMessageBox.CustomMessageBoxIconEnum icon, string[] buttons, Exception ex = null )
         {
             // Looked up before the trust check so both paths can parent the dialog to it; a null
             // owner just means the box opens unowned.
@@ -149,7 +149,7 @@ namespace Engine
         /// <param name="message"></param>
         /// <param name="ex"></param>
         /// <returns></returns>
-        public static string ShowError(string message, Exception ex)
+        public static string ShowError(string message, Exception ex = null)
         {
             // Offers a single localized OK caption as the only button.
             return Show(message, Properties.Resources.AppName, CustomMessageBox.CustomMessageBoxIconEnum.Warning, new string[] { Properties.Resources.OK }, ex);

@@ -653,7 +653,7 @@ namespace Engine
 			Debug.Assert(MyParentObject != null);
 			Debug.Assert(MyParentObject.RootParent != null);
 
-            ParentObject = MyParentObject;
+            ParentObject = MyParentObject as ICodeOwner;
 			Initialize();
 		}
 

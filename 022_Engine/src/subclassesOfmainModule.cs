@@ -497,7 +497,7 @@ namespace Engine
         /// separately.
         /// </summary>
         public WizardResult(ConfiguratorGroup parentGroup, string name)
-            : base(parentGroup, GenericInputField<string>.FieldTypeEnum.WizardResultField, name)
+            : base(parentGroup, FieldTypeEnum.WizardResultField, name)
         {
 
         }
@@ -506,7 +506,7 @@ namespace Engine
         /// Starts with an empty name. Assigning Filename later fills Name in.
         /// </summary>
         public WizardResult(ConfiguratorGroup parentGroup)
-            : base(parentGroup, GenericInputField<string>.FieldTypeEnum.WizardResultField, "")
+            : base(parentGroup, FieldTypeEnum.WizardResultField, "")
         {
 
         }

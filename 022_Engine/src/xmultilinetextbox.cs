@@ -191,7 +191,7 @@ namespace Engine
         {
             // With no XAML of its own this control has no name scope, so one is created here for
             // RegisterName to store names in, both here and in OnApplyTemplate.
-            SetValue(System.Windows.Controls.NameScope.NameScopeProperty, new System.Windows.NameScope());
+            SetValue(System.Windows.NameScope.NameScopeProperty, new System.Windows.NameScope());
             RegisterName("userControl", this);  // required because XAML no longer named element
         }
         public override void OnApplyTemplate()

@@ -1,7 +1,7 @@
 /*
  * Stands in for the AutoCAD interop assembly (Autodesk.AutoCAD.Interop): the application and its
- * documents as Engine uses them. No CAD host runs here, so no drawing is open or can be opened and
- * no add-in object can be obtained.
+ * documents as Engine and DriversHub use them. No CAD host runs here, so no drawing is open or can
+ * be opened and no add-in object can be obtained.
  */
 using System.Runtime.InteropServices;
 
@@ -50,7 +50,76 @@ namespace Autodesk.AutoCAD.Interop
         }
     }
 
+    /// <summary>
+    /// Never created here (no drawing opens), so its members are never reached.
+    /// </summary>
     public class AcadDocument
     {
+        public AcadModelSpace ModelSpace
+        {
+            get { return null; }
+        }
+
+        public AcadLayers Layers
+        {
+            get { return null; }
+        }
+
+        public void SaveAs(string fullFileName)
+        {
+        }
+
+        public void Close(object saveChanges)
+        {
+        }
+    }
+
+    public class AcadModelSpace
+    {
+        public AcadBlockReference InsertBlock(object insertionPoint, string name, double xScale, double yScale, double zScale, double rotation)
+        {
+            return null;
+        }
+
+        public AcadText AddText(string textString, object insertionPoint, double height)
+        {
+            return null;
+        }
+    }
+
+    public class AcadLayers
+    {
+        public AcadLayer Add(string name)
+        {
+            return null;
+        }
+    }
+
+    public class AcadLayer
+    {
+    }
+
+    public class AcadText
+    {
+    }
+
+    public class AcadBlockReference
+    {
+        public string Layer { get; set; }
+
+        /// <summary>
+        /// The dynamic block's properties, as an array of AcadDynamicBlockReferenceProperty.
+        /// </summary>
+        public object GetDynamicBlockProperties()
+        {
+            return new object[0];
+        }
+    }
+
+    public class AcadDynamicBlockReferenceProperty
+    {
+        public string PropertyName { get; set; }
+
+        public object Value { get; set; }
     }
 }

@@ -1,6 +1,6 @@
 /*
  * Stands in for the SolidWorks interop assembly (SolidWorks.Interop.sldworks): the application and
- * the document, selection and model objects that Engine reads. No CAD host runs here, so the
+ * the document, selection and model objects that Engine and DriversHub use. No CAD host runs here, so the
  * application has no active document, opens nothing and loads no add-in; the other types are the
  * interfaces that the host's objects would implement.
  */
@@ -19,6 +19,8 @@ namespace SolidWorks.Interop.sldworks
         int LoadAddIn(string fileName);
         object GetAddInObject(string clsid);
         int CallBack(string callBackFunction, int defaultRetVal, string callBackArgs);
+        object GetMathUtility();
+        bool CloseAllDocuments(bool includeUnsaved);
     }
 
     public interface SldWorks : ISldWorks
@@ -86,6 +88,22 @@ namespace SolidWorks.Interop.sldworks
         {
             return 0;
         }
+
+        /// <summary>
+        /// Without the host there is no math utility.
+        /// </summary>
+        public object GetMathUtility()
+        {
+            return null;
+        }
+
+        /// <summary>
+        /// No document is open, so closing all of them succeeds.
+        /// </summary>
+        public bool CloseAllDocuments(bool includeUnsaved)
+        {
+            return true;
+        }
     }
 
     public interface ModelDoc2
@@ -98,11 +116,13 @@ namespace SolidWorks.Interop.sldworks
         object IGetActiveConfiguration();
         int GetConfigurationCount();
         object GetConfigurationNames();
+        int SaveAs3(string newName, int saveAsVersion, int options);
     }
 
     public interface AssemblyDoc
     {
         object GetBox(int options);
+        Component2 AddComponent5(string compName, int configOption, string configuration, bool useConfigForPartReferences, string partReferenceConfiguration, double x, double y, double z);
     }
 
     public interface ModelDocExtension
@@ -132,6 +152,16 @@ namespace SolidWorks.Interop.sldworks
         Component2 GetParent();
         bool IsSuppressed();
         ModelDoc2 IGetModelDoc();
+        MathTransform Transform2 { get; set; }
+    }
+
+    public interface MathUtility
+    {
+        object CreateTransform(object arrayData);
+    }
+
+    public interface MathTransform
+    {
     }
 
     public interface Component
