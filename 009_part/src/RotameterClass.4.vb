@@ -240,7 +240,7 @@ Partial Public Class RotameterClass
         xItem = New XComboBoxItem(Model, "G2 Model", "")
         xItem = New XComboBoxItem(Model, "M1 Model", "")
         Model.Name = "Model"
-        Dim xLocalizedCaption_Model_0 As New LanguageTag("Model", "eng")
+        Dim xLocalizedCaption_Model_0 As New LanguageTag("Model Type", "eng")
         Model.LocalizedCaptions.Add(xLocalizedCaption_Model_0)
         Model.LimitToList = True
         Model.ValueListImageHeight = 0

@@ -494,7 +494,7 @@ namespace Engine
                 ControlFrame.Children.Clear();
                 if (m_pageControl != null)
                 {
-                    ControlFrame.Children.Add(m_pageControl);
+                    ControlFrame.Children.Add((UIElement)m_pageControl);
                 }
                 NotifyPropertyChanged("PageControl");
                 // IsCustomPage and IncludeRuleEventsFrom both read PageControl, so they are

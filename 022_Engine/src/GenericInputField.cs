@@ -189,6 +189,7 @@ namespace Engine
             }
         }
 
+        private ConfiguratorGroup m_parentGroup;
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
         public virtual ConfiguratorGroup ParentGroup
         {
@@ -210,13 +211,13 @@ namespace Engine
                             ParentGroup.Fields.Remove(this);
                         }
 
-                        if (FieldControl != null && ParentGroup.GroupControl != null && ParentGroup.GroupControl.Children.Contains(FieldControl))
+                        if (FieldControl != null && ParentGroup.GroupControl != null && ParentGroup.GroupControl.Children.Contains((UIElement)FieldControl))
                         {
-                            ParentGroup.GroupControl.Children.Remove(FieldControl);
+                            ParentGroup.GroupControl.Children.Remove((UIElement)FieldControl);
                         }
-                        if (FieldControl != null && ParentPage != null && ParentPage.PageControl != null && ParentPage.PageControl.Children.Contains(FieldControl))
+                        if (FieldControl != null && ParentPage != null && ParentPage.PageControl != null && ParentPage.PageControl.Children.Contains((UIElement)FieldControl))
                         {
-                            ParentPage.PageControl.Children.Remove(FieldControl);
+                            ParentPage.PageControl.Children.Remove((UIElement)FieldControl);
                         }
                         if (ParentPage != null)
                         {
@@ -237,11 +238,11 @@ namespace Engine
 
                         if (FieldControl != null && value.GroupControl != null && value.ParentPage != null && !value.ParentPage.IsCustomPage)
                         {
-                            value.GroupControl.Children.Add(FieldControl);
+                            value.GroupControl.Children.Add((UIElement)FieldControl);
                         }
                         if (FieldControl != null && value.ParentPage != null && value.ParentPage.IsCustomPage)
                         {
-                            value.ParentPage.PageControl.Children.Add(FieldControl);
+                            value.ParentPage.PageControl.Children.Add((UIElement)FieldControl);
                         }
 
                         RefreshSizeAndLocationBindings();
@@ -401,6 +402,7 @@ namespace Engine
             }
         }
         private string m_valueListValuePath = "Item";
+        private IGenericFieldControl m_fieldControl;
         [IncludeWhenNotUserDefined]
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.kbc)]
         public virtual IGenericFieldControl FieldControl
@@ -420,24 +422,24 @@ namespace Engine
 
                     if (m_fieldControl != null)
                     {
-                        if ((ParentGroup != null) && (ParentGroup.GroupControl != null) && ParentGroup.GroupControl.Children.Contains(m_fieldControl))
+                        if ((ParentGroup != null) && (ParentGroup.GroupControl != null) && ParentGroup.GroupControl.Children.Contains((UIElement)m_fieldControl))
                         {
-                            ParentGroup.GroupControl.Children.Remove(m_fieldControl);
+                            ParentGroup.GroupControl.Children.Remove((UIElement)m_fieldControl);
                         }
-                        else if ((ParentPage != null) && (ParentPage.PageControl != null) && ParentPage.PageControl.Children.Contains(m_fieldControl))
+                        else if ((ParentPage != null) && (ParentPage.PageControl != null) && ParentPage.PageControl.Children.Contains((UIElement)m_fieldControl))
                         {
-                            ParentPage.PageControl.Children.Remove(m_fieldControl);
+                            ParentPage.PageControl.Children.Remove((UIElement)m_fieldControl);
                         }
                     }
                     if (value != null)
                     {
                         if ((ParentGroup != null) && (ParentGroup.GroupControl != null) && (ParentPage != null) && ParentPage.IsCustomPage == false)
                         {
-                            ParentGroup.GroupControl.Children.Add(value);
+                            ParentGroup.GroupControl.Children.Add((UIElement)value);
                         }
                         else if ( (ParentPage != null) && (ParentPage.PageControl != null) && ParentPage.IsCustomPage == true)
                         {
-                            ParentPage.PageControl.Children.Add(value);
+                            ParentPage.PageControl.Children.Add((UIElement)value);
                         }
 
                         // bind the new fieldControl to all of the necessary properties
@@ -528,7 +530,7 @@ namespace Engine
         {
             get
             {
-                if (ParentPage != null && ParentPage.PageControl != null && FieldControl != null && ParentPage.PageControl.Children.Contains(FieldControl))
+                if (ParentPage != null && ParentPage.PageControl != null && FieldControl != null && ParentPage.PageControl.Children.Contains((UIElement)FieldControl))
                 {
                     int num = 0;
 
@@ -1579,7 +1581,7 @@ namespace Engine
             theBinding.ConverterParameter = this;
             theBinding.Converter = new FieldPositionConverter();
             theBinding.UpdateSourceTrigger = UpdateSourceTrigger.PropertyChanged;
-            BindingOperations.SetBinding(theFieldControl, XInkCanvas.TopProperty, theBinding);
+            BindingOperations.SetBinding((DependencyObject)theFieldControl, ResizingInkCanvas.TopProperty, theBinding);
 
             // do the left binding
             theBinding = new Binding("Left");
@@ -1588,14 +1590,14 @@ namespace Engine
             theBinding.ConverterParameter = this;
             theBinding.Converter = new FieldPositionConverter();
             theBinding.UpdateSourceTrigger = UpdateSourceTrigger.PropertyChanged;
-            BindingOperations.SetBinding(theFieldControl, XInkCanvas.LeftProperty, theBinding);
+            BindingOperations.SetBinding((DependencyObject)theFieldControl, ResizingInkCanvas.LeftProperty, theBinding);
 
             // do the zIndex binding
             theBinding = new Binding("ZIndex");
             theBinding.Mode = BindingMode.OneWay;
             theBinding.Source = this;
             theBinding.UpdateSourceTrigger = UpdateSourceTrigger.PropertyChanged;
-            BindingOperations.SetBinding(theFieldControl, Panel.ZIndexProperty, theBinding);
+            BindingOperations.SetBinding((DependencyObject)theFieldControl, Panel.ZIndexProperty, theBinding);
 
             // do the height binding
             theBinding = new Binding("Height");
@@ -1604,7 +1606,7 @@ namespace Engine
             theBinding.ConverterParameter = this;
             theBinding.Converter = new FieldHeightConverter();
             theBinding.UpdateSourceTrigger = UpdateSourceTrigger.PropertyChanged;
-            BindingOperations.SetBinding(theFieldControl, XChooser.HeightProperty, theBinding);
+            BindingOperations.SetBinding((DependencyObject)theFieldControl, FrameworkElement.HeightProperty, theBinding);
 
             // do the width binding
             theBinding = new Binding("Width");
@@ -1613,7 +1615,7 @@ namespace Engine
             theBinding.ConverterParameter = this;
             theBinding.Converter = new FieldWidthConverter();
             theBinding.UpdateSourceTrigger = UpdateSourceTrigger.PropertyChanged;
-            BindingOperations.SetBinding(theFieldControl, XChooser.WidthProperty, theBinding);
+            BindingOperations.SetBinding((DependencyObject)theFieldControl, FrameworkElement.WidthProperty, theBinding);
 
             NotifyPropertyChanged("Top");
             NotifyPropertyChanged("Left");
@@ -1625,7 +1627,7 @@ namespace Engine
             theBinding.Mode = BindingMode.OneWay;
             theBinding.Source = this;
             theBinding.UpdateSourceTrigger = UpdateSourceTrigger.PropertyChanged;
-            BindingOperations.SetBinding(theFieldControl, Control.ToolTipProperty, theBinding);
+            BindingOperations.SetBinding((DependencyObject)theFieldControl, Control.ToolTipProperty, theBinding);
         }
         private void RefreshSizeAndLocationBindings()
         {

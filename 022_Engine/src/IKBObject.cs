@@ -38,9 +38,10 @@ namespace Engine
     }
 
     /// <summary>
-    /// An object whose children report their changes upwards.
+    /// An object of a configurator's tree that owns rule code and whose children report their
+    /// changes upwards to it and to the root.
     /// </summary>
-    public interface IHierarchicalObject : INamedObject
+    public interface IHierarchicalObject : ICodeOwner
     {
         INotifyChildrenChanged HierarchicalChildren { get; }
         IHierarchicalObject RootParent { get; }

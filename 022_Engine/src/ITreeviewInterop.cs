@@ -138,6 +138,7 @@ namespace Engine
     {
         IGenericInputField ParentField { get; set; }
         bool IsWatched { get; set; }
+        YesNoEither LimitToList { get; }
         IGenericFieldControl Clone(IGenericInputField parentField);
         IGenericFieldControl Clone();
         bool AllowType(FieldTypeEnum type);

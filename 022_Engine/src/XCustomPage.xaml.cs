@@ -419,7 +419,7 @@ namespace Engine
             // canvas as UIElements.
             foreach (IGenericFieldControl currentField in this.lbFields.SelectedItems)
             {
-                tmp.Add(currentField);
+                tmp.Add((UIElement)currentField);
             }
             this.ricProperties.Select(null, tmp);
             this.ricProperties.SelectionChanged += new EventHandler(this.ricProperties_SelectionChanged);

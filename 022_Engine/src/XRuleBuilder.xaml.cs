@@ -653,7 +653,7 @@ namespace Engine
 			Debug.Assert(MyParentObject != null);
 			Debug.Assert(MyParentObject.RootParent != null);
 
-            ParentObject = MyParentObject as ICodeOwner;
+            ParentObject = MyParentObject;
 			Initialize();
 		}
 
