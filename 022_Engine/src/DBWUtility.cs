@@ -63,8 +63,8 @@ namespace Engine
             try
             {
                 EvviZa.SaveWizard wiz = new EvviZa.SaveWizardClass();
-                wiz.showProjects = true;
-                wiz.documentType = docType;
+                wiz.setShowProjects(true);
+                wiz.setDocumentType(docType);
                 // The form is shown only when the database structure check passes; otherwise the
                 // user sees an error and false is returned.
                 if (wiz.testDatabaseStructure())
@@ -78,11 +78,11 @@ namespace Engine
                 }
 
                 //Esito e chiusura
-                if (wiz.hasCanceled)
+                if (wiz.getHasCanceled())
                 {
                     return false;
                 }
-                catPath = wiz.simpleDir + wiz.simpleFileName + docType;
+                catPath = wiz.getSimpleDir() + wiz.getSimpleFileName() + docType;
                 return true;
             }
             catch (Exception ex)
@@ -102,9 +102,9 @@ namespace Engine
             try
             {
                 EvviZa.SaveWizard wiz = new EvviZa.SaveWizardClass();
-                wiz.showProjects = true;
-                wiz.documentType = docType;
-                wiz.currentProject = prjCode;
+                wiz.setShowProjects(true);
+                wiz.setDocumentType(docType);
+                wiz.setCurrentProject(prjCode);
                 if (wiz.testDatabaseStructure())
                 {
                     wiz.showForm();
@@ -116,11 +116,11 @@ namespace Engine
                 }
 
                 //Esito e chiusura
-                if (wiz.hasCanceled)
+                if (wiz.getHasCanceled())
                 {
                     return false;
                 }
-                catPath = wiz.simpleDir + wiz.simpleFileName + docType;
+                catPath = wiz.getSimpleDir() + wiz.getSimpleFileName() + docType;
                 return true;
             }
             catch (Exception ex)

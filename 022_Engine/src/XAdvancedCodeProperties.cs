@@ -116,8 +116,8 @@ namespace Engine
             ruleBuilder.Mode = XRuleBuilder.RuleBuilderModeEnum.RawCode;
             ruleBuilder.BindToPropertyName = "RawCode";
 
-            // The page's ControlFrame is what gets shown in propertiesGrid.
-            propertiesGrid.Children.Add(PagePropertiesPage.ControlFrame);
+            // The page's ControlFrame is what gets shown in gridProperties.
+            gridProperties.Children.Add(PagePropertiesPage.ControlFrame);
         }
 
         private void ImportsControl_AddRowRequested()

@@ -1770,5 +1770,23 @@ namespace EvviZa
         [System.Runtime.InteropServices.DispId(293)]
         public extern virtual void bringToFront();
 
+
+        // The events of _AdvancedFilterBarEvents, advised through _AdvancedFilterBarEvents_EventProvider.
+        public virtual extern event _AdvancedFilterBarEvents_clickEventHandler click;
+        public virtual extern event _AdvancedFilterBarEvents_helpEventHandler help;
+        public virtual extern event _AdvancedFilterBarEvents_moveEventHandler move;
+        public virtual extern event _AdvancedFilterBarEvents_keyUpEventHandler keyUp;
+        public virtual extern event _AdvancedFilterBarEvents_paintEventHandler paint;
+        public virtual extern event _AdvancedFilterBarEvents_keyDownEventHandler keyDown;
+        public virtual extern event _AdvancedFilterBarEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _AdvancedFilterBarEvents_layoutEventHandler layout;
+        public virtual extern event _AdvancedFilterBarEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _AdvancedFilterBarEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _AdvancedFilterBarEvents_keyPressEventHandler keyPress;
+        public virtual extern event _AdvancedFilterBarEvents_resizeEventHandler resize;
+        public virtual extern event _AdvancedFilterBarEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _AdvancedFilterBarEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _AdvancedFilterBarEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _AdvancedFilterBarEvents_mouseUpEventHandler mouseUp;
     }
 }

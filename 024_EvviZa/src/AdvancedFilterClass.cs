@@ -1190,5 +1190,23 @@ namespace EvviZa
         [DispId(291)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void timeTriggered([In] [MarshalAs(UnmanagedType.IDispatch)] object Parameter0);
+
+        // The events of _AdvancedFilterEvents, advised through _AdvancedFilterEvents_EventProvider.
+        public virtual extern event _AdvancedFilterEvents_clickEventHandler click;
+        public virtual extern event _AdvancedFilterEvents_helpEventHandler help;
+        public virtual extern event _AdvancedFilterEvents_moveEventHandler move;
+        public virtual extern event _AdvancedFilterEvents_keyUpEventHandler keyUp;
+        public virtual extern event _AdvancedFilterEvents_paintEventHandler paint;
+        public virtual extern event _AdvancedFilterEvents_keyDownEventHandler keyDown;
+        public virtual extern event _AdvancedFilterEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _AdvancedFilterEvents_layoutEventHandler layout;
+        public virtual extern event _AdvancedFilterEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _AdvancedFilterEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _AdvancedFilterEvents_keyPressEventHandler keyPress;
+        public virtual extern event _AdvancedFilterEvents_resizeEventHandler resize;
+        public virtual extern event _AdvancedFilterEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _AdvancedFilterEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _AdvancedFilterEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _AdvancedFilterEvents_mouseUpEventHandler mouseUp;
     }
 }

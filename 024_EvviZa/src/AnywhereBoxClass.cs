@@ -1657,5 +1657,24 @@ namespace EvviZa
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(294)]
         public virtual extern void bringToFront();
+
+        // The events of _AnywhereBoxEvents, advised through _AnywhereBoxEvents_EventProvider.
+        public virtual extern event _AnywhereBoxEvents_clickEventHandler click;
+        public virtual extern event _AnywhereBoxEvents_helpEventHandler help;
+        public virtual extern event _AnywhereBoxEvents_moveEventHandler move;
+        public virtual extern event _AnywhereBoxEvents_keyUpEventHandler keyUp;
+        public virtual extern event _AnywhereBoxEvents_paintEventHandler paint;
+        public virtual extern event _AnywhereBoxEvents_RequestApplyEventHandler RequestApply;
+        public virtual extern event _AnywhereBoxEvents_keyDownEventHandler keyDown;
+        public virtual extern event _AnywhereBoxEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _AnywhereBoxEvents_layoutEventHandler layout;
+        public virtual extern event _AnywhereBoxEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _AnywhereBoxEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _AnywhereBoxEvents_keyPressEventHandler keyPress;
+        public virtual extern event _AnywhereBoxEvents_resizeEventHandler resize;
+        public virtual extern event _AnywhereBoxEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _AnywhereBoxEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _AnywhereBoxEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _AnywhereBoxEvents_mouseUpEventHandler mouseUp;
     }
 }

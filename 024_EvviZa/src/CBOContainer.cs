@@ -217,5 +217,14 @@ namespace EvviZa
     /// </summary>
     [System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _CboContainerEvents_resizeEventHandler([System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object Parameter0, [System.Runtime.InteropServices.In()] [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.IDispatch)] object Parameter1);
+
+    /// <summary>
+    /// The coclass interface of CboContainerClass: it joins _CboContainer and _CboContainerEvents_Event,
+    /// and through CoClass code can write new CboContainer() to create a CboContainerClass through COM.
+    /// </summary>
+    [ComImport, Guid("8BBF4B1E-75A7-482C-9E0E-F330276DEF5C"), CoClass(typeof(CboContainerClass))]
+    public interface CboContainer : _CboContainer, _CboContainerEvents_Event
+    {
+    }
 }
 #pragma warning restore CS1591

@@ -751,5 +751,23 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(292)]
         public virtual extern void bringToFront();
+
+        // The events of _CategoriesPickerEvents, advised through _CategoriesPickerEvents_EventProvider.
+        public virtual extern event _CategoriesPickerEvents_clickEventHandler click;
+        public virtual extern event _CategoriesPickerEvents_helpEventHandler help;
+        public virtual extern event _CategoriesPickerEvents_moveEventHandler move;
+        public virtual extern event _CategoriesPickerEvents_keyUpEventHandler keyUp;
+        public virtual extern event _CategoriesPickerEvents_paintEventHandler paint;
+        public virtual extern event _CategoriesPickerEvents_keyDownEventHandler keyDown;
+        public virtual extern event _CategoriesPickerEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _CategoriesPickerEvents_layoutEventHandler layout;
+        public virtual extern event _CategoriesPickerEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _CategoriesPickerEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _CategoriesPickerEvents_keyPressEventHandler keyPress;
+        public virtual extern event _CategoriesPickerEvents_resizeEventHandler resize;
+        public virtual extern event _CategoriesPickerEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _CategoriesPickerEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _CategoriesPickerEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _CategoriesPickerEvents_mouseUpEventHandler mouseUp;
     }
 }

@@ -776,5 +776,23 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(290)]
         public virtual extern void bringToFront();
+
+        // The events of _CboContainerEvents, advised through _CboContainerEvents_EventProvider.
+        public virtual extern event _CboContainerEvents_clickEventHandler click;
+        public virtual extern event _CboContainerEvents_helpEventHandler help;
+        public virtual extern event _CboContainerEvents_moveEventHandler move;
+        public virtual extern event _CboContainerEvents_keyUpEventHandler keyUp;
+        public virtual extern event _CboContainerEvents_paintEventHandler paint;
+        public virtual extern event _CboContainerEvents_keyDownEventHandler keyDown;
+        public virtual extern event _CboContainerEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _CboContainerEvents_layoutEventHandler layout;
+        public virtual extern event _CboContainerEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _CboContainerEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _CboContainerEvents_keyPressEventHandler keyPress;
+        public virtual extern event _CboContainerEvents_resizeEventHandler resize;
+        public virtual extern event _CboContainerEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _CboContainerEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _CboContainerEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _CboContainerEvents_mouseUpEventHandler mouseUp;
     }
 }

@@ -808,5 +808,25 @@ namespace EvviZa
         /// </summary>
         [DispId(0x12b), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void bringToFront();
+
+        // The events of _CustomConditionsGroupEvents, advised through _CustomConditionsGroupEvents_EventProvider.
+        public virtual extern event _CustomConditionsGroupEvents_clickEventHandler click;
+        public virtual extern event _CustomConditionsGroupEvents_helpEventHandler help;
+        public virtual extern event _CustomConditionsGroupEvents_moveEventHandler move;
+        public virtual extern event _CustomConditionsGroupEvents_keyUpEventHandler keyUp;
+        public virtual extern event _CustomConditionsGroupEvents_paintEventHandler paint;
+        public virtual extern event _CustomConditionsGroupEvents_keyDownEventHandler keyDown;
+        public virtual extern event _CustomConditionsGroupEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _CustomConditionsGroupEvents_RequestResizeEventHandler RequestResize;
+        public virtual extern event _CustomConditionsGroupEvents_layoutEventHandler layout;
+        public virtual extern event _CustomConditionsGroupEvents_RequestUpdateEventHandler RequestUpdate;
+        public virtual extern event _CustomConditionsGroupEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _CustomConditionsGroupEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _CustomConditionsGroupEvents_keyPressEventHandler keyPress;
+        public virtual extern event _CustomConditionsGroupEvents_resizeEventHandler resize;
+        public virtual extern event _CustomConditionsGroupEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _CustomConditionsGroupEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _CustomConditionsGroupEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _CustomConditionsGroupEvents_mouseUpEventHandler mouseUp;
     }
 }

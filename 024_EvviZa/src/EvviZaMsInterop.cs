@@ -2340,5 +2340,24 @@ namespace EvviZa {
         [DispId(291)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void bringToFront();
+
+        // The events of _LANDAFENTimerEvents, advised through _DBWTimerEvents_EventProvider.
+        public virtual extern event _LANDAFENTimerEvents_clickEventHandler click;
+        public virtual extern event _LANDAFENTimerEvents_helpEventHandler help;
+        public virtual extern event _LANDAFENTimerEvents_moveEventHandler move;
+        public virtual extern event _LANDAFENTimerEvents_keyUpEventHandler keyUp;
+        public virtual extern event _LANDAFENTimerEvents_paintEventHandler paint;
+        public virtual extern event _LANDAFENTimerEvents_keyDownEventHandler keyDown;
+        public virtual extern event _LANDAFENTimerEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _LANDAFENTimerEvents_layoutEventHandler layout;
+        public virtual extern event _LANDAFENTimerEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _LANDAFENTimerEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _LANDAFENTimerEvents_keyPressEventHandler keyPress;
+        public virtual extern event _LANDAFENTimerEvents_resizeEventHandler resize;
+        public virtual extern event _LANDAFENTimerEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _LANDAFENTimerEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _LANDAFENTimerEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _LANDAFENTimerEvents_mouseUpEventHandler mouseUp;
+        public virtual extern event _LANDAFENTimerEvents_TimerOffEventHandler TimerOff;
     }
 }

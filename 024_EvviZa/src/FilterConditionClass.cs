@@ -1150,7 +1150,8 @@ namespace EvviZa {
         ///</summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(257)]
-        public virtual extern void @remove([In] [MarshalAs(UnmanagedType.IDispatch)] object Parameter0);
+        // Explicit: the event of the same name takes the name on this class.
+        extern void _FilterCondition.remove([In] [MarshalAs(UnmanagedType.IDispatch)] object Parameter0);
         
         /// <summary>
         ///_FilterCondition.getMinimizeBox 的内部接口假定
@@ -1449,5 +1450,24 @@ namespace EvviZa {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(297)]
         public virtual extern void bringToFront();
+
+        // The events of _FilterConditionEvents, advised through _FilterConditionEvents_EventProvider.
+        public virtual extern event _FilterConditionEvents_clickEventHandler click;
+        public virtual extern event _FilterConditionEvents_helpEventHandler help;
+        public virtual extern event _FilterConditionEvents_moveEventHandler move;
+        public virtual extern event _FilterConditionEvents_keyUpEventHandler keyUp;
+        public virtual extern event _FilterConditionEvents_paintEventHandler paint;
+        public virtual extern event _FilterConditionEvents_keyDownEventHandler keyDown;
+        public virtual extern event _FilterConditionEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _FilterConditionEvents_layoutEventHandler layout;
+        public virtual extern event _FilterConditionEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _FilterConditionEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _FilterConditionEvents_keyPressEventHandler keyPress;
+        public virtual extern event _FilterConditionEvents_removeEventHandler remove;
+        public virtual extern event _FilterConditionEvents_resizeEventHandler resize;
+        public virtual extern event _FilterConditionEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _FilterConditionEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _FilterConditionEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _FilterConditionEvents_mouseUpEventHandler mouseUp;
     }
 }

@@ -1168,11 +1168,11 @@ namespace EvviZa {
         }
         
         /// <summary>
-        /// Calls the class's Finalize method directly, then SuppressFinalize, so the garbage
+        /// Calls the class's Cleanup method directly, then SuppressFinalize, so the garbage
         /// collector does not run finalization on this object again afterwards.
         /// </summary>
         public void Dispose() {
-            Finalize();
+            Cleanup();
             System.GC.SuppressFinalize(this);
         }
         /// <summary>

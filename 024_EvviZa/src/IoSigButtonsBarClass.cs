@@ -815,5 +815,26 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(301)]
         public virtual extern void bringToFront();
+
+        // The events of _IoSigButtonsBarEvents, advised through _IoSigButtonsBarEvents_EventProvider.
+        public virtual extern event _IoSigButtonsBarEvents_clickEventHandler click;
+        public virtual extern event _IoSigButtonsBarEvents_OkEventHandler Ok;
+        public virtual extern event _IoSigButtonsBarEvents_BackEventHandler Back;
+        public virtual extern event _IoSigButtonsBarEvents_helpEventHandler help;
+        public virtual extern event _IoSigButtonsBarEvents_moveEventHandler move;
+        public virtual extern event _IoSigButtonsBarEvents_keyUpEventHandler keyUp;
+        public virtual extern event _IoSigButtonsBarEvents_paintEventHandler paint;
+        public virtual extern event _IoSigButtonsBarEvents_keyDownEventHandler keyDown;
+        public virtual extern event _IoSigButtonsBarEvents_CancelEventHandler Cancel;
+        public virtual extern event _IoSigButtonsBarEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _IoSigButtonsBarEvents_layoutEventHandler layout;
+        public virtual extern event _IoSigButtonsBarEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _IoSigButtonsBarEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _IoSigButtonsBarEvents_keyPressEventHandler keyPress;
+        public virtual extern event _IoSigButtonsBarEvents_resizeEventHandler resize;
+        public virtual extern event _IoSigButtonsBarEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _IoSigButtonsBarEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _IoSigButtonsBarEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _IoSigButtonsBarEvents_mouseUpEventHandler mouseUp;
     }
 }

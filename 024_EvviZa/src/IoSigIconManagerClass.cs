@@ -841,5 +841,23 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(298)]
         public virtual extern void bringToFront();
+
+        // The events of _IoSigIconManagerEvents, advised through _IoSigIconManagerEvents_EventProvider.
+        public virtual extern event _IoSigIconManagerEvents_clickEventHandler click;
+        public virtual extern event _IoSigIconManagerEvents_helpEventHandler help;
+        public virtual extern event _IoSigIconManagerEvents_moveEventHandler move;
+        public virtual extern event _IoSigIconManagerEvents_keyUpEventHandler keyUp;
+        public virtual extern event _IoSigIconManagerEvents_paintEventHandler paint;
+        public virtual extern event _IoSigIconManagerEvents_keyDownEventHandler keyDown;
+        public virtual extern event _IoSigIconManagerEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _IoSigIconManagerEvents_layoutEventHandler layout;
+        public virtual extern event _IoSigIconManagerEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _IoSigIconManagerEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _IoSigIconManagerEvents_keyPressEventHandler keyPress;
+        public virtual extern event _IoSigIconManagerEvents_resizeEventHandler resize;
+        public virtual extern event _IoSigIconManagerEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _IoSigIconManagerEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _IoSigIconManagerEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _IoSigIconManagerEvents_mouseUpEventHandler mouseUp;
     }
 }

@@ -1011,5 +1011,26 @@ namespace EvviZa {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(304)]
         public virtual extern void bringToFront();
+
+        // The events of _IoSigPreviousChoicesEvents, advised through _IoSigPreviousChoicesEvents_EventProvider.
+        public virtual extern event _IoSigPreviousChoicesEvents_clickEventHandler click;
+        public virtual extern event _IoSigPreviousChoicesEvents_helpEventHandler help;
+        public virtual extern event _IoSigPreviousChoicesEvents_moveEventHandler move;
+        public virtual extern event _IoSigPreviousChoicesEvents_keyUpEventHandler keyUp;
+        public virtual extern event _IoSigPreviousChoicesEvents_PageLoadedEventHandler PageLoaded;
+        public virtual extern event _IoSigPreviousChoicesEvents_paintEventHandler paint;
+        public virtual extern event _IoSigPreviousChoicesEvents_CategoryClickEventHandler CategoryClick;
+        public virtual extern event _IoSigPreviousChoicesEvents_keyDownEventHandler keyDown;
+        public virtual extern event _IoSigPreviousChoicesEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _IoSigPreviousChoicesEvents_RequestResizeEventHandler RequestResize;
+        public virtual extern event _IoSigPreviousChoicesEvents_layoutEventHandler layout;
+        public virtual extern event _IoSigPreviousChoicesEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _IoSigPreviousChoicesEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _IoSigPreviousChoicesEvents_keyPressEventHandler keyPress;
+        public virtual extern event _IoSigPreviousChoicesEvents_resizeEventHandler resize;
+        public virtual extern event _IoSigPreviousChoicesEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _IoSigPreviousChoicesEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _IoSigPreviousChoicesEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _IoSigPreviousChoicesEvents_mouseUpEventHandler mouseUp;
     }
 }

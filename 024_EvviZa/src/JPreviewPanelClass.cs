@@ -811,5 +811,23 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(302)]
         public virtual extern void bringToFront();
+
+        // The events of _JPreviewPanelEvents, advised through _JPreviewPanelEvents_EventProvider.
+        public virtual extern event _JPreviewPanelEvents_clickEventHandler click;
+        public virtual extern event _JPreviewPanelEvents_helpEventHandler help;
+        public virtual extern event _JPreviewPanelEvents_moveEventHandler move;
+        public virtual extern event _JPreviewPanelEvents_keyUpEventHandler keyUp;
+        public virtual extern event _JPreviewPanelEvents_paintEventHandler paint;
+        public virtual extern event _JPreviewPanelEvents_keyDownEventHandler keyDown;
+        public virtual extern event _JPreviewPanelEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _JPreviewPanelEvents_layoutEventHandler layout;
+        public virtual extern event _JPreviewPanelEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _JPreviewPanelEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _JPreviewPanelEvents_keyPressEventHandler keyPress;
+        public virtual extern event _JPreviewPanelEvents_resizeEventHandler resize;
+        public virtual extern event _JPreviewPanelEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _JPreviewPanelEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _JPreviewPanelEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _JPreviewPanelEvents_mouseUpEventHandler mouseUp;
     }
 }

@@ -831,5 +831,25 @@ namespace EvviZa
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(310)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string getValueForSelectedRow([In, MarshalAs(UnmanagedType.BStr)] string Parameter0);
+
+        // The events of _DBWGridEvents, advised through _DBWGridEvents_EventProvider.
+        public virtual extern event _DBWGridEvents_clickEventHandler click;
+        public virtual extern event _DBWGridEvents_helpEventHandler help;
+        public virtual extern event _DBWGridEvents_moveEventHandler move;
+        public virtual extern event _DBWGridEvents_keyUpEventHandler keyUp;
+        public virtual extern event _DBWGridEvents_paintEventHandler paint;
+        public virtual extern event _DBWGridEvents_keyDownEventHandler keyDown;
+        public virtual extern event _DBWGridEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _DBWGridEvents_layoutEventHandler layout;
+        public virtual extern event _DBWGridEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _DBWGridEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _DBWGridEvents_RequestOpenEventHandler RequestOpen;
+        public virtual extern event _DBWGridEvents_keyPressEventHandler keyPress;
+        public virtual extern event _DBWGridEvents_resizeEventHandler resize;
+        public virtual extern event _DBWGridEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _DBWGridEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _DBWGridEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _DBWGridEvents_ChangeRecordEventHandler ChangeRecord;
+        public virtual extern event _DBWGridEvents_mouseUpEventHandler mouseUp;
     }
 }

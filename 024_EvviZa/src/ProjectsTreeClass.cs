@@ -889,7 +889,8 @@ namespace EvviZa
 		public virtual extern void setNewControls([MarshalAs(UnmanagedType.Struct), In] object Parameter0);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(264)]
-		public virtual extern void select();
+		// Explicit: the event of the same name takes the name on this class.
+		extern void _ProjectsTree.select();
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(265)]
 		public virtual extern void setTop([In] int Parameter0);
@@ -1052,5 +1053,28 @@ namespace EvviZa
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 		[DispId(301)]
-		public virtual extern void bringToFront();}
+		public virtual extern void bringToFront();
+
+		// The events of _ProjectsTreeEvents, advised through _ProjectsTreeEvents_EventProvider.
+		public virtual extern event _ProjectsTreeEvents_clickEventHandler click;
+		public virtual extern event _ProjectsTreeEvents_BackEventHandler Back;
+		public virtual extern event _ProjectsTreeEvents_helpEventHandler help;
+		public virtual extern event _ProjectsTreeEvents_moveEventHandler move;
+		public virtual extern event _ProjectsTreeEvents_keyUpEventHandler keyUp;
+		public virtual extern event _ProjectsTreeEvents_paintEventHandler paint;
+		public virtual extern event _ProjectsTreeEvents_UidSelectEventHandler UidSelect;
+		public virtual extern event _ProjectsTreeEvents_keyDownEventHandler keyDown;
+		public virtual extern event _ProjectsTreeEvents_doubleClickEventHandler doubleClick;
+		public virtual extern event _ProjectsTreeEvents_layoutEventHandler layout;
+		public virtual extern event _ProjectsTreeEvents_FinalSelectEventHandler FinalSelect;
+		public virtual extern event _ProjectsTreeEvents_mouseDownEventHandler mouseDown;
+		public virtual extern event _ProjectsTreeEvents_mouseMoveEventHandler mouseMove;
+		public virtual extern event _ProjectsTreeEvents_keyPressEventHandler keyPress;
+		public virtual extern event _ProjectsTreeEvents_resizeEventHandler resize;
+		public virtual extern event _ProjectsTreeEvents_mouseEnterEventHandler mouseEnter;
+		public virtual extern event _ProjectsTreeEvents_mouseLeaveEventHandler mouseLeave;
+		public virtual extern event _ProjectsTreeEvents_mouseWheelEventHandler mouseWheel;
+		public virtual extern event _ProjectsTreeEvents_selectEventHandler select;
+		public virtual extern event _ProjectsTreeEvents_mouseUpEventHandler mouseUp;
+	}
 }

@@ -1202,5 +1202,23 @@ namespace EvviZa {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(291)]
         public virtual extern void bringToFront();
+
+        // The events of _RevdentrEvents, advised through _RevdentrEvents_EventProvider.
+        public virtual extern event _RevdentrEvents_clickEventHandler click;
+        public virtual extern event _RevdentrEvents_doubleClickEventHandler doubleClick;
+        public virtual extern event _RevdentrEvents_helpEventHandler help;
+        public virtual extern event _RevdentrEvents_keyDownEventHandler keyDown;
+        public virtual extern event _RevdentrEvents_keyPressEventHandler keyPress;
+        public virtual extern event _RevdentrEvents_keyUpEventHandler keyUp;
+        public virtual extern event _RevdentrEvents_layoutEventHandler layout;
+        public virtual extern event _RevdentrEvents_moveEventHandler move;
+        public virtual extern event _RevdentrEvents_mouseDownEventHandler mouseDown;
+        public virtual extern event _RevdentrEvents_mouseEnterEventHandler mouseEnter;
+        public virtual extern event _RevdentrEvents_mouseLeaveEventHandler mouseLeave;
+        public virtual extern event _RevdentrEvents_mouseMoveEventHandler mouseMove;
+        public virtual extern event _RevdentrEvents_mouseUpEventHandler mouseUp;
+        public virtual extern event _RevdentrEvents_mouseWheelEventHandler mouseWheel;
+        public virtual extern event _RevdentrEvents_paintEventHandler paint;
+        public virtual extern event _RevdentrEvents_resizeEventHandler resize;
     }
 }

@@ -896,5 +896,23 @@ public virtual extern void removeOnDestroyHandle([MarshalAs(UnmanagedType.IDispa
 [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
 [DispId(291)]
 public virtual extern void bringToFront();
+
+// The events of _RevisionPreviewEvents, advised through _RevisionPreviewEvents_EventProvider.
+public virtual extern event _RevisionPreviewEvents_clickEventHandler click;
+public virtual extern event _RevisionPreviewEvents_helpEventHandler help;
+public virtual extern event _RevisionPreviewEvents_moveEventHandler move;
+public virtual extern event _RevisionPreviewEvents_keyUpEventHandler keyUp;
+public virtual extern event _RevisionPreviewEvents_paintEventHandler paint;
+public virtual extern event _RevisionPreviewEvents_keyDownEventHandler keyDown;
+public virtual extern event _RevisionPreviewEvents_doubleClickEventHandler doubleClick;
+public virtual extern event _RevisionPreviewEvents_layoutEventHandler layout;
+public virtual extern event _RevisionPreviewEvents_mouseDownEventHandler mouseDown;
+public virtual extern event _RevisionPreviewEvents_mouseMoveEventHandler mouseMove;
+public virtual extern event _RevisionPreviewEvents_keyPressEventHandler keyPress;
+public virtual extern event _RevisionPreviewEvents_resizeEventHandler resize;
+public virtual extern event _RevisionPreviewEvents_mouseEnterEventHandler mouseEnter;
+public virtual extern event _RevisionPreviewEvents_mouseLeaveEventHandler mouseLeave;
+public virtual extern event _RevisionPreviewEvents_mouseWheelEventHandler mouseWheel;
+public virtual extern event _RevisionPreviewEvents_mouseUpEventHandler mouseUp;
 }
 }

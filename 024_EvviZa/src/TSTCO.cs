@@ -127,6 +127,15 @@ namespace EvviZa
         [DispId(107)]
         void notifyAll();
     }
+
+    /// <summary>
+    /// The coclass interface of TSTCOClass: it joins TSTCO_Dispatch,
+    /// and through CoClass code can write new TSTCO() to create a TSTCOClass through COM.
+    /// </summary>
+    [ComImport, Guid("11D534E1-FB69-49B1-912F-264A83B185D0"), CoClass(typeof(TSTCOClass))]
+    public interface TSTCO : TSTCO_Dispatch
+    {
+    }
 }
 
 #pragma warning restore 1591

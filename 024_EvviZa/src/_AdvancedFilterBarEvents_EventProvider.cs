@@ -1136,12 +1136,12 @@ namespace EvviZa
             m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
         /// <summary>
-        /// Calls Finalize directly, then asks the garbage collector to skip this object's finalizer
+        /// Calls Cleanup directly, then asks the garbage collector to skip this object's finalizer
         /// so the same work does not run a second time later.
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             GC.SuppressFinalize(this);
         }
     } 

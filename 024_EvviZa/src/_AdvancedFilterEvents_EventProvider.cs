@@ -1328,8 +1328,8 @@ namespace EvviZa {
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
-            // Reached only after Finalize returns, so if that cleanup throws, the object is still
+            Cleanup();
+            // Reached only after Cleanup returns, so if that cleanup throws, the object is still
             // finalized later by the garbage collector.
             System.GC.SuppressFinalize(this);
         }

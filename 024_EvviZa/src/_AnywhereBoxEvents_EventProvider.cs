@@ -1279,7 +1279,7 @@ namespace EvviZa
 
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             System.GC.SuppressFinalize(this);
         }
     }

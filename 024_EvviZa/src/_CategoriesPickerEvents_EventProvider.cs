@@ -1441,12 +1441,12 @@ namespace EvviZa
         }
 
         /// <summary>
-        /// Runs the class's Finalize directly, then calls SuppressFinalize so the garbage collector
+        /// Runs the class's Cleanup directly, then calls SuppressFinalize so the garbage collector
         /// does not run it a second time.
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
+            Cleanup();
             GC.SuppressFinalize(this);
         }
     }

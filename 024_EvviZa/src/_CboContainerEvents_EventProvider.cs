@@ -1140,12 +1140,12 @@ m_ConnectionPointContainer = (IConnectionPointContainer)container;
 }
 
         /// <summary>
-        /// Runs the class's Finalize method directly; GC.SuppressFinalize then stops the runtime
+        /// Runs the class's Cleanup method directly; GC.SuppressFinalize then stops the runtime
         /// from finalizing the object again later.
         /// </summary>
         public void Dispose()
         {
-Finalize();
+Cleanup();
 GC.SuppressFinalize(this);
 }
 

@@ -23,7 +23,7 @@ namespace EvviZa
     /// unadvised.
     /// </summary>
     [ComVisible(false)]
-    internal sealed class _CustomConditionEvents_EventProvider : _CustomConditionEvents_Event, IDisposable
+    internal sealed partial class _CustomConditionEvents_EventProvider : _CustomConditionEvents_Event, IDisposable
     {
         /// <summary>
         /// Set only by the constructor and read only by Init to find the connection point. This

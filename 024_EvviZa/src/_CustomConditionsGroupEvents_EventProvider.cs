@@ -1405,9 +1405,9 @@ namespace EvviZa
       // *************************************
       public void Dispose()
       {
-         // Finalize is called directly here. GC.SuppressFinalize then removes the object from the
+         // Cleanup is called directly here. GC.SuppressFinalize then removes the object from the
          // finalization queue, so the runtime does not call it a second time.
-         Finalize();
+         Cleanup();
          System.GC.SuppressFinalize(this);
       }
    } // end of class _CustomConditionsGroupEvents_EventProvider

@@ -1407,9 +1407,9 @@ namespace EvviZa
 
 		public void Dispose()
 		{
-			// Finalize runs directly here, and the next call stops the garbage collector from
+			// Cleanup runs directly here, and the next call stops the garbage collector from
 			// running this object's finalizer later.
-			Finalize();
+			Cleanup();
 			GC.SuppressFinalize(this);
 		}
 	}

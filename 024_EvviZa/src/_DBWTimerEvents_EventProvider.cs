@@ -1327,12 +1327,12 @@ namespace EvviZa
         }
 
         /// <summary>
-        /// Runs this class's Finalize logic directly, then calls GC.SuppressFinalize so the garbage
+        /// Runs this class's Cleanup logic directly, then calls GC.SuppressFinalize so the garbage
         /// collector does not run the finalizer again for this instance.
         /// </summary>
         public void Dispose()
         {
-            this.Finalize();
+            Cleanup();
             GC.SuppressFinalize(this);
         }
     }

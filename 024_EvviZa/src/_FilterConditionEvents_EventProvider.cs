@@ -1063,11 +1063,11 @@ namespace EvviZa {
         }
 
         /// <summary>
-        /// Calls Finalize on this instance directly, then GC.SuppressFinalize, so the garbage
+        /// Calls Cleanup on this instance directly, then GC.SuppressFinalize, so the garbage
         /// collector does not call the finalizer again for this object.
         /// </summary>
         public void Dispose() {
-            this.Finalize();
+            Cleanup();
             GC.SuppressFinalize(this);
         }
     }

@@ -1090,12 +1090,12 @@ namespace EvviZa
         }
 
         /// <summary>
-        /// Calls this class's Finalize method directly. It then calls GC.SuppressFinalize so the
+        /// Calls this class's Cleanup method directly. It then calls GC.SuppressFinalize so the
         /// garbage collector does not queue this object's finalizer.
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             System.GC.SuppressFinalize(this);
         }
     }

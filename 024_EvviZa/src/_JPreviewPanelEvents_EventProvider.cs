@@ -1276,7 +1276,7 @@ namespace EvviZa {
         /// happens before finalization is turned off.
         /// </summary>
         public void Dispose() {
-            Finalize();
+            Cleanup();
             System.GC.SuppressFinalize(this);
         } // Dispose
 

@@ -1145,12 +1145,12 @@ namespace EvviZa
 		}
 
 		/// <summary>
-		/// Runs the class's Finalize cleanup directly and then tells the garbage collector not to
+		/// Runs the class's Cleanup cleanup directly and then tells the garbage collector not to
 		/// run it again, so disposing an instance does not clean up twice.
 		/// </summary>
 		public void Dispose()
 		{
-			Finalize();
+			Cleanup();
 			GC.SuppressFinalize(this);
 		}
 	}

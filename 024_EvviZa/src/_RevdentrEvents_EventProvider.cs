@@ -1138,9 +1138,9 @@ namespace EvviZa
 
         public void Dispose()
         {
-            // Runs Finalize directly so its cleanup happens now rather than whenever the garbage
+            // Runs Cleanup directly so its cleanup happens now rather than whenever the garbage
             // collector gets to it.
-            this.Finalize();
+            Cleanup();
             // Tells the garbage collector not to run the finalizer again, because Dispose has
             // already run it.
             System.GC.SuppressFinalize(this);

@@ -986,13 +986,13 @@ namespace EvviZa
         }
 
         /// <summary>
-        /// Runs Finalize for cleanup, then tells the garbage collector not to call this object's
-        /// finalizer, so the cleanup is not done a second time. If Finalize throws, finalization is
+        /// Runs Cleanup for cleanup, then tells the garbage collector not to call this object's
+        /// finalizer, so the cleanup is not done a second time. If Cleanup throws, finalization is
         /// not suppressed.
         /// </summary>
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             System.GC.SuppressFinalize(this);
         }
     } // class _RevisionPreviewEvents_EventProvider
