@@ -54,15 +54,11 @@ namespace Engine
         // value types
         String,
         StringType,
-        Text,
-        Boolean,
         BooleanType,
         True_False,
         Yes_No,
         Yes_No_Either,
         Checkbox,
-        Integer,
-        Double,
         Float,
         Real,
         RealNumber,
@@ -133,7 +129,12 @@ namespace Engine
         WordLine,
         WordLineField = WordLine,
         WordTable,
-        WordTableField = WordTable
+        WordTableField = WordTable,
+        // a field's type (XField) and the type a field control accepts (X) are one value
+        Text = TextField,
+        Boolean = BooleanField,
+        Integer = IntegerField,
+        Double = DoubleField
     }
 
     /// <summary>

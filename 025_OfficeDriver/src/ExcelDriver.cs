@@ -641,7 +641,7 @@ namespace OfficeDriver
                     // String cells, and DBNull gives an empty string.
                     var cellValue = row[col.Ordinal].ToString();
                     if (!InsertValueInExcel(sheetName, strAddressNext, cellValue, CellValues.String))
-                        Log(output, string.Format(ResourceStrings.OC012, strAddressCurrent, sheetName), LogMessageType.Error);
+                        Log(output, string.Format(ResourceStrings.OC012, strAddressNext, sheetName), LogMessageType.Error);
                     strAddressNext = IncrementColum(strAddressNext);
                 }
                 // Moves down one row and back to the start column for the next data row.
