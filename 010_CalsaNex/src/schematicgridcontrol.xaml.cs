@@ -970,10 +970,10 @@ namespace CalsaNex
             double headerWidth = this.HeaderWidth * this.Zoom;
 
             // Calcutate the offset due to scrolling
-            double vertOffset = scrollCells.VerticalOffset * this.Zoom;
-            // Scroll offsets are scaled by Zoom like the sizes above and added to the pointer
-            // position before dividing by the cell size.
-            double horizOffset = scrollCells.HorizontalOffset * this.Zoom;
+            double vertOffset = scrollCells.VerticalOffset;
+            // Scroll offsets are already zoomed (the zoom is a LayoutTransform on the scrolled
+            // content) and are added to the pointer position before dividing by the cell size.
+            double horizOffset = scrollCells.HorizontalOffset;
 
 
             // If the mouse is not in the cells, there is no valid cell for the mouse
