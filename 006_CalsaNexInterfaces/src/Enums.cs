@@ -22,8 +22,7 @@ namespace CalsaNexInterfaces
   {
     None, Belvotra0125in, Belvotra0250in, Belvotra3mm, Belvotra6mm,
     NotSet = None,
-    QtrInchFitting = Belvotra0125in, HalfInchFitting = Belvotra0250in, ThreeMmFitting = Belvotra3mm, SixMmFitting = Belvotra6mm,
-    Swagelok0125in = Belvotra0125in, Swagelok0250in = Belvotra0250in, Swagelok3mm = Belvotra3mm, Swagelok6mm = Belvotra6mm
+    QtrInchFitting = Belvotra0125in, HalfInchFitting = Belvotra0250in, ThreeMmFitting = Belvotra3mm, SixMmFitting = Belvotra6mm
   }
 
   public enum TopPortType
