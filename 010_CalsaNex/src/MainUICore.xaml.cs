@@ -1341,7 +1341,7 @@ namespace CalsaNex
         // HORIZONTAL
         public void HorizontalCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            App.Shared.IsGridVertical = false;
         }
 
         public void HorizontalCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)
@@ -1353,7 +1353,7 @@ namespace CalsaNex
         // VERTICAL
         public void VerticalCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            App.Shared.IsGridVertical = true;
         }
 
         public void VerticalCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)

@@ -1,6 +1,7 @@
 /*
- * Maps a bool to a grid angle in degrees: true gives 0 and false gives 90, boxed as int. A null or
- * non-bool value makes the cast throw, and ConvertBack always throws.
+ * Maps a bool to a grid angle in degrees: true gives 0 and false gives 90, boxed as double (the
+ * type RotateTransform.Angle takes). A null or non-bool value makes the cast throw, and ConvertBack
+ * always throws.
  */
 using System;
 using System.Windows.Data;
@@ -14,11 +15,11 @@ namespace CalsaNex
             bool b = (bool)value;
             if (b)
             {
-                return 0;
+                return 0.0;
             }
             else
             {
-                return 90;
+                return 90.0;
             }
         }
 

@@ -1,6 +1,6 @@
 /*
  * Maps a bool to a rotation angle for one-way bindings: true gives 0 and false gives 180, both
- * returned as boxed ints.
+ * returned as boxed doubles, the type RotateTransform.Angle takes.
  */
 using System;
 using System.Windows;
@@ -17,9 +17,9 @@ namespace CalsaNex
             bool valueBool = (bool)value;
             if (valueBool)
             {
-                return 0;
+                return 0.0;
             }
-            return 180;
+            return 180.0;
         }
 
         public object ConvertBack(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)

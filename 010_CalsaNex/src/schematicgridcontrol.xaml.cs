@@ -486,6 +486,13 @@ namespace CalsaNex
 
         static void IsGridVerticalPropertyChanged(DependencyObject obj, DependencyPropertyChangedEventArgs e)
         {
+            // Each header strip scrolls along its own axis, so the turned grid keeps the strips and
+            // trades their lists: the row headers go to the top strip, the column headers to the side.
+            SchematicGridControl ctrl = (SchematicGridControl)obj;
+            ctrl.ccColHeaders.Children.Clear();
+            ctrl.ccRowHeaders.Children.Clear();
+            ctrl.ccColHeaders.Children.Add(ctrl.IsGridVertical ? ctrl.colHeaders : ctrl.rowHeaders);
+            ctrl.ccRowHeaders.Children.Add(ctrl.IsGridVertical ? ctrl.rowHeaders : ctrl.colHeaders);
         }
         #endregion registration
 
