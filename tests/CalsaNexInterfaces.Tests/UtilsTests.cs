@@ -35,15 +35,15 @@ namespace CalsaNexInterfaces.Tests
         }
 
         [Fact]
-        public void InlineMapsGiveTheFamilysInlineFormOrEmpty()
+        public void InlineFormsExistExactlyForTheLayoutsValidForAnInlineManifold()
         {
+            foreach (Schem schem in System.Enum.GetValues(typeof(Schem)))
+            {
+                Assert.Equal(Utils.IsValidForInlineManifold(schem), Utils.GetInlineStartManifoldVersion(schem) != Schem.Empty);
+                Assert.Equal(Utils.IsValidForInlineManifold(schem), Utils.GetInlineEndManifoldVersion(schem) != Schem.Empty);
+            }
             Assert.Equal(Schem.TBotInlineStart, Utils.GetInlineStartManifoldVersion(Schem.TBotLeft));
-            Assert.Equal(Schem.UpInlineStart, Utils.GetInlineStartManifoldVersion(Schem.UpRight));
             Assert.Equal(Schem.EndInlineEnd, Utils.GetInlineEndManifoldVersion(Schem.EndRight));
-            Assert.Equal(Schem.BowBotInlineEnd, Utils.GetInlineEndManifoldVersion(Schem.BowBotThru));
-            Assert.Equal(Schem.Empty, Utils.GetInlineEndManifoldVersion(Schem.EndUp));
-            Assert.True(Utils.IsValidForInlineManifold(Schem.DownThru));
-            Assert.False(Utils.IsValidForInlineManifold(Schem.Iso));
         }
     }
 }

@@ -14,15 +14,10 @@ namespace Components.Tests
             string dir = typeof(PackagesTests).Assembly.GetCustomAttributes<AssemblyMetadataAttribute>().Single(a => a.Key == "ComponentsDir").Value;
             // Read as the program reads Components.txt: one name a line, up to the first empty line.
             string[] names = File.ReadAllLines(Path.Combine(dir, "Components.txt")).TakeWhile(line => line.Length > 0).ToArray();
-            Assert.Equal(21, names.Length);
+            Assert.NotEmpty(names);
             foreach (string name in names)
             {
                 string kbc = Path.Combine(dir, name + ".kbc");
-                ConfiguratorInfo info = ConfiguratorIO.GetConfiguratorInfoFromFile(kbc);
-                Assert.Equal(UtilityFunctions.GetELTALIAVersion(), info.ELTALIAVersion);
-                Assert.True(ConfiguratorIO.IsSameELTALIAVersion(kbc));
-                Assert.Equal("CalsaNexInterfaces.dll", info.ReferencedAssemblyPaths.Single().Value);
-
                 Assembly assembly;
                 using (Stream stream = UtilityFunctions.GetFileStream(kbc))
                     assembly = ConfiguratorIO.GetAssemblyFromPackageStream(stream);

@@ -13,24 +13,30 @@ namespace Engine.Tests
         {
             string file = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".kbcfg");
             var info = new ConfiguratorInfo();
-            Assert.True(ConfiguratorIO.WriteConfigurationPackageFromCodeString("Public Class P1Class\r\nEnd Class", "<Recording />", file, info));
+            try
+            {
+                Assert.True(ConfiguratorIO.WriteConfigurationPackageFromCodeString("Public Class P1Class\r\nEnd Class", "<Recording />", file, info));
 
-            Assert.Equal("Public Class P1Class\r\nEnd Class", ConfiguratorIO.GetConfiguratorCodeStringFromFile(file));
-            Assert.Equal("<Recording />", ConfiguratorIO.GetRecordingFromConfigurationFile(file));
-            Assert.Equal(UtilityFunctions.GetELTALIAVersion(), ConfiguratorIO.GetConfiguratorInfoFromFile(file).ELTALIAVersion);
-            Assert.True(ConfiguratorIO.IsSameELTALIAVersion(file));
-            Assert.False(ConfiguratorIO.IsFutureELTALIAVersion(file));
+                Assert.Equal("Public Class P1Class\r\nEnd Class", ConfiguratorIO.GetConfiguratorCodeStringFromFile(file));
+                Assert.Equal("<Recording />", ConfiguratorIO.GetRecordingFromConfigurationFile(file));
+                Assert.Equal(UtilityFunctions.GetELTALIAVersion(), ConfiguratorIO.GetConfiguratorInfoFromFile(file).ELTALIAVersion);
+                Assert.True(ConfiguratorIO.IsSameELTALIAVersion(file));
+                Assert.False(ConfiguratorIO.IsFutureELTALIAVersion(file));
 
-            info.ELTALIAVersion = "99.0.0.0";
-            ConfiguratorIO.WriteConfigurationPackageFromCodeString("x", "", file, info);
-            Assert.False(ConfiguratorIO.IsSameELTALIAVersion(file));
-            Assert.True(ConfiguratorIO.IsFutureELTALIAVersion(file));
+                info.ELTALIAVersion = "99.0.0.0";
+                ConfiguratorIO.WriteConfigurationPackageFromCodeString("x", "", file, info);
+                Assert.False(ConfiguratorIO.IsSameELTALIAVersion(file));
+                Assert.True(ConfiguratorIO.IsFutureELTALIAVersion(file));
 
-            info.ELTALIAVersion = "0.9.0.0";
-            ConfiguratorIO.WriteConfigurationPackageFromCodeString("x", "", file, info);
-            Assert.False(ConfiguratorIO.IsSameELTALIAVersion(file));
-            Assert.False(ConfiguratorIO.IsFutureELTALIAVersion(file));
-            File.Delete(file);
+                info.ELTALIAVersion = "0.9.0.0";
+                ConfiguratorIO.WriteConfigurationPackageFromCodeString("x", "", file, info);
+                Assert.False(ConfiguratorIO.IsSameELTALIAVersion(file));
+                Assert.False(ConfiguratorIO.IsFutureELTALIAVersion(file));
+            }
+            finally
+            {
+                File.Delete(file);
+            }
         }
     }
 }
