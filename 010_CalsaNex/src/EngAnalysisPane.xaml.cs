@@ -881,7 +881,7 @@ namespace CalsaNex
                     //actual to be solved for
 
                     // outlet pressure greater then half the inlet
-                    if (OutletPressure > (InletPressure / 2))
+                    if (outletPressurePSIA > (inletPressurePSIA / 2))
                     {
                         // The non-choked form, chosen when the outlet exceeds half the inlet. The
                         // same expression appears in CalculatePressureFunction, and the two must
@@ -1066,7 +1066,7 @@ namespace CalsaNex
             // out, and a coefficient of 0.25, gives 20 − 1.72 = 18.28 °C.
             double JTCTempOutAbs = JTCTempInC - JTCTemperatureDrop * JouleThomsonCoefficient;
             // When OutletTemperatureUnits is Celsius the Celsius result passes through unchanged.
-            OutletTemperature = ConvertUnits(OutletTemperatureUnits, Properties.Resources.TemperatureUnitC, JTCTempOutAbs);
+            OutletTemperature = ConvertUnits(Properties.Resources.TemperatureUnitC, OutletTemperatureUnits, JTCTempOutAbs);
 
             // Time Delay calculation
             // Convert flow to standard cubic feet per minute

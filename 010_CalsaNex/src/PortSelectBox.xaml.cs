@@ -1,7 +1,8 @@
 /*
- * Shows a Port value as text inside a grey-bordered box. Port is a dependency property registered
- * on this control with a default of the Port value cast from 1. The XAML's {Binding Port} reads it
- * through the DataContext that the constructor sets to the control itself.
+ * Lets the user choose a Port value from a combo box inside a grey-bordered box. Port is a
+ * dependency property registered on this control with a default of the Port value cast from 1. The
+ * combo's {Binding Port} reads and writes it through the DataContext that the constructor sets to
+ * the control itself.
  */
 using System.ComponentModel;
 using System.Windows;
@@ -53,7 +54,7 @@ namespace CalsaNex
         #endregion
 
         /// <summary>
-        /// DataContext is set to the control so the inner TextBlock's binding finds this Port
+        /// DataContext is set to the control so the inner combo box's binding finds this Port
         /// property.
         /// </summary>
         public PortSelectBox()

@@ -320,8 +320,8 @@ namespace CalsaNex
         }
 
         /// <summary>
-        /// Adds the thumb's drag offsets to the Width and Height of gridResizer, the grid that
-        /// holds both the scrolling list and the thumb itself.
+        /// Sets the Width and Height of gridResizer, the grid that holds both the scrolling list and
+        /// the thumb itself, to its rendered size plus the thumb's drag offsets.
         /// </summary>
         public void Thumb_DragDelta(object sender, DragDeltaEventArgs e) {
             // Each axis is tested on its own against the current rendered size, and a change is
@@ -329,10 +329,10 @@ namespace CalsaNex
             // -35 the sum is 5, so Width is left alone, while the height may still change in the
             // same drag.
             if (gridResizer.ActualWidth + e.HorizontalChange > 10) {
-                gridResizer.Width += e.HorizontalChange;
+                gridResizer.Width = gridResizer.ActualWidth + e.HorizontalChange;
             }
             if (gridResizer.ActualHeight + e.VerticalChange > 10) {
-                gridResizer.Height += e.VerticalChange;
+                gridResizer.Height = gridResizer.ActualHeight + e.VerticalChange;
             }
         }
 

@@ -2517,6 +2517,7 @@ namespace CalsaNex
             ClearValue(IsFlowSourceProperty);
             ClearValue(IsInlineEndProperty);
             ClearValue(IsInlineStartProperty);
+            ClearValue(IsManifoldSpoolProperty);
             ClearValue(IsMixingProperty); 
             ClearValue(ManifoldFlowSourceProperty); 
             ClearValue(MCDownstreamFunctionalityProperty);

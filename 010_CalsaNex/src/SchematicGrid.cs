@@ -531,6 +531,9 @@ namespace CalsaNex
         private static void ModePropertyChanged(DependencyObject obj, DependencyPropertyChangedEventArgs e)
         {
             SchematicGrid schematicGrid = (SchematicGrid)obj;
+            // Leaving engineering analysis drops its chain and the chain's highlight.
+            if ((GridMode)e.OldValue == GridMode.EngineeringAnalysis)
+                schematicGrid.ClearEngAnalysisChain();
             switch (schematicGrid.Mode)
             {
                 case GridMode.SchematicDesign:
@@ -687,8 +690,8 @@ namespace CalsaNex
 
         /// <summary>
         /// Clearing the chain fires its CollectionChanged handler, so in EngineeringAnalysis mode
-        /// the totals are recomputed over an empty chain before the IsInChain flags and selection
-        /// are cleared.
+        /// the totals are recomputed over an empty chain before the IsInChain and active-end flags
+        /// and selection are cleared.
         /// </summary>
         public void ClearEngAnalysisChain()
         {
@@ -696,6 +699,7 @@ namespace CalsaNex
             foreach (SchematicCell cell in this.SchematicCells)
             {
                 cell.IsInChain = false;
+                cell.IsEngAnalysisActiveCell = false;
             }
             this.UnselectAllCells();
         }

@@ -1521,6 +1521,7 @@ namespace CalsaNex
             var allPage = new ReportPageGrid();
             allPage.ParentGrid = App.Shared.ActiveGrid;
             allPage.PageNumber = fixedDoc.Pages.Count() + 1;
+            allPage.ProjectName = grid.ParentProject.Name + ".mpcx";
             allPage.TotalPages = totalPages.ToString();
             allPage.ImageContent = GetReportView();
             allPage.ImgDescription = CalsaNex.Properties.Resources.ComponentLayer;
@@ -1543,6 +1544,7 @@ namespace CalsaNex
             var componentOffPage = new ReportPageGrid();
             componentOffPage.ParentGrid = App.Shared.ActiveGrid;
             componentOffPage.PageNumber = fixedDoc.Pages.Count() + 1;
+            componentOffPage.ProjectName = grid.ParentProject.Name + ".mpcx";
             componentOffPage.TotalPages = totalPages.ToString();
             componentOffPage.ImageContent = GetReportView();
             componentOffPage.ImgDescription = CalsaNex.Properties.Resources.SubstrateLayer;
@@ -1565,6 +1567,7 @@ namespace CalsaNex
             var substrateOffPage = new ReportPageGrid();
             substrateOffPage.ParentGrid = App.Shared.ActiveGrid;
             substrateOffPage.PageNumber = fixedDoc.Pages.Count() + 1;
+            substrateOffPage.ProjectName = grid.ParentProject.Name + ".mpcx";
             substrateOffPage.TotalPages = totalPages.ToString();
             substrateOffPage.ImageContent = GetReportView();
             substrateOffPage.ImgDescription = CalsaNex.Properties.Resources.ManifoldAndMountingBlockLayer;
