@@ -124,6 +124,10 @@ namespace CalsaNex
         /// </summary>
         void ComponentManager_ComponentsFinishedLoading()
         {
+            // Without the data folder LoadConfigurators has shown its error and read no gases
+            // list; the pane then stays empty.
+            if (App.ComponentManager.XGases == null)
+                return;
             // Descendants() walks every nested element, so an element is picked at any depth
             // whenever it has a child Type element whose text is exactly "Gas". The comparison is
             // case sensitive.

@@ -447,10 +447,11 @@ namespace CalsaNex
 
         /// <summary>
         /// Runs the outputs ticked in the output dialog in a fixed order: the BOM, the report, then
-        /// the two CAD targets. Three gates come first, after the dialog is hidden: a project whose
+        /// the two CAD targets. Four gates come first, after the dialog is hidden: a project whose
         /// only grid is empty, a project that fails Build, and a project with no Name each stop
-        /// here with a message. A failing output adds a label to VendorsFailed, the later outputs
-        /// still run, and one summary message closes the run.
+        /// here with a message, and a cancelled choice of the results folder stops it silently. A
+        /// failing output adds a label to VendorsFailed, the later outputs still run, and one
+        /// summary message closes the run.
         /// </summary>
         public void outputPackage_OKClicked()
         {
@@ -481,6 +482,10 @@ namespace CalsaNex
                 MPCMessageBox.Show(CalsaNex.Properties.Resources.ProjectMustBeSavedBeforeBuild,CalsaNex.Properties.Resources.AppName, MessageBoxButton.OK);
                 return;
             }
+            // Every output goes under the results folder, which the user picks the first time;
+            // cancelling that dialog builds nothing.
+            if (!UtilityFunctions.GetPathToResults())
+                return;
             // Collects the labels of the outputs that returned false; its count picks which of the
             // two closing messages is shown.
             List<string> VendorsFailed = new List<string>();
@@ -812,7 +817,8 @@ namespace CalsaNex
         /// </summary>
         private void New()
         {
-            this.CloseActiveProject();
+            if (!this.CloseActiveProject())
+                return;
             
             App.Shared.ActiveProject = new MPCProject();
 
@@ -1029,7 +1035,8 @@ namespace CalsaNex
         private void OpenFile(string path)
         {
             // close existing
-            CloseActiveProject();
+            if (!CloseActiveProject())
+                return;
             App.Shared.IsOpeningFile = true;
             MPCProject project = Serializer<MPCProject>.DeSerializeXML(path);
             // FilePath is set to the path the file was read from, not taken from its contents, and
@@ -1086,10 +1093,11 @@ namespace CalsaNex
         /// <summary>
         /// Prompts while there is an unsaved active project. Yes saves and loops, so a cancelled
         /// Save As leaves the project dirty and the prompt appears again. No leaves the loop and
-        /// discards the changes. Cancel returns with the project, grid and cell untouched. After
-        /// the loop, the active cell, grid and project are cleared in that order.
+        /// discards the changes. Cancel returns false with the project, grid and cell untouched.
+        /// After the loop, the active cell, grid and project are cleared in that order, and true
+        /// tells New and OpenFile that they may go on.
         /// </summary>
-        private void CloseActiveProject()
+        private bool CloseActiveProject()
         {
             // save changes?
             while (App.Shared.ActiveProject != null && App.Shared.IsDirty)
@@ -1106,7 +1114,7 @@ namespace CalsaNex
                 else
                 {
                     if (reply == MessageBoxResult.Cancel)
-                        return;
+                        return false;
                     break;
                 }
             }
@@ -1114,6 +1122,7 @@ namespace CalsaNex
             App.Shared.ActiveCell = null;
             App.Shared.ActiveGrid = null;
             App.Shared.ActiveProject = null;
+            return true;
         }
 
 
@@ -1253,7 +1262,12 @@ namespace CalsaNex
         // OPEN SETINGS FORM
         public void SettingsCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            // The results folder is the setting the program reads: the dialog starts at the
+            // current one, and Cancel keeps it.
+            System.Windows.Forms.FolderBrowserDialog dialog = new System.Windows.Forms.FolderBrowserDialog();
+            dialog.SelectedPath = App.Shared.PathToResults;
+            if (dialog.ShowDialog() == System.Windows.Forms.DialogResult.OK)
+                App.Shared.PathToResults = dialog.SelectedPath;
         }
 
         public void SettingsCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)
@@ -1732,7 +1746,8 @@ namespace CalsaNex
         // SCHEMATIC MODE
         public void SchematicModeCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            if (App.Shared.ActiveGrid != null)
+                App.Shared.ActiveGrid.Mode = GridMode.SchematicDesign;
         }
 
         public void SchematicModeCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)
@@ -1758,7 +1773,8 @@ namespace CalsaNex
         // REAL VIEW MODE
         public void RealViewModeCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            if (App.Shared.ActiveGrid != null)
+                App.Shared.ActiveGrid.Mode = GridMode.RealView;
         }
 
         public void RealViewModeCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)
@@ -1770,7 +1786,8 @@ namespace CalsaNex
         // Flow Analysis ENGINEERING MODE
         public void EngineeringCalculationsModeCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            if (App.Shared.ActiveGrid != null)
+                App.Shared.ActiveGrid.Mode = GridMode.EngineeringAnalysis;
         }
 
         public void EngineeringCalculationsModeCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)
@@ -1782,7 +1799,15 @@ namespace CalsaNex
         // LAYER
         public void LayerCommandExecute(object sender, ExecutedRoutedEventArgs e)
         {
-
+            // Layer1Command..Layer6Command toggle, in that order, the mounting block, manifold,
+            // substrate, component, BOM number and grid line layers of the real view.
+            DependencyProperty[] layers = { AppShared.IsMountingBlockLayerVisibleProperty, AppShared.IsManifoldLayerVisibleProperty, AppShared.IsSubstrateLayerVisibleProperty,
+                                            AppShared.IsComponentLayerVisibleProperty, AppShared.IsBOMNumberLayerVisibleProperty, AppShared.IsGridLineLayerVisibleProperty };
+            for (int i = 0; i < layers.Length; i++)
+            {
+                if (e.Command == this.FindResource("Layer" + (i + 1) + "Command"))
+                    App.Shared.SetValue(layers[i], !(bool)App.Shared.GetValue(layers[i]));
+            }
         }
 
         public void LayerCommandCanExecute(object sender, CanExecuteRoutedEventArgs e)

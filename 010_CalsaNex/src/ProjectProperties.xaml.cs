@@ -1,6 +1,6 @@
 /*
- * A project properties panel whose OK button writes the active project's name into the name box
- * and then raises OKClicked so the host can react, for example by closing the panel.
+ * A project properties panel bound to the active project (its name box follows the project's
+ * name); the OK button raises OKClicked so the host can react, for example by closing the panel.
  */
 using System.Windows;
 using System.Windows.Controls;
@@ -21,10 +21,6 @@ namespace CalsaNex
 
         public void btnOK_Click(object sender, RoutedEventArgs e)
         {
-            // The box is filled from App.Shared.ActiveProject.Name, which has to be set before OK
-            // is clicked; no text typed in the boxes is read here.
-            tbProjectName.Text = App.Shared.ActiveProject.Name;
-
             if (OKClicked != null)
             {
                 OKClicked();
