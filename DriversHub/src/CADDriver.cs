@@ -1,11 +1,11 @@
 /*
- * Builds one CAD output of a configuration in its CAD program: a SolidWorks or Inventor assembly
- * (OutputSW, OutputInventor) or an AutoCAD drawing (OutputAutoCad). The program is reached through
- * Engine's SWUtilities, InventorUtilities and ACADUtilities; the template is opened, the output's
- * positioned components, blocks and texts are added, and the model is saved in the destination
- * folder under the output's name with the template's extension. The output's rule events run at
- * each step as their names say. Path checks, the template search and the log come from
- * OutputDriver; every failure is logged as an error, nothing is thrown.
+ * Builds one CAD output of a configuration in its CAD program: a SolidWorks assembly (OutputSW) or
+ * an AutoCAD drawing (OutputAutoCad). The program is reached through CreateObject and Engine's
+ * ACADUtilities; the template is opened, the output's positioned components, blocks and texts are
+ * added, and the model is saved in the destination folder under the output's name with the
+ * template's extension. The output's rule events run at each step as their names say. Path checks,
+ * the template search and the log come from OutputDriver; every failure is logged as an error,
+ * nothing is thrown.
  */
 using System;
 using System.IO;
@@ -42,10 +42,6 @@ namespace DriversHub
                 {
                     return BuildSolidWorks((OutputSW)m_mainProject);
                 }
-                if (m_mainProject is OutputInventor)
-                {
-                    return BuildInventor((OutputInventor)m_mainProject);
-                }
                 return BuildAutoCad((OutputAutoCad)m_mainProject);
             }
             catch (Exception ex)
@@ -81,12 +77,25 @@ namespace DriversHub
             if (modify)
             {
                 MathUtility math = (MathUtility)swApp.GetMathUtility();
+                // With CopyAllComponents each model is copied once into the destination folder and
+                // the assembly uses the copy, so all its documents end up in that one folder.
+                if (output.CopyAllComponents)
+                {
+                    foreach (string file in output.OutputFields.OfType<CADDynamicComponentField>().Select(f => f.FilePath).Distinct())
+                    {
+                        File.Copy(file, Path.Combine(m_destinationPath, Path.GetFileName(file)), true);
+                    }
+                }
                 foreach (CADDynamicComponentField field in output.OutputFields.OfType<CADDynamicComponentField>())
                 {
+                    string path = output.CopyAllComponents ? Path.Combine(m_destinationPath, Path.GetFileName(field.FilePath)) : field.FilePath;
+                    // SolidWorks adds only a model it has loaded: it is opened silently first.
+                    swApp.OpenDoc6(path, Path.GetExtension(path).ToLower() == ".sldprt" ? (int)swDocumentTypes_e.swDocPART : (int)swDocumentTypes_e.swDocASSEMBLY, (int)swOpenDocOptions_e.swOpenDocOptions_Silent, field.PartFamilyName, ref errors, ref warnings);
                     // Added at the origin with the named configuration, then moved by a transform:
-                    // nine rotation values, the translation, the scale 1 and three unused values.
-                    Component2 component = ((AssemblyDoc)model).AddComponent5(field.FilePath, 0, field.PartFamilyName, false, "", 0, 0, 0);
-                    double[] transform = Rotation(field).Concat(new double[] { field.XPos, field.YPos, field.ZPos, 1, 0, 0, 0 }).ToArray();
+                    // nine rotation values, the translation (the positions are in inches, SolidWorks
+                    // takes metres), the scale 1 and three unused values.
+                    Component2 component = ((AssemblyDoc)model).AddComponent5(path, 0, field.PartFamilyName, false, "", 0, 0, 0);
+                    double[] transform = Rotation(field).Concat(new double[] { field.XPos * 0.0254, field.YPos * 0.0254, field.ZPos * 0.0254, 1, 0, 0, 0 }).ToArray();
                     component.Transform2 = (MathTransform)math.CreateTransform(transform);
                     output.RaiseOnModifyDynComponentEvent(ref component);
                 }
@@ -101,58 +110,6 @@ namespace DriversHub
             if (output.CloseAllDocs)
             {
                 swApp.CloseAllDocuments(true);
-            }
-            return !m_isBuildError;
-        }
-        #endregion
-
-        #region Inventor
-        private bool BuildInventor(OutputInventor output)
-        {
-            string template = output.FilePath;
-            if (!LoadConfiguration(output, ref template))
-            {
-                return false;
-            }
-            Inventor.Application invApp = InventorUtilities.GetOrCreateInventor();
-            if (invApp == null)
-            {
-                return false;
-            }
-            invApp.Visible = !output.HideCADApplication;
-            Inventor.Document model = invApp.Documents.Open(template, !output.HideCADApplication);
-            if (model == null)
-            {
-                Log(output, Engine.Properties.Resources.ErrorOpeningDoc + " " + template, LogMessageType.Error);
-                return false;
-            }
-            output.RaiseOnLoadMainComponentEvent(ref model);
-
-            bool modify = true;
-            output.RaiseOnStartModifyDynComponentsEvent(ref modify);
-            if (modify)
-            {
-                Inventor.TransientGeometry geometry = invApp.TransientGeometry;
-                foreach (CADDynamicComponentField field in output.OutputFields.OfType<CADDynamicComponentField>())
-                {
-                    // The rotation's rows are the component's axes, placed at its position.
-                    double[] r = Rotation(field);
-                    Inventor.Matrix placement = geometry.CreateMatrix();
-                    placement.SetCoordinateSystem(geometry.CreatePoint(field.XPos, field.YPos, field.ZPos), geometry.CreateVector(r[0], r[1], r[2]), geometry.CreateVector(r[3], r[4], r[5]), geometry.CreateVector(r[6], r[7], r[8]));
-                    Inventor.ComponentOccurrence component = ((Inventor.AssemblyDocument)model).ComponentDefinition.Occurrences.Add(field.FilePath, placement);
-                    output.RaiseOnModifyDynComponentEvent(ref component);
-                }
-                output.RaiseOnEndModifyDynComponentsEvent();
-            }
-
-            string target = TargetPath(output, template);
-            if (target != null)
-            {
-                model.SaveAs(target, false);
-            }
-            if (output.CloseAllDocs)
-            {
-                invApp.Documents.CloseAll(false);
             }
             return !m_isBuildError;
         }

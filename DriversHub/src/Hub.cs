@@ -3,7 +3,7 @@
  * ends its initialisation, so that the output field rules and the output actions run first (the
  * DriverHub branch of ConfiguratorProject). Each enabled output is then handed to its driver:
  * OutputExcel to OfficeDriver.ExcelDriver, OutputWord to OfficeDriver.WordDriver, and the CAD
- * outputs (OutputSW, OutputInventor, OutputAutoCad) to CADDriver. Every driver writes into the
+ * outputs (OutputSW, OutputAutoCad) to CADDriver. Every driver writes into the
  * given folder; a driver that logged an error shows its log to the user.
  */
 using System;
@@ -48,11 +48,11 @@ namespace DriversHub
                         ShowLog(driver, Engine.Properties.Resources.WordResultsLog);
                     }
                 }
-                else if (output is OutputSW || output is OutputInventor || output is OutputAutoCad)
+                else if (output is OutputSW || output is OutputAutoCad)
                 {
                     CADDriver driver = new CADDriver(output, destinationPath);
                     driver.Generate();
-                    ShowLog(driver, output is OutputSW ? Engine.Properties.Resources.SWResultsLog : output is OutputInventor ? Engine.Properties.Resources.InventorResultsLog : Engine.Properties.Resources.ACADResultsLog);
+                    ShowLog(driver, output is OutputSW ? Engine.Properties.Resources.SWResultsLog : Engine.Properties.Resources.ACADResultsLog);
                 }
             }
         }

@@ -33,14 +33,6 @@ namespace Inventor
         }
 
         /// <summary>
-        /// Without the host there is no geometry to create.
-        /// </summary>
-        public TransientGeometry TransientGeometry
-        {
-            get { return null; }
-        }
-
-        /// <summary>
         /// Opens no file: without the host program the document can't be read.
         /// </summary>
         private class ClosedDocuments : Documents
@@ -49,20 +41,12 @@ namespace Inventor
             {
                 return null;
             }
-
-            /// <summary>
-            /// Nothing is open, so there is nothing to close.
-            /// </summary>
-            public void CloseAll(bool unreferencedOnly)
-            {
-            }
         }
     }
 
     public interface Documents
     {
         Document Open(string fullDocumentName, bool openVisible);
-        void CloseAll(bool unreferencedOnly);
     }
 
     public enum DocumentTypeEnum
@@ -74,7 +58,6 @@ namespace Inventor
     public interface Document
     {
         DocumentTypeEnum DocumentType { get; }
-        void SaveAs(string fileName, bool saveCopyAs);
         BrowserPanes BrowserPanes { get; }
     }
 
@@ -117,7 +100,6 @@ namespace Inventor
     public interface ComponentOccurrences : IEnumerable
     {
         ComponentOccurrence this[int index] { get; }
-        ComponentOccurrence Add(string fullDocumentName, Matrix position);
     }
 
     public interface ComponentOccurrence
@@ -182,26 +164,6 @@ namespace Inventor
     }
 
     public interface UnitsOfMeasure
-    {
-    }
-
-    public interface TransientGeometry
-    {
-        Matrix CreateMatrix();
-        Point CreatePoint(double xCoord, double yCoord, double zCoord);
-        Vector CreateVector(double xCoord, double yCoord, double zCoord);
-    }
-
-    public interface Matrix
-    {
-        void SetCoordinateSystem(Point origin, Vector xAxis, Vector yAxis, Vector zAxis);
-    }
-
-    public interface Point
-    {
-    }
-
-    public interface Vector
     {
     }
 }

@@ -1,9 +1,16 @@
 /*
  * Stands in for the SolidWorks interop assembly (SolidWorks.Interop.sldworks): the application and
- * the document, selection and model objects that Engine and DriversHub use. No CAD host runs here, so the
- * application has no active document, opens nothing and loads no add-in; the other types are the
- * interfaces that the host's objects would implement.
+ * the document, selection and model objects that Engine and DriversHub use. No CAD host runs here:
+ * the application opens a file that exists as a document that holds the components added to it
+ * (model, configuration, transform) and saves as a plain-text list of them; it reads nothing of the
+ * file, makes no document active and loads no add-in. The other types are the interfaces that the
+ * host's objects would implement.
  */
+using System;
+using System.Collections.Generic;
+using System.Globalization;
+using System.IO;
+using System.Linq;
 using System.Runtime.InteropServices;
 
 namespace SolidWorks.Interop.sldworks
@@ -34,12 +41,14 @@ namespace SolidWorks.Interop.sldworks
     [ProgId("SldWorks.Application")]
     public class SldWorksClass : SldWorks
     {
+        private readonly List<OpenDocument> m_documents = new List<OpenDocument>();
+
         public bool Visible { get; set; }
 
         public bool UserControl { get; set; }
 
         /// <summary>
-        /// No document is ever open.
+        /// No document is made active: the stand-in has no window to show one in.
         /// </summary>
         public object ActiveDoc
         {
@@ -47,13 +56,34 @@ namespace SolidWorks.Interop.sldworks
         }
 
         /// <summary>
-        /// Opens nothing: errors receives the generic load error (1) and no document is returned.
+        /// Opens a file that exists as a document of the given type, or gives the document already
+        /// open from it; for a missing file errors receives the generic load error (1) and no
+        /// document is returned.
         /// </summary>
         public ModelDoc2 OpenDoc6(string fileName, int type, int options, string configuration, ref int errors, ref int warnings)
         {
-            errors = 1;
             warnings = 0;
-            return null;
+            if (!File.Exists(fileName))
+            {
+                errors = 1;
+                return null;
+            }
+            errors = 0;
+            OpenDocument document = FindDocument(fileName);
+            if (document == null)
+            {
+                document = new OpenDocument(this, fileName, type);
+                m_documents.Add(document);
+            }
+            return document;
+        }
+
+        /// <summary>
+        /// The document open from this file, or null.
+        /// </summary>
+        internal OpenDocument FindDocument(string fileName)
+        {
+            return m_documents.FirstOrDefault(d => string.Equals(Path.GetFullPath(d.GetPathName()), Path.GetFullPath(fileName), StringComparison.OrdinalIgnoreCase));
         }
 
         public object ActivateDoc(string name)
@@ -90,19 +120,193 @@ namespace SolidWorks.Interop.sldworks
         }
 
         /// <summary>
-        /// Without the host there is no math utility.
+        /// Makes the transforms that components are placed by.
         /// </summary>
         public object GetMathUtility()
+        {
+            return new TransformUtility();
+        }
+
+        /// <summary>
+        /// Closes every open document, saved or not.
+        /// </summary>
+        public bool CloseAllDocuments(bool includeUnsaved)
+        {
+            m_documents.Clear();
+            return true;
+        }
+    }
+
+    /// <summary>
+    /// A document opened from a file. It holds the components added to it, and SaveAs3 writes them
+    /// as a plain-text list. Nothing of the file is read, so its selection, configurations,
+    /// extension data and box are not available.
+    /// </summary>
+    internal class OpenDocument : ModelDoc2, AssemblyDoc
+    {
+        private const string NotRead = "The SolidWorks stand-in reads nothing of the file.";
+        private readonly SldWorksClass m_app;
+        private readonly int m_type;
+        private readonly List<AddedComponent> m_components = new List<AddedComponent>();
+        private string m_pathName;
+
+        public OpenDocument(SldWorksClass app, string pathName, int type)
+        {
+            m_app = app;
+            m_pathName = pathName;
+            m_type = type;
+        }
+
+        int ModelDoc2.GetType()
+        {
+            return m_type;
+        }
+
+        public string GetPathName()
+        {
+            return m_pathName;
+        }
+
+        /// <summary>
+        /// As in SolidWorks, the model must be loaded (opened) first; otherwise nothing is added
+        /// and null is returned. The component starts moved to (x, y, z).
+        /// </summary>
+        public Component2 AddComponent5(string compName, int configOption, string configuration, bool useConfigForPartReferences, string partReferenceConfiguration, double x, double y, double z)
+        {
+            OpenDocument model = m_app.FindDocument(compName);
+            if (model == null)
+            {
+                return null;
+            }
+            AddedComponent component = new AddedComponent(model, configuration, m_components.Count(c => c.IGetModelDoc() == model) + 1, new Transform(new double[] { 1, 0, 0, 0, 1, 0, 0, 0, 1, x, y, z, 1, 0, 0, 0 }));
+            m_components.Add(component);
+            return component;
+        }
+
+        /// <summary>
+        /// Writes newName as text: this document's file, then one line per component with its
+        /// model, configuration and transform; the document is then newName's. Returns 0, no error.
+        /// </summary>
+        public int SaveAs3(string newName, int saveAsVersion, int options)
+        {
+            List<string> lines = new List<string>() { "Document " + m_pathName };
+            lines.AddRange(m_components.Select(c => c.ToString()));
+            File.WriteAllLines(newName, lines);
+            m_pathName = newName;
+            return 0;
+        }
+
+        object ModelDoc2.SelectionManager
+        {
+            get { throw new NotSupportedException(NotRead); }
+        }
+
+        SelectionMgr ModelDoc2.ISelectionManager
+        {
+            get { throw new NotSupportedException(NotRead); }
+        }
+
+        object ModelDoc2.Extension
+        {
+            get { throw new NotSupportedException(NotRead); }
+        }
+
+        object ModelDoc2.IGetActiveConfiguration()
+        {
+            throw new NotSupportedException(NotRead);
+        }
+
+        int ModelDoc2.GetConfigurationCount()
+        {
+            throw new NotSupportedException(NotRead);
+        }
+
+        object ModelDoc2.GetConfigurationNames()
+        {
+            throw new NotSupportedException(NotRead);
+        }
+
+        object AssemblyDoc.GetBox(int options)
+        {
+            throw new NotSupportedException(NotRead);
+        }
+    }
+
+    /// <summary>
+    /// A component added to an assembly at its top level: its model, configuration and transform.
+    /// </summary>
+    internal class AddedComponent : Component2
+    {
+        private readonly OpenDocument m_model;
+        private readonly string m_configuration;
+        private readonly int m_instance;
+
+        public AddedComponent(OpenDocument model, string configuration, int instance, MathTransform transform)
+        {
+            m_model = model;
+            m_configuration = configuration;
+            m_instance = instance;
+            Transform2 = transform;
+        }
+
+        /// <summary>
+        /// The model's name and its instance number, as "Valve-2".
+        /// </summary>
+        public string Name2
+        {
+            get { return Path.GetFileNameWithoutExtension(m_model.GetPathName()) + "-" + m_instance; }
+        }
+
+        public MathTransform Transform2 { get; set; }
+
+        /// <summary>
+        /// A component at the top level has no parent component.
+        /// </summary>
+        public Component2 GetParent()
         {
             return null;
         }
 
-        /// <summary>
-        /// No document is open, so closing all of them succeeds.
-        /// </summary>
-        public bool CloseAllDocuments(bool includeUnsaved)
+        public bool IsSuppressed()
         {
-            return true;
+            return false;
+        }
+
+        public ModelDoc2 IGetModelDoc()
+        {
+            return m_model;
+        }
+
+        public override string ToString()
+        {
+            return "Component " + Name2 + " " + m_model.GetPathName() + " configuration \"" + m_configuration + "\" transform " + Transform2;
+        }
+    }
+
+    internal class TransformUtility : MathUtility
+    {
+        /// <summary>
+        /// A transform of the sixteen values: nine rotation values, the translation, the scale and
+        /// three unused values.
+        /// </summary>
+        public object CreateTransform(object arrayData)
+        {
+            return new Transform((double[])arrayData);
+        }
+    }
+
+    internal class Transform : MathTransform
+    {
+        private readonly double[] m_arrayData;
+
+        public Transform(double[] arrayData)
+        {
+            m_arrayData = arrayData;
+        }
+
+        public override string ToString()
+        {
+            return string.Join(" ", m_arrayData.Select(v => v.ToString(CultureInfo.InvariantCulture)));
         }
     }
 

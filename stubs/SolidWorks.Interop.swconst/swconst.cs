@@ -17,7 +17,7 @@ namespace SolidWorks.Interop.swconst
     }
 
     /// <summary>
-    /// Load error codes; the stand-in application reports swGenericError for every open.
+    /// Load error codes; the stand-in application reports swGenericError for a missing file.
     /// </summary>
     public enum swFileLoadError_e
     {
