@@ -216,16 +216,6 @@ namespace CalsaNexInterfaces
         BranchIO,
         Inlet,
         MCSelector1,
-        ISOOff,
-        ISONo,
-        EndNo,
-        IOForward,
-        IOBasepackTube,
-        MULTIBotInline,
-        MULTITopInline,
-        ConnectorIn,
-        ConnectorOut,
-        ConnectorPurge,
         TOnOffP_2Function,
         TOnOffP_2FunctionVac,
         TOnOffP_2FunctionLP,
@@ -317,7 +307,18 @@ namespace CalsaNexInterfaces
         SSVABCX = SSV,
         SSVFunctionality = SSV,
         NffMixer = SSV,
-        CLOSED = Closed
+        CLOSED = Closed,
+        // e16d: SchemSelectBox's names
+        ISOOff = Spool,
+        ISONo = ManSpool,
+        EndNo = EndThru,
+        IOForward = IOUp,
+        IOBasepackTube = IODown,
+        MULTIBotInline = MultiPosition,
+        MULTITopInline = SSV,
+        ConnectorIn = EndRight,
+        ConnectorOut = EndLeft,
+        ConnectorPurge = ChannelContinuation,
     }
 
     /// <summary>
