@@ -131,6 +131,13 @@ namespace CalsaNex
         /// </summary>
         private void Branch(SchematicCell cell, SchematicCell originalFlowSource, Side entrance)
         {
+            // An exit past the grid's edge has no neighbour (GetAdjacentCell gives null), so the
+            // walk ends there.
+            if (cell == null)
+            {
+                return;
+            }
+
             // "open" lists hold sections and exits reached whatever the cell's state. "on" and
             // "off" lists hold those reached only in the matching state. An entrance the cell's
             // table does not handle leaves all six empty, which ends the walk here.

@@ -697,8 +697,8 @@ namespace CalsaNex
 
         /// <summary>
         /// Opens one of two edit popups for a double-clicked cell, placed at the mouse position
-        /// within gridMain with the cell as DataContext; IO and BranchIO cells get the IO popup,
-        /// every other cell gets the component popup.
+        /// within gridMain with the cell as DataContext; the four IO layouts (IO, IODown, BranchIO,
+        /// IORight), the flow sources, get the IO popup, every other cell gets the component popup.
         /// </summary>
         private void CellDoubleClick(int row, int col)
         {
@@ -708,7 +708,7 @@ namespace CalsaNex
             var c = (SchematicCell)SchematicGridObject.Cell(row, col);
 
 
-            if (c.Functionality == Schem.IO || c.Functionality == Schem.BranchIO)
+            if (c.Functionality == Schem.IO || c.Functionality == Schem.IODown || c.Functionality == Schem.BranchIO || c.Functionality == Schem.IORight)
             {
                 popupIO.DataContext = c;
                 popupIO.PlacementRectangle = new Rect(Mouse.GetPosition(gridMain).X, Mouse.GetPosition(gridMain).Y, 0, 0);
