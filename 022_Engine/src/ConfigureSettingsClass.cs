@@ -94,6 +94,26 @@ namespace Engine
             set { SetField(ref m_groupForeground, value); }
         }
 
+        private Brush m_disabledGroupBrush = new SolidColorBrush(Color.FromRgb(0xF0,0xF0,0xF0));
+        /// <summary>
+        /// The frame of a disabled group of fields.
+        /// </summary>
+        public Brush DisabledGroupBrush
+        {
+            get { return m_disabledGroupBrush; }
+            set { SetField(ref m_disabledGroupBrush, value); }
+        }
+
+        private Brush m_disabledGroupForeground = new SolidColorBrush(Colors.Gray);
+        /// <summary>
+        /// The text colour of a disabled group's caption.
+        /// </summary>
+        public Brush DisabledGroupForeground
+        {
+            get { return m_disabledGroupForeground; }
+            set { SetField(ref m_disabledGroupForeground, value); }
+        }
+
         private Brush m_validControlBackground = new SolidColorBrush(Colors.White);
         /// <summary>
         /// The background of a field control whose value is valid.
@@ -102,6 +122,16 @@ namespace Engine
         {
             get { return m_validControlBackground; }
             set { SetField(ref m_validControlBackground, value); }
+        }
+
+        private Brush m_invalidControlBackground = new SolidColorBrush(Color.FromRgb(0xFF,0xCC,0xCC));
+        /// <summary>
+        /// The background of a field control whose value is not valid.
+        /// </summary>
+        public Brush InvalidControlBackground
+        {
+            get { return m_invalidControlBackground; }
+            set { SetField(ref m_invalidControlBackground, value); }
         }
 
         private Brush m_controlForeground = new SolidColorBrush(Colors.Black);

@@ -332,6 +332,9 @@ namespace Engine
                 gridDown.MouseEnter += new MouseEventHandler(gridBtnUp_MouseEnter);
                 gridDown.MouseLeave += new MouseEventHandler(gridBtnUp_MouseLeave);
             }
+            // ParentField is set before the template exists, so the arrows are shown or hidden
+            // for its data type here.
+            RefreshArrowsVisibilityBasedOnDataType();
         }
 
         // Decrements the value by one step, applies the pressed color to the arrow, and raises
