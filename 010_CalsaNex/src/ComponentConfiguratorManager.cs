@@ -569,7 +569,8 @@ namespace CalsaNex
         {
             foreach (ConfiguratorProject c in this.Components.Values)
             {
-                foreach (Schem s in Enum.GetValues(typeof(Schem)))
+                // A value with second names is listed once a name; it is evaluated once.
+                foreach (Schem s in Enum.GetValues(typeof(Schem)).Cast<Schem>().Distinct())
                 {
                     AllowFunctionalityTable[c.Name + "_" + s.ToString()] = DoesCompConfigAllowFunctionality(s, c.Name);
                     this.Flush();
