@@ -481,9 +481,9 @@ namespace Engine {
         /// The current color of the group
         /// </summary>
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
-        public System.Windows.Media.Color GroupBrush {
+        public System.Windows.Media.Brush GroupBrush {
             get {
-                return (System.Windows.Media.Color)GetValue(GroupBrushProperty);
+                return (System.Windows.Media.Brush)GetValue(GroupBrushProperty);
             }
             set {
                 SetValue(GroupBrushProperty, value);
@@ -502,9 +502,9 @@ namespace Engine {
         /// The current foreground brush of the group
         /// </summary>
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
-        public System.Windows.Media.Color GroupForeground {
+        public System.Windows.Media.Brush GroupForeground {
             get {
-                return (System.Windows.Media.Color)GetValue(GroupForegroundProperty);
+                return (System.Windows.Media.Brush)GetValue(GroupForegroundProperty);
             }
             set {
                 SetValue(GroupForegroundProperty, value);
