@@ -345,15 +345,15 @@ namespace CalsaNex
                                     // returned for the whole component, and SSV cells with an
                                     // SSVFunctionality name. All other cells use their own Schem
                                     // name.
-                                    schematicName = GetDeclaredName(typeof(Schem), UtilityFunctions.GetMultiPositionFunctionality(cell));
+                                    schematicName = UtilityFunctions.GetDeclaredName(typeof(Schem), UtilityFunctions.GetMultiPositionFunctionality(cell));
                                 }
                                 else if (cell.Functionality == Schem.SSV)
                                 {
-                                    schematicName = GetDeclaredName(typeof(SSVFunctionality), UtilityFunctions.GetSSVFunctionality(cell));
+                                    schematicName = UtilityFunctions.GetDeclaredName(typeof(SSVFunctionality), UtilityFunctions.GetSSVFunctionality(cell));
                                 }
                                 else
                                 {
-                                    schematicName = GetDeclaredName(typeof(Schem), cell.Functionality);
+                                    schematicName = UtilityFunctions.GetDeclaredName(typeof(Schem), cell.Functionality);
                                 }
                                 // A null name, which GetDeclaredName returns for an undefined value,
                                 // or "Empty" means no symbol is drawn for the cell.
@@ -593,21 +593,6 @@ namespace CalsaNex
                 MPCMessageBox.Show(Properties.Resources.ExcelGenerationFailed + Environment.NewLine + ex.Message, Properties.Resources.AppName, MessageBoxButton.OK, MessageBoxImage.Warning);
                 return false;
             }
-        }
-
-        /// <summary>
-        /// The name a value is declared with first, which the symbol files are named after.
-        /// Enum.GetName may give one of the value's second names instead (ConnectorWithOrifice_V
-        /// for TBotLeft). Null for an undefined value, as from Enum.GetName.
-        /// </summary>
-        private static string GetDeclaredName(Type enumType, object value)
-        {
-            foreach (System.Reflection.FieldInfo field in enumType.GetFields(System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.Static))
-            {
-                if (field.GetValue(null).Equals(value))
-                    return field.Name;
-            }
-            return null;
         }
     }
 }

@@ -796,7 +796,7 @@ namespace CalsaNex
             int counter = 1;
             while (loop)
             {
-                SchematicCell below = grid.Cell(row + counter, col) as SchematicCell;
+                SchematicCell below = row + counter > grid.Rows ? null : grid.Cell(row + counter, col) as SchematicCell;
                 // Running past the last row means no end was found for the chain, so the starting
                 // cell is flagged.
                 if (row + counter > grid.Rows)

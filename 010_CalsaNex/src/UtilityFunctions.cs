@@ -359,6 +359,27 @@ namespace CalsaNex
             return false;
         }
         /// <summary>
+        /// The name a value is declared with first, which the symbol files are named after and the
+        /// layout picker shows; with names given (the multi-position picks), the first of them the
+        /// value carries, else the declared one. Enum.GetName and ToString may give any of a value's
+        /// second names (ConnectorWithOrifice_V for TBotLeft). Null for an undefined value.
+        /// </summary>
+        public static string GetDeclaredName(Type enumType, object value, params string[] names)
+        {
+            string declared = null;
+            foreach (FieldInfo field in enumType.GetFields(BindingFlags.Public | BindingFlags.Static))
+            {
+                if (!field.GetValue(null).Equals(value))
+                    continue;
+                if (names.Contains(field.Name))
+                    return field.Name;
+                if (declared == null)
+                    declared = field.Name;
+            }
+            return declared;
+        }
+
+        /// <summary>
         /// Returns true if the functionality is manifold
         /// </summary>
         /// <param name="schem"></param>
