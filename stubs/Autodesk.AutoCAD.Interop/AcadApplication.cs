@@ -16,6 +16,8 @@ namespace Autodesk.AutoCAD.Interop
     /// <summary>
     /// The application object that the ProgID "AutoCAD.Application.18" creates.
     /// </summary>
+    [ComVisible(true)]
+    [Guid("30AAEDA9-A895-4BBE-BD5D-4B621F04E041")]
     [ProgId("AutoCAD.Application.18")]
     public class AcadApplication
     {

@@ -12,6 +12,7 @@ using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
+using Microsoft.Win32;
 
 namespace SolidWorks.Interop.sldworks
 {
@@ -38,9 +39,13 @@ namespace SolidWorks.Interop.sldworks
     /// The application object that CreateObject("SldWorks.Application") and new SldWorksClass()
     /// give.
     /// </summary>
+    [ComVisible(true)]
+    [Guid("8982FD45-D7CF-4E20-BFC0-54A0E7E05744")]
     [ProgId("SldWorks.Application")]
     public class SldWorksClass : SldWorks
     {
+        private const string VersionKey = @"SOFTWARE\Classes\SldWorks.Application.15";
+
         private readonly List<OpenDocument> m_documents = new List<OpenDocument>();
 
         public bool Visible { get; set; }
@@ -134,6 +139,31 @@ namespace SolidWorks.Interop.sldworks
         {
             m_documents.Clear();
             return true;
+        }
+
+        /// <summary>
+        /// Called by regasm: registers the class also as "SldWorks.Application.15", the versioned
+        /// ProgID that Engine reads the installed SolidWorks version from.
+        /// </summary>
+        [ComRegisterFunction]
+        private static void RegisterVersion(Type type)
+        {
+            // 15 (SolidWorks 2007) is the version the program asks for.
+            using (RegistryKey key = Registry.LocalMachine.CreateSubKey(VersionKey))
+            using (RegistryKey clsid = key.CreateSubKey("CLSID"))
+            {
+                key.SetValue("", "SolidWorks stand-in");
+                clsid.SetValue("", type.GUID.ToString("B"));
+            }
+        }
+
+        /// <summary>
+        /// Called by regasm /u: removes the versioned ProgID, if there.
+        /// </summary>
+        [ComUnregisterFunction]
+        private static void UnregisterVersion(Type type)
+        {
+            Registry.LocalMachine.DeleteSubKeyTree(VersionKey, false);
         }
     }
 
