@@ -609,7 +609,7 @@ namespace CalsaNex
             string key = compName + "_" + functionality.ToString();
             if (!this.AllowFunctionalityTable.ContainsKey(key))
             {
-                MPCMessageBox.Show(String.Format(Properties.Resources.ErrorComponentFunctionalityPairNotFoundFORMAT, key));
+                MPCMessageBox.Show(String.Format(Properties.Resources.ErrorComponentFunctionalityPairNotFoundFORMAT, compName + "_" + UtilityFunctions.GetDeclaredName(typeof(Schem), functionality)));
                 return false;
             }
             return this.AllowFunctionalityTable[key];

@@ -2252,7 +2252,7 @@ namespace CalsaNex
             // Functionality, which fires no change because the value is the same.
             for (int cellNum = 0; cellNum <= Positions - 1; cellNum++)
             {
-                if (cellNum > ParentGrid.Rows)
+                if (Row + cellNum > ParentGrid.Rows)
                     return;
                 var cell = (ParentGrid.Cell(Row + cellNum, Column)) as SchematicCell;
                 // MCRoot is set before Functionality so that, when the tail cell's functionality
@@ -2287,7 +2287,7 @@ namespace CalsaNex
 
             for (int cellNum = 0; cellNum <= Streams + 2 + arvPins - 1; cellNum++)
             {
-                if (cellNum > ParentGrid.Columns)
+                if (Column + cellNum > ParentGrid.Columns)
                     return;
                 var cell = (ParentGrid.Cell(Row, Column + cellNum)) as SchematicCell;
                 cell.MCRoot = new RowCol { Row = Row, Column = Column };
@@ -2405,7 +2405,7 @@ namespace CalsaNex
                 // cleared and ends the walk. Example: start at row 2, through at rows 3 and 4, end
                 // at row 5 clears rows 3, 4 and 5 and returns. Any other cell on the way is passed
                 // over, and the walk stops after the last grid row.
-                do
+                while (Row + NextCell <= ParentGrid.Rows)
                 {
                     var cell = (ParentGrid.Cell(Row + NextCell, Column) as SchematicCell);
 
@@ -2423,7 +2423,6 @@ namespace CalsaNex
 
                     NextCell++;
                 }
-                while (Row + NextCell <= ParentGrid.Rows);
             }
             else if (IsInlineEnd)
             {
@@ -2433,7 +2432,7 @@ namespace CalsaNex
 
                 // Mirror of the downward walk: from an end cell it moves up, clearing through
                 // cells until it meets the start, and stops after row 1.
-                do
+                while (Row - NextCell >= 1)
                 {
                     var cell = (ParentGrid.Cell(Row - NextCell, Column) as SchematicCell);
 
@@ -2451,7 +2450,6 @@ namespace CalsaNex
 
                     NextCell++;
                 }
-                while (Row - NextCell >= 1);
             }
         }
 

@@ -367,7 +367,8 @@ namespace CalsaNex
         public static string GetDeclaredName(Type enumType, object value, params string[] names)
         {
             string declared = null;
-            foreach (FieldInfo field in enumType.GetFields(BindingFlags.Public | BindingFlags.Static))
+            // GetFields promises no order; the metadata tokens follow the declaration.
+            foreach (FieldInfo field in enumType.GetFields(BindingFlags.Public | BindingFlags.Static).OrderBy(f => f.MetadataToken))
             {
                 if (!field.GetValue(null).Equals(value))
                     continue;
