@@ -449,7 +449,7 @@ Inherits ConfiguratorProject
 			
 			' Strips the leading "0." to form the suffix, for example 0.025 gives "025" and 0.045
 			' gives "045".
-			Dim orifice As String = Replace(OrificeDiameter.Value.ToString, "0.", "")
+			Dim orifice As String = Replace(System.Convert.ToString(OrificeDiameter.Value, System.Globalization.CultureInfo.InvariantCulture), "0.", "")
 			' Two digits appear when the value has two decimals; padding keeps the suffix three
 			' digits, so 0.05 gives "05" and then "050".
 			If orifice.Length = 2 Then orifice += "0"
