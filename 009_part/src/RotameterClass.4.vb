@@ -1615,7 +1615,9 @@ Partial Public Class RotameterClass
                 ' "RotoG2InletValve180". The symbol name is rebuilt from its base earlier in each
                 ' call, before this suffix is added.
                 CType(Me.xSymbolName, GenericField(Of String)).Value += "180"
-                CType(Me.xACADName, GenericField(Of String)).Value += "180"
+                If Not CType(Me.xACADName, GenericField(Of String)).Value.EndsWith("180") Then
+                    CType(Me.xACADName, GenericField(Of String)).Value += "180"
+                End If
 
             ' Downstream only sets the direction value and adds no suffix, so the names keep the
             ' form they were given above.
