@@ -3,7 +3,7 @@
  * user action, such as clicks, keys, mouse input, painting, layout, resizing and help. The runtime
  * identifies the interface by its GUID. Because the interface is IDispatch-only, each incoming
  * call arrives through IDispatch::Invoke and is matched to a method by its DispId, not by its
- * position. Every event carries the same pair of IDispatch arguments. The delegates in EvviZa.cs
+ * position. Every event carries the same pair of IDispatch arguments. The delegates in _JPreviewPanelEvents.Delegates.cs
  * mirror these methods one for one.
  */
 namespace EvviZa

@@ -13,7 +13,7 @@ namespace EvviZa {
     using System.Runtime.CompilerServices;
     
     
-#if DUPLICATE_COPIES // RadioInput_Dispatch is built from Interop.EvviZa.3.cs, beside its RadioInput and RadioInputClass
+#if DUPLICATE_COPIES // RadioInput_Dispatch is built from RadioComboAndRadioInput.cs, beside its RadioInput and RadioInputClass
     /// <summary>
     /// The Guid is the IID the runtime requests when a COM object is cast to this interface.
     /// InterfaceIsIDispatch routes every call through IDispatch::Invoke by DispId, so declaration
