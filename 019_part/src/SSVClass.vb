@@ -478,9 +478,9 @@ Public Class SSVClass
         Me.xSWName.Value = Me.xPN.ValueAsText + ".sldprt"
 
         'if the ARV port type is MPC then we need to add an M to the part number
-        If (Me.xARV.Value = True And Me.xARVPortType.Value = CType(0, SSVOutletTypeEnum)) Then
-            ' Reached only with the vent on and xARVPortType equal to the enum value converted
-            ' from 0. The M joins the -ARV segment directly, with no hyphen.
+        If (Me.xARV.Value = True And Me.xARVPortType.Value = SSVOutletTypeEnum.MPC) Then
+            ' Reached only with the vent on and xARVPortType equal to SSVOutletTypeEnum.MPC
+            ' (0). The M joins the -ARV segment directly, with no hyphen.
             Me.xPN.Value += "M"
         End If
 
