@@ -547,181 +547,181 @@ Partial Public Class RotameterClass
 
 
         'activeaza butoanele radio si check-boxurile pentru selectia optiunii prin care constructorul simbolui.
-        Select Case CType(Me.xFunctionality, Engine.GenericField(Of Integer)).ValueAsType
+        Select Case Me.xFunctionality.ValueAsType
 
             ' Maps the functionality code to the xAllowFunctionality flag. Every listed code and
             ' the Case Else fallback write False, so the flag is True only when the code equals
             ' MPCFunctionality.Rotameter.
             Case MPCFunctionality.FlowSwitch
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
 
             Case MPCFunctionality.FlowSwitchAdjustable
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLM
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMAdjustable
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMpneumatic
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMelectric
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMfailsafeClosed
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMnonfailsafeClosed
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMfailsafeOpened
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowSwitchLMnonfailsafeOpened
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             ' Unknown is treated like any other non-rotameter code: the flag is cleared rather
             ' than left at its previous value.
             Case MPCFunctionality.Unknown
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowGauge
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowGaugeTransmitter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowGaugeTransmitterV2
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitch
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchAdjustable
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLM
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMAdjustable
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMpneumatic
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMelectric
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowTransmitter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowTransmitterV2
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowTransmitterPressure
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowPressureTransmitter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowGaugeT
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.FlowGaugeR
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.DPFlowGaugeT
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMfailsafeClosed
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMnonfailsafeClosed
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMfailsafeOpened
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.SafetyFlowSwitchLMnonfailsafeOpened
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.TemperatureTransmitter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.TemperatureGauge
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.TemperatureSwitch
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.PressureTransmitter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.TemperaturePressureTransmitter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.PressureGauge
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             Case MPCFunctionality.PressureSwitch
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             ' The one branch that sets the flag. For example, a functionality of Rotameter gives
             ' True, while FlowGauge or MeteringValve gives False.
             Case MPCFunctionality.Rotameter
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = True
+                Me.xAllowFunctionality.Value = True
 
             Case MPCFunctionality.MeteringValve
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
             ' Any code not named in the cases above also clears the flag, so the flag is never
             ' left True from an earlier call.
             Case Else
 
-                CType(Me.xAllowFunctionality, Engine.GenericField(Of Boolean)).Value = False
+                Me.xAllowFunctionality.Value = False
 
         End Select
 
@@ -729,152 +729,152 @@ Partial Public Class RotameterClass
         ' The "M1 Model" entry of the model list is disabled on every call, whatever the custom
         ' flag says, so it cannot be picked from the list. The M1 branch further down still runs
         ' if the field already holds that text.
-        CType(Model, GenericInputField(Of String)).GetValueListItem("M1 Model").IsEnabled = False
+        Model.GetValueListItem("M1 Model").IsEnabled = False
         ' Each standard option field is shown only when IsCustom is False, so in custom mode all
         ' of them are hidden. For standard items several of these fields are narrowed again inside
         ' the block below, so this line sets only the first, coarse rule.
-        CType(Model, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.FlowRangeUnits, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Model.Visible = Not Me.IsCustom.Value
+        Me.FlowRangeUnits.Visible = Not Me.IsCustom.Value
 
         ' These G2 range fields get a provisional visibility here. The standard-item block below
         ' overwrites it and leaves at most one of them visible.
-        CType(Me.FlowRangeG2AirFtH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.FlowRangeG2AirLh, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.FlowRangeG2AirFtH.Visible = Not Me.IsCustom.Value
+        Me.FlowRangeG2AirLh.Visible = Not Me.IsCustom.Value
 
-        CType(Me.FlowRangeG2WaterGalH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.FlowRangeG2WaterLH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.FlowRangeG2WaterGalH.Visible = Not Me.IsCustom.Value
+        Me.FlowRangeG2WaterLH.Visible = Not Me.IsCustom.Value
 
         ' Gasket material keeps this visibility for both models. The G2 limit-switch list next to
         ' it is narrowed later to the G2 model only.
-        CType(Me.GasketMaterial, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.LimitSwitchesG2, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.GasketMaterial.Visible = Not Me.IsCustom.Value
+        Me.LimitSwitchesG2.Visible = Not Me.IsCustom.Value
 
-        CType(Me.LimitSwitchJunctionBoxG2, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.LimitSwitchJunctionBoxG2.Visible = Not Me.IsCustom.Value
         ' The calibration, pressure-test, material-certification, cleaning and metering-valve
         ' options are not changed again below. In standard mode they therefore stay visible for
         ' both models.
-        CType(Me.FivePointCalibrationRecord, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.PressureTestCertificate, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.MaterialCertification, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.OilAndGreaseFreeCleaning, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.TopMountedMeteringValve, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.FivePointCalibrationRecord.Visible = Not Me.IsCustom.Value
+        Me.PressureTestCertificate.Visible = Not Me.IsCustom.Value
+        Me.MaterialCertification.Visible = Not Me.IsCustom.Value
+        Me.OilAndGreaseFreeCleaning.Visible = Not Me.IsCustom.Value
+        Me.TopMountedMeteringValve.Visible = Not Me.IsCustom.Value
 
         ' Same provisional rule for the M1 range fields. The standard-item block reduces them to
         ' the single field that matches both the units and the model.
-        CType(Me.FlowRangeM1AirFtH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.FlowRangeM1AirLh, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.FlowRangeM1AirFtH.Visible = Not Me.IsCustom.Value
+        Me.FlowRangeM1AirLh.Visible = Not Me.IsCustom.Value
 
-        CType(Me.FlowRangeM1WaterGalH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.FlowRangeM1WaterLH, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.FlowRangeM1WaterGalH.Visible = Not Me.IsCustom.Value
+        Me.FlowRangeM1WaterLH.Visible = Not Me.IsCustom.Value
 
-        CType(Me.LimitSwitchesM1, GenericInputField(Of String)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.CertificateOfComplianceM1, GenericInputField(Of Boolean)).Visible = Not CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.LimitSwitchesM1.Visible = Not Me.IsCustom.Value
+        Me.CertificateOfComplianceM1.Visible = Not Me.IsCustom.Value
 
         ' Part number, description and supplier are editable only in custom mode. For standard
         ' items they are read-only because the block below overwrites them on every call.
-        CType(Me.xPN, GenericInputField(Of String)).Enabled = CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.xDescription, GenericInputField(Of String)).Enabled = CType(Me.IsCustom, GenericField(Of Boolean)).Value
-        CType(Me.xSupplier, GenericInputField(Of String)).Enabled = CType(Me.IsCustom, GenericField(Of Boolean)).Value
+        Me.xPN.Enabled = Me.IsCustom.Value
+        Me.xDescription.Enabled = Me.IsCustom.Value
+        Me.xSupplier.Enabled = Me.IsCustom.Value
         'constructorul simbolului
         '------------------------------------------------------------------------	
 
-        CType(Me.xSymbolName, GenericField(Of String)).Value = "Rotameter"
+        Me.xSymbolName.Value = "Rotameter"
 
         ' All derived values are built only for standard items. In custom mode the user's part
         ' number, description and supplier are left as typed, the adapter and drawing-name fields
         ' are not written, and the symbol name stays at the plain base set just above.
-        If CType(Me.IsCustom, GenericField(Of Boolean)).Value = False Then
+        If Me.IsCustom.Value = False Then
             ' A G2 range field is visible only when both the units text and the model text match
             ' exactly. Example: units "Water, L/h" with "G2 Model" shows only FlowRangeG2WaterLH.
             ' With a units text outside the four listed ones, no G2 range field is shown.
-            CType(Me.FlowRangeG2AirFtH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std ft^3/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
-            CType(Me.FlowRangeG2AirLh, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std L/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+            Me.FlowRangeG2AirFtH.Visible = Me.FlowRangeUnits.Value = "Air, std ft^3/h" And Me.Model.Value = "G2 Model"
+            Me.FlowRangeG2AirLh.Visible = Me.FlowRangeUnits.Value = "Air, std L/h" And Me.Model.Value = "G2 Model"
 
-            CType(Me.FlowRangeG2WaterGalH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, U.S. gal/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
-            CType(Me.FlowRangeG2WaterLH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, L/h" And CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+            Me.FlowRangeG2WaterGalH.Visible = Me.FlowRangeUnits.Value = "Water, U.S. gal/h" And Me.Model.Value = "G2 Model"
+            Me.FlowRangeG2WaterLH.Visible = Me.FlowRangeUnits.Value = "Water, L/h" And Me.Model.Value = "G2 Model"
 
             ' The G2 limit-switch list and junction-box option are shown only for the G2 model.
             ' They are hidden whenever the model is M1 or any other text.
-            CType(Me.LimitSwitchesG2, GenericInputField(Of String)).Visible = CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
-            CType(Me.LimitSwitchJunctionBoxG2, GenericInputField(Of Boolean)).Visible = CType(Me.Model, GenericField(Of String)).Value = "G2 Model"
+            Me.LimitSwitchesG2.Visible = Me.Model.Value = "G2 Model"
+            Me.LimitSwitchJunctionBoxG2.Visible = Me.Model.Value = "G2 Model"
 
             ' Mirror of the G2 rules for the M1 model. Because each family also checks the model
             ' text, at most one of the eight range fields is visible at a time.
-            CType(Me.FlowRangeM1AirFtH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std ft^3/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
-            CType(Me.FlowRangeM1AirLh, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Air, std L/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+            Me.FlowRangeM1AirFtH.Visible = Me.FlowRangeUnits.Value = "Air, std ft^3/h" And Me.Model.Value = "M1 Model"
+            Me.FlowRangeM1AirLh.Visible = Me.FlowRangeUnits.Value = "Air, std L/h" And Me.Model.Value = "M1 Model"
 
-            CType(Me.FlowRangeM1WaterGalH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, U.S. gal/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
-            CType(Me.FlowRangeM1WaterLH, GenericInputField(Of String)).Visible = CType(Me.FlowRangeUnits, GenericField(Of String)).Value = "Water, L/h" And CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+            Me.FlowRangeM1WaterGalH.Visible = Me.FlowRangeUnits.Value = "Water, U.S. gal/h" And Me.Model.Value = "M1 Model"
+            Me.FlowRangeM1WaterLH.Visible = Me.FlowRangeUnits.Value = "Water, L/h" And Me.Model.Value = "M1 Model"
 
             ' The M1 limit-switch list and the M1 certificate of compliance appear only for the M1
             ' model.
-            CType(Me.LimitSwitchesM1, GenericInputField(Of String)).Visible = CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
-            CType(Me.CertificateOfComplianceM1, GenericInputField(Of Boolean)).Visible = CType(Me.Model, GenericField(Of String)).Value = "M1 Model"
+            Me.LimitSwitchesM1.Visible = Me.Model.Value = "M1 Model"
+            Me.CertificateOfComplianceM1.Visible = Me.Model.Value = "M1 Model"
 
             ' Only the texts "G2 Model" and "M1 Model" produce a part number. For any other model
             ' text, the part number, description, supplier and drawing names are not rewritten,
             ' and the symbol name stays at the base value set above.
-            If CType(Me.Model, GenericField(Of String)).Value = "G2 Model" Then
+            If Me.Model.Value = "G2 Model" Then
                 'adaptoarele
-                Select Case CType(Me.ConnectionType, GenericField(Of String)).ValueAsText
+                Select Case Me.ConnectionType.ValueAsText
                     ' The connection size fills all four adapter fields: the first two get one
                     ' identifier and the last two another. A connection text outside these two
                     ' cases leaves all four fields as they were. Only the G2 branch writes these
                     ' fields; the M1 branch assigns none.
                     Case "1/4 in."
-                        CType(Me.xAdapterID, GenericField(Of String)).Value = "Adapter1T4Offset"
-                        CType(Me.xAdapterID2, GenericField(Of String)).Value = "Adapter1T4Offset"
-                        CType(Me.xAdapterID3, GenericField(Of String)).Value = "FittingTubeNPT1/4"
-                        CType(Me.xAdapterID4, GenericField(Of String)).Value = "FittingTubeNPT1/4"
+                        Me.xAdapterID.Value = "Adapter1T4Offset"
+                        Me.xAdapterID2.Value = "Adapter1T4Offset"
+                        Me.xAdapterID3.Value = "FittingTubeNPT1/4"
+                        Me.xAdapterID4.Value = "FittingTubeNPT1/4"
 
                     Case "6 mm"
-                        CType(Me.xAdapterID, GenericField(Of String)).Value = "Adapter1T6MMOffset"
-                        CType(Me.xAdapterID2, GenericField(Of String)).Value = "Adapter1T6MMOffset"
-                        CType(Me.xAdapterID3, GenericField(Of String)).Value = "FittingTubeNPT6mm"
-                        CType(Me.xAdapterID4, GenericField(Of String)).Value = "FittingTubeNPT6mm"
+                        Me.xAdapterID.Value = "Adapter1T6MMOffset"
+                        Me.xAdapterID2.Value = "Adapter1T6MMOffset"
+                        Me.xAdapterID3.Value = "FittingTubeNPT6mm"
+                        Me.xAdapterID4.Value = "FittingTubeNPT6mm"
                 End Select
 
                 ' The symbol name is rebuilt from its base on each call, so the appended parts
                 ' never pile up across repeated events. Example: two switches with no top-mounted
                 ' valve gives "RotameterFlowSwitchOutletValve".
-                CType(Me.xSymbolName, GenericField(Of String)).Value = "Rotameter"
+                Me.xSymbolName.Value = "Rotameter"
                 ' Any switch choice other than exactly "None" adds the flow-switch part to the
                 ' symbol name.
-                If CType(Me.LimitSwitchesG2, GenericField(Of String)).Value <> "None" Then
-                    CType(Me.xSymbolName, GenericField(Of String)).Value += "FlowSwitch"
+                If Me.LimitSwitchesG2.Value <> "None" Then
+                    Me.xSymbolName.Value += "FlowSwitch"
                 End If
 
                 ' The valve side is always one of two suffixes: a top-mounted metering valve gives
                 ' the inlet form, otherwise the outlet form. Every G2 symbol therefore ends in one
                 ' of them before the direction step.
-                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
-                    CType(Me.xSymbolName, GenericField(Of String)).Value += "InletValve"
+                If Me.TopMountedMeteringValve.Value = True Then
+                    Me.xSymbolName.Value += "InletValve"
                 Else
-                    CType(Me.xSymbolName, GenericField(Of String)).Value += "OutletValve"
+                    Me.xSymbolName.Value += "OutletValve"
                 End If
 
                 ' Description and part number are reset to their bases here. All later steps only
                 ' append, so the order of the following blocks is the order of segments in the
                 ' result.
-                CType(Me.xDescription, GenericField(Of String)).Value = "ROTAMETER, " + CType(Me.Model, GenericField(Of String)).Value
-                CType(Me.xSupplier, GenericField(Of String)).Value = "SWAGELOK"
+                Me.xDescription.Value = "ROTAMETER, " + Me.Model.Value
+                Me.xSupplier.Value = "SWAGELOK"
                 ' The G2 part number grows in a fixed order: base, flow-range code, gasket code,
                 ' limit-switch code, then sorted option letters, each joined by a hyphen. Example:
                 ' "Air, std L/h" range "4.0 to 40", FKM, "Two switches", junction box and oil-free
                 ' cleaning gives "VAF-G2-04M-1-2-A-X".
-                CType(Me.xPN, GenericField(Of String)).Value = "VAF-G2"
+                Me.xPN.Value = "VAF-G2"
 
                 ' The units text chooses which of the four range fields supplies both the
                 ' description text and the range code. A units text outside the four cases adds
                 ' neither, and the part number goes straight on to the gasket code.
-                Select Case CType(Me.FlowRangeUnits, GenericField(Of String)).ValueAsText
+                Select Case Me.FlowRangeUnits.ValueAsText
                     ' Air ranges in cubic feet per hour use codes ending in S, numbered 01 to 15
                     ' from the lowest range upward.
                     Case "Air, std ft^3/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2AirFtH, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeG2AirFtH.Value
 
                         'completeaza valoarea serviciului in denumirea reperului
-                        Select Case CType(Me.FlowRangeG2AirFtH, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeG2AirFtH.ValueAsText
 
 
                             ' Each range text is matched exactly. A value not in this list adds no
@@ -883,77 +883,77 @@ Partial Public Class RotameterClass
                             ' appends "-04S", giving "VAF-G2-04S".
                             Case "0.018 to 0.18"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-01S"
+                                Me.xPN.Value += "-01S"
 
 
                             Case "0.03 to 0.3"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-02S"
+                                Me.xPN.Value += "-02S"
 
 
                             Case "0.06 to 0.6"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-03S"
+                                Me.xPN.Value += "-03S"
 
 
                             Case "0.15 to 1.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-04S"
+                                Me.xPN.Value += "-04S"
 
 
                             Case "0.22 to 2.2"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-05S"
+                                Me.xPN.Value += "-05S"
 
 
                             Case "0.38 to 3.8"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-06S"
+                                Me.xPN.Value += "-06S"
 
 
                             Case "0.95 to 9.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-07S"
+                                Me.xPN.Value += "-07S"
 
 
                             Case "1.9 to 19"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-08S"
+                                Me.xPN.Value += "-08S"
 
 
                             Case "3.0 to 30"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-09S"
+                                Me.xPN.Value += "-09S"
 
 
                             Case "4.5 to 45"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-10S"
+                                Me.xPN.Value += "-10S"
 
 
                             Case "6.5 to 65"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-11S"
+                                Me.xPN.Value += "-11S"
 
 
                             Case "9.0 to 90"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-12S"
+                                Me.xPN.Value += "-12S"
 
 
                             Case "11 to 110"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-13S"
+                                Me.xPN.Value += "-13S"
 
 
                             Case "14 to 140"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-14S"
+                                Me.xPN.Value += "-14S"
 
 
                             Case "18 to 180"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-15S"
+                                Me.xPN.Value += "-15S"
 
 
                         End Select
@@ -961,85 +961,85 @@ Partial Public Class RotameterClass
                     ' Air ranges in litres per hour reuse the numbers 01 to 15 but end in M. The
                     ' same number with S or M therefore stands for a different range.
                     Case "Air, std L/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2AirLh, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeG2AirLh.Value
 
 
-                        Select Case CType(Me.FlowRangeG2AirLh, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeG2AirLh.ValueAsText
 
 
                             Case "0.5 to 5.0"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-01M"
+                                Me.xPN.Value += "-01M"
 
 
                             Case "0.8 to 8.0"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-02M"
+                                Me.xPN.Value += "-02M"
 
 
                             Case "1.6 to 16"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-03M"
+                                Me.xPN.Value += "-03M"
 
 
                             Case "4.0 to 40"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-04M"
+                                Me.xPN.Value += "-04M"
 
 
                             Case "6.0 to 60"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-05M"
+                                Me.xPN.Value += "-05M"
 
 
                             Case "10.0 to 100"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-06M"
+                                Me.xPN.Value += "-06M"
 
 
                             Case "25 to 250"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-07M"
+                                Me.xPN.Value += "-07M"
 
 
                             Case "50 to 500"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-08M"
+                                Me.xPN.Value += "-08M"
 
 
                             Case "80 to 800"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-09M"
+                                Me.xPN.Value += "-09M"
 
 
                             Case "100 to 1000"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-10M"
+                                Me.xPN.Value += "-10M"
 
 
                             Case "180 to 1800"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-11M"
+                                Me.xPN.Value += "-11M"
 
 
                             Case "240 to 2400"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-12M"
+                                Me.xPN.Value += "-12M"
 
 
                             Case "300 to 3000"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-13M"
+                                Me.xPN.Value += "-13M"
 
 
                             Case "400 to 4000"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-14M"
+                                Me.xPN.Value += "-14M"
 
 
                             Case "500 to 5000"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-15M"
+                                Me.xPN.Value += "-15M"
 
 
                         End Select
@@ -1047,55 +1047,55 @@ Partial Public Class RotameterClass
                     ' Water ranges carry an A before the number, A1 to A9, and end in S for
                     ' gallons per hour. Example: "1.1 to 11" appends "-A5S".
                     Case "Water, U.S. gal/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2WaterGalH, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeG2WaterGalH.Value
 
 
-                        Select Case CType(Me.FlowRangeG2WaterGalH, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeG2WaterGalH.ValueAsText
 
 
                             Case "0.065 to 0.65"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A1S"
+                                Me.xPN.Value += "-A1S"
 
 
                             Case "0.13 to 1.3"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A2S"
+                                Me.xPN.Value += "-A2S"
 
 
                             Case "0.30 to 3.0"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A3S"
+                                Me.xPN.Value += "-A3S"
 
 
                             Case "0.65 to 6.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A4S"
+                                Me.xPN.Value += "-A4S"
 
 
                             Case "1.1 to 11"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A5S"
+                                Me.xPN.Value += "-A5S"
 
 
                             Case "1.6 to 16"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A6S"
+                                Me.xPN.Value += "-A6S"
 
 
                             Case "2.5 to 25"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A7S"
+                                Me.xPN.Value += "-A7S"
 
 
                             Case "3.0 to 30"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A8S"
+                                Me.xPN.Value += "-A8S"
 
 
                             Case "4.2 to 42"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A9S"
+                                Me.xPN.Value += "-A9S"
 
 
                         End Select
@@ -1105,55 +1105,55 @@ Partial Public Class RotameterClass
                     ' gallons and "-A4M" in litres, because the outer units case decides which
                     ' list is read.
                     Case "Water, L/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeG2WaterLH, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeG2WaterLH.Value
 
                         'completeaza valoarea serviciului in denumirea reperului
-                        Select Case CType(Me.FlowRangeG2WaterLH, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeG2WaterLH.ValueAsText
 
 
                             Case "0.25 to 2.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A1M"
+                                Me.xPN.Value += "-A1M"
 
 
                             Case "0.50 to 5.0"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A2M"
+                                Me.xPN.Value += "-A2M"
 
 
                             Case "1.2 to 12"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A3M"
+                                Me.xPN.Value += "-A3M"
 
 
                             Case "2.5 to 25"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A4M"
+                                Me.xPN.Value += "-A4M"
 
 
                             Case "4.0 to 40"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A5M"
+                                Me.xPN.Value += "-A5M"
 
 
                             Case "6.0 to 60"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A6M"
+                                Me.xPN.Value += "-A6M"
 
 
                             Case "10 to 100"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A7M"
+                                Me.xPN.Value += "-A7M"
 
 
                             Case "12 to 120"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A8M"
+                                Me.xPN.Value += "-A8M"
 
 
                             Case "16 to 160"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A9M"
+                                Me.xPN.Value += "-A9M"
 
 
                         End Select
@@ -1162,50 +1162,50 @@ Partial Public Class RotameterClass
                 ' The units text is appended right after the range text, with no separator added
                 ' here. Example: range "4.0 to 40" with "Air, std L/h" gives "ROTAMETER, G2 Model,
                 ' 4.0 to 40Air, std L/h" before the seals part.
-                CType(Me.xDescription, GenericField(Of String)).Value += CType(Me.FlowRangeUnits, GenericField(Of String)).Value
+                Me.xDescription.Value += Me.FlowRangeUnits.Value
 
                 ' The gasket code is -1 for FKM and -2 for FFKM. Any other text adds no code,
                 ' though the description below still names it.
-                Select Case CType(Me.GasketMaterial, GenericField(Of String)).ValueAsText
+                Select Case Me.GasketMaterial.ValueAsText
                     Case "FKM"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+                        Me.xPN.Value += "-1"
 
                     Case "FFKM"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+                        Me.xPN.Value += "-2"
 
                 End Select
                 ' Example: FKM adds ", FKM SEALS", so the full description reads "ROTAMETER, G2
                 ' Model, 4.0 to 40Air, std L/h, FKM SEALS".
-                CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.GasketMaterial, GenericField(Of String)).Value + " SEALS"
+                Me.xDescription.Value += ", " + Me.GasketMaterial.Value + " SEALS"
 
                 'completeaza valoarea serviciului in denumirea reperului
-                Select Case CType(Me.LimitSwitchesG2, GenericField(Of String)).ValueAsText
+                Select Case Me.LimitSwitchesG2.ValueAsText
                     ' The G2 switch code runs from 0 to 6. "None" still writes "-0", so this
                     ' segment is present for every listed choice and missing only for a text not
                     ' matched here.
                     Case "None"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-0"
+                        Me.xPN.Value += "-0"
 
                     Case "One switch"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+                        Me.xPN.Value += "-1"
 
                     Case "Two switches"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+                        Me.xPN.Value += "-2"
 
                     ' Codes 3 to 6 pair the switch count with an amplifier and a supply voltage.
                     ' Codes 3 and 4 are the 115 V forms for one and two switches; 5 and 6 are the
                     ' 230 V forms.
                     Case "One switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-3"
+                        Me.xPN.Value += "-3"
 
                     Case "Two switches and a two-channel isolated switch amplifier with relay output, 115 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-4"
+                        Me.xPN.Value += "-4"
 
                     Case "One switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-5"
+                        Me.xPN.Value += "-5"
 
                     Case "Two switches and a two-channel isolated switch amplifier with relay output, 230 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-6"
+                        Me.xPN.Value += "-6"
 
                 End Select
 
@@ -1214,22 +1214,22 @@ Partial Public Class RotameterClass
                 Dim PNSuffixList As New List(Of String)
                 ' Each selected option adds one letter. The list is created anew inside this call,
                 ' so letters from a previous run cannot remain.
-                If CType(Me.LimitSwitchJunctionBoxG2, GenericField(Of Boolean)).Value = True Then
+                If Me.LimitSwitchJunctionBoxG2.Value = True Then
                     PNSuffixList.Add("A")
                 End If
-                If CType(Me.FivePointCalibrationRecord, GenericField(Of Boolean)).Value = True Then
+                If Me.FivePointCalibrationRecord.Value = True Then
                     PNSuffixList.Add("G")
                 End If
-                If CType(Me.PressureTestCertificate, GenericField(Of Boolean)).Value = True Then
+                If Me.PressureTestCertificate.Value = True Then
                     PNSuffixList.Add("H")
                 End If
-                If CType(Me.MaterialCertification, GenericField(Of Boolean)).Value = True Then
+                If Me.MaterialCertification.Value = True Then
                     PNSuffixList.Add("J")
                 End If
-                If CType(Me.OilAndGreaseFreeCleaning, GenericField(Of Boolean)).Value = True Then
+                If Me.OilAndGreaseFreeCleaning.Value = True Then
                     PNSuffixList.Add("X")
                 End If
-                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                If Me.TopMountedMeteringValve.Value = True Then
                     PNSuffixList.Add("Z")
                 End If
 
@@ -1239,43 +1239,43 @@ Partial Public Class RotameterClass
                 ' Each letter becomes its own hyphen-separated segment. With no option selected
                 ' nothing is appended, and the part number ends at the switch code.
                 For Each suffix As String In PNSuffixList
-                    CType(Me.xPN, GenericField(Of String)).Value += "-" + suffix
+                    Me.xPN.Value += "-" + suffix
                 Next
 
 
-            ElseIf CType(Me.Model, GenericField(Of String)).Value = "M1 Model" Then
+            ElseIf Me.Model.Value = "M1 Model" Then
 
 
                 ' The M1 symbol follows the same rule as G2 but reads the M1 switch list. Example:
                 ' "Minimum switch" with no top valve gives "RotameterFlowSwitchOutletValve".
-                CType(Me.xSymbolName, GenericField(Of String)).Value = "Rotameter"
-                If CType(Me.LimitSwitchesM1, GenericField(Of String)).Value <> "None" Then
-                    CType(Me.xSymbolName, GenericField(Of String)).Value += "FlowSwitch"
+                Me.xSymbolName.Value = "Rotameter"
+                If Me.LimitSwitchesM1.Value <> "None" Then
+                    Me.xSymbolName.Value += "FlowSwitch"
                 End If
 
-                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
-                    CType(Me.xSymbolName, GenericField(Of String)).Value += "InletValve"
+                If Me.TopMountedMeteringValve.Value = True Then
+                    Me.xSymbolName.Value += "InletValve"
                 Else
-                    CType(Me.xSymbolName, GenericField(Of String)).Value += "OutletValve"
+                    Me.xSymbolName.Value += "OutletValve"
                 End If
 
                 ' The M1 description and supplier are built the same way as for G2, starting again
                 ' from fixed bases.
-                CType(Me.xDescription, GenericField(Of String)).Value = "ROTAMETER, " + CType(Me.Model, GenericField(Of String)).Value
-                CType(Me.xSupplier, GenericField(Of String)).Value = "SWAGELOK"
+                Me.xDescription.Value = "ROTAMETER, " + Me.Model.Value
+                Me.xSupplier.Value = "SWAGELOK"
                 ' M1 part numbers share the G2 layout but use their own range lists and switch
                 ' codes 0 to 9. Example: "Water, L/h" range "1.0 to 10", FFKM, "Minimum and
                 ' maximum switch" and a compliance certificate gives "VAF-M1-A3M-2-3-F".
-                CType(Me.xPN, GenericField(Of String)).Value = "VAF-M1"
+                Me.xPN.Value = "VAF-M1"
 
                 ' Same units dispatch as for G2: only the range field of the chosen units is read.
                 ' An unmatched units text adds neither a range code nor a range text.
-                Select Case CType(Me.FlowRangeUnits, GenericField(Of String)).ValueAsText
+                Select Case Me.FlowRangeUnits.ValueAsText
                     Case "Air, std ft^3/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1AirFtH, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeM1AirFtH.Value
 
                         'completeaza valoarea serviciului in denumirea reperului
-                        Select Case CType(Me.FlowRangeM1AirFtH, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeM1AirFtH.ValueAsText
 
 
                             ' M1 air ranges in cubic feet per hour have nine codes, 01S to 09S.
@@ -1283,258 +1283,258 @@ Partial Public Class RotameterClass
                             ' is "-05S" here but "-09S" for G2.
                             Case "0.18 to 1.8"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-01S"
+                                Me.xPN.Value += "-01S"
 
 
                             Case "0.37 to 3.7"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-02S"
+                                Me.xPN.Value += "-02S"
 
 
                             Case "0.55 to 5.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-03S"
+                                Me.xPN.Value += "-03S"
 
 
                             Case "1.5 to 15"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-04S"
+                                Me.xPN.Value += "-04S"
 
 
                             Case "3.0 to 30"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-05S"
+                                Me.xPN.Value += "-05S"
 
 
                             Case "4.5 to 45"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-06S"
+                                Me.xPN.Value += "-06S"
 
 
                             Case "7.5 to 75"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-07S"
+                                Me.xPN.Value += "-07S"
 
 
                             Case "9.5 to 95"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-08S"
+                                Me.xPN.Value += "-08S"
 
 
                             Case "13 to 130"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-09S"
+                                Me.xPN.Value += "-09S"
 
 
                         End Select
 
                     Case "Air, std L/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1AirLh, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeM1AirLh.Value
 
 
-                        Select Case CType(Me.FlowRangeM1AirLh, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeM1AirLh.ValueAsText
 
 
                             ' Nine litre-per-hour air codes, 01M to 09M. Example: "80 to 800"
                             ' gives "-05M" here, where G2 uses "-09M".
                             Case "5.0 to 50"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-01M"
+                                Me.xPN.Value += "-01M"
 
 
                             Case "10 to 100"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-02M"
+                                Me.xPN.Value += "-02M"
 
 
                             Case "15 to 150"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-03M"
+                                Me.xPN.Value += "-03M"
 
 
                             Case "40 to 400"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-04M"
+                                Me.xPN.Value += "-04M"
 
 
                             Case "80 to 800"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-05M"
+                                Me.xPN.Value += "-05M"
 
 
                             Case "125 to 1250"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-06M"
+                                Me.xPN.Value += "-06M"
 
 
                             Case "200 to 2000"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-07M"
+                                Me.xPN.Value += "-07M"
 
 
                             Case "250 to 2500"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-08M"
+                                Me.xPN.Value += "-08M"
 
 
                             Case "340 to 3400"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-09M"
+                                Me.xPN.Value += "-09M"
 
 
                         End Select
 
                     Case "Water, U.S. gal/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1WaterGalH, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeM1WaterGalH.Value
 
 
-                        Select Case CType(Me.FlowRangeM1WaterGalH, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeM1WaterGalH.ValueAsText
 
 
                             ' M1 water ranges in gallons per hour stop at A8S, one code fewer than
                             ' G2.
                             Case "0.08 to 0.8"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A1S"
+                                Me.xPN.Value += "-A1S"
 
 
                             Case "0.13 to 1.3"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A2S"
+                                Me.xPN.Value += "-A2S"
 
 
                             Case "0.25 to 2.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A3S"
+                                Me.xPN.Value += "-A3S"
 
 
                             Case "0.65 to 6.5"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A4S"
+                                Me.xPN.Value += "-A4S"
 
 
                             Case "1.1 to 11"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A5S"
+                                Me.xPN.Value += "-A5S"
 
 
                             Case "1.6 to 16"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A6S"
+                                Me.xPN.Value += "-A6S"
 
 
                             Case "2.0 to 20"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A7S"
+                                Me.xPN.Value += "-A7S"
 
 
                             Case "2.5 to 25"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A8S"
+                                Me.xPN.Value += "-A8S"
 
 
                         End Select
 
                     Case "Water, L/h"
-                        CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.FlowRangeM1WaterLH, GenericField(Of String)).Value
+                        Me.xDescription.Value += ", " + Me.FlowRangeM1WaterLH.Value
 
                         'completeaza valoarea serviciului in denumirea reperului
-                        Select Case CType(Me.FlowRangeM1WaterLH, GenericField(Of String)).ValueAsText
+                        Select Case Me.FlowRangeM1WaterLH.ValueAsText
 
 
                             ' Eight litre-per-hour water codes, A1M to A8M. An unmatched range
                             ' text adds no code.
                             Case "0.3 to 3.0"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A1M"
+                                Me.xPN.Value += "-A1M"
 
 
                             Case "0.5 to 5.0"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A2M"
+                                Me.xPN.Value += "-A2M"
 
 
                             Case "1.0 to 10"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A3M"
+                                Me.xPN.Value += "-A3M"
 
 
                             Case "2.5 to 25"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A4M"
+                                Me.xPN.Value += "-A4M"
 
 
                             Case "4.0 to 40"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A5M"
+                                Me.xPN.Value += "-A5M"
 
 
                             Case "6.0 to 60"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A6M"
+                                Me.xPN.Value += "-A6M"
 
 
                             Case "8.0 to 80"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A7M"
+                                Me.xPN.Value += "-A7M"
 
 
                             Case "10 to 100"
 
-                                CType(Me.xPN, GenericField(Of String)).Value += "-A8M"
+                                Me.xPN.Value += "-A8M"
 
 
                         End Select
 
                 End Select
                 ' As for G2, the units text is joined to the range text without a separator.
-                CType(Me.xDescription, GenericField(Of String)).Value += CType(Me.FlowRangeUnits, GenericField(Of String)).Value
+                Me.xDescription.Value += Me.FlowRangeUnits.Value
 
                 ' The M1 gasket codes are the same as the G2 ones: FKM gives -1 and FFKM gives -2.
-                Select Case CType(Me.GasketMaterial, GenericField(Of String)).ValueAsText
+                Select Case Me.GasketMaterial.ValueAsText
                     Case "FKM"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+                        Me.xPN.Value += "-1"
 
                     Case "FFKM"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+                        Me.xPN.Value += "-2"
 
                 End Select
-                CType(Me.xDescription, GenericField(Of String)).Value += ", " + CType(Me.GasketMaterial, GenericField(Of String)).Value + " SEALS"
+                Me.xDescription.Value += ", " + Me.GasketMaterial.Value + " SEALS"
 
                 'completeaza valoarea serviciului in denumirea reperului
-                Select Case CType(Me.LimitSwitchesM1, GenericField(Of String)).ValueAsText
+                Select Case Me.LimitSwitchesM1.ValueAsText
                     ' M1 switch codes run from 0 to 9. Codes 1 to 3 are a minimum switch, a
                     ' maximum switch, or both, with no amplifier; 4 to 6 add an amplifier at 115
                     ' V, and 7 to 9 at 230 V. Each choice is matched as exact text.
                     Case "None"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-0"
+                        Me.xPN.Value += "-0"
 
                     Case "Minimum switch"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-1"
+                        Me.xPN.Value += "-1"
 
                     Case "Maximum switch"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-2"
+                        Me.xPN.Value += "-2"
 
                     Case "Minimum and maximum switch"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-3"
+                        Me.xPN.Value += "-3"
 
                     Case "Minimum switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-4"
+                        Me.xPN.Value += "-4"
 
                     Case "Maximum switch and a one-channel isolated switch amplifier with relay output, 115 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-5"
+                        Me.xPN.Value += "-5"
 
                     Case "Minimum and maximum switch and a two-channel isolated switch amplifier with relay output, 115 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-6"
+                        Me.xPN.Value += "-6"
 
                     Case "minimum switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-7"
+                        Me.xPN.Value += "-7"
 
                     Case "Maximum switch and a one-channel isolated switch amplifier with relay output, 230 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-8"
+                        Me.xPN.Value += "-8"
 
                     Case "Minimum and maximum switch and a two-channel isolated switch amplifier with relay output, 230 V (ac)"
-                        CType(Me.xPN, GenericField(Of String)).Value += "-9"
+                        Me.xPN.Value += "-9"
 
                 End Select
 
@@ -1544,27 +1544,27 @@ Partial Public Class RotameterClass
 
                 ' The M1 option letters use F for the compliance certificate where G2 uses A for
                 ' the junction box. The G, H, J, X and Z letters are shared with G2.
-                If CType(Me.CertificateOfComplianceM1, GenericField(Of Boolean)).Value = True Then
+                If Me.CertificateOfComplianceM1.Value = True Then
                     PNSuffixList.Add("F")
                 End If
 
-                If CType(Me.FivePointCalibrationRecord, GenericField(Of Boolean)).Value = True Then
+                If Me.FivePointCalibrationRecord.Value = True Then
                     PNSuffixList.Add("G")
                 End If
 
-                If CType(Me.PressureTestCertificate, GenericField(Of Boolean)).Value = True Then
+                If Me.PressureTestCertificate.Value = True Then
                     PNSuffixList.Add("H")
                 End If
 
-                If CType(Me.MaterialCertification, GenericField(Of Boolean)).Value = True Then
+                If Me.MaterialCertification.Value = True Then
                     PNSuffixList.Add("J")
                 End If
 
-                If CType(Me.OilAndGreaseFreeCleaning, GenericField(Of Boolean)).Value = True Then
+                If Me.OilAndGreaseFreeCleaning.Value = True Then
                     PNSuffixList.Add("X")
                 End If
 
-                If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
+                If Me.TopMountedMeteringValve.Value = True Then
                     PNSuffixList.Add("Z")
                 End If
 
@@ -1572,7 +1572,7 @@ Partial Public Class RotameterClass
                 ' shared letters, for example "-F-G-X".
                 PNSuffixList.Sort()
                 For Each suffix As String In PNSuffixList
-                    CType(Me.xPN, GenericField(Of String)).Value += "-" + suffix
+                    Me.xPN.Value += "-" + suffix
                 Next
 
             End If
@@ -1580,26 +1580,26 @@ Partial Public Class RotameterClass
 
             ' Drawing names depend only on the model and, for G2, on the valve position. An
             ' unrecognised model text leaves all three names as they were.
-            Select Case CType(Me.Model, GenericField(Of String)).ValueAsText
+            Select Case Me.Model.ValueAsText
                 Case "G2 Model"
                     ' A top-mounted valve selects the flipped-handle path, the inlet-valve drawing
                     ' and the 180 assembly; otherwise the plain G2 names are used. This choice is
                     ' separate from the "180" suffix that the direction step may add.
-                    If CType(Me.TopMountedMeteringValve, GenericField(Of Boolean)).Value = True Then
-                        CType(Me.xPathName, GenericField(Of String)).Value = "RotoG2HandleFlipped"
-                        CType(Me.xACADName, GenericField(Of String)).Value = "RotoG2InletValve"
-                        CType(Me.xSWName, GenericField(Of String)).Value = "RotameterG2180.sldasm"
+                    If Me.TopMountedMeteringValve.Value = True Then
+                        Me.xPathName.Value = "RotoG2HandleFlipped"
+                        Me.xACADName.Value = "RotoG2InletValve"
+                        Me.xSWName.Value = "RotameterG2180.sldasm"
                     Else
-                        CType(Me.xPathName, GenericField(Of String)).Value = "RotoG2"
-                        CType(Me.xACADName, GenericField(Of String)).Value = "RotoG2OutletValve"
-                        CType(Me.xSWName, GenericField(Of String)).Value = "RotameterG2.sldasm"
+                        Me.xPathName.Value = "RotoG2"
+                        Me.xACADName.Value = "RotoG2OutletValve"
+                        Me.xSWName.Value = "RotameterG2.sldasm"
                     End If
 
                 ' M1 gets one fixed set of names whatever the valve option.
                 Case "M1 Model"
-                    CType(Me.xPathName, GenericField(Of String)).Value = "RotoM1"
-                    CType(Me.xSWName, GenericField(Of String)).Value = "RotameterM1.sldasm"
-                    CType(Me.xACADName, GenericField(Of String)).Value = "RotoG2NoValve"
+                    Me.xPathName.Value = "RotoM1"
+                    Me.xSWName.Value = "RotameterM1.sldasm"
+                    Me.xACADName.Value = "RotoG2NoValve"
             End Select
 
         End If
@@ -1607,22 +1607,22 @@ Partial Public Class RotameterClass
         ' This step runs for custom and standard items alike, after the names above are set, so
         ' its suffix lands at the end of the final symbol and drawing names. A direction text
         ' other than the two cases leaves the direction value and the names unchanged.
-        Select Case CType(Me.FlowDirection, GenericField(Of String)).ValueAsType
+        Select Case Me.FlowDirection.ValueAsType
             Case "Upstream"
-                CType(Me.xMPCFlowDirection, GenericField(Of Integer)).Value = CalsaNexInterfaces.MPCFlowDirection.Upstream
+                Me.xMPCFlowDirection.Value = CalsaNexInterfaces.MPCFlowDirection.Upstream
                 ' Upstream appends "180" to both names. Example: "RotameterFlowSwitchInletValve"
                 ' becomes "RotameterFlowSwitchInletValve180", and "RotoG2InletValve" becomes
                 ' "RotoG2InletValve180". The symbol name is rebuilt from its base earlier in each
                 ' call, before this suffix is added.
-                CType(Me.xSymbolName, GenericField(Of String)).Value += "180"
-                If Not CType(Me.xACADName, GenericField(Of String)).Value.EndsWith("180") Then
-                    CType(Me.xACADName, GenericField(Of String)).Value += "180"
+                Me.xSymbolName.Value += "180"
+                If Not Me.xACADName.Value.EndsWith("180") Then
+                    Me.xACADName.Value += "180"
                 End If
 
             ' Downstream only sets the direction value and adds no suffix, so the names keep the
             ' form they were given above.
             Case "Downstream"
-                CType(Me.xMPCFlowDirection, GenericField(Of Integer)).Value = CalsaNexInterfaces.MPCFlowDirection.Downstream
+                Me.xMPCFlowDirection.Value = CalsaNexInterfaces.MPCFlowDirection.Downstream
         End Select
 
     End Sub
