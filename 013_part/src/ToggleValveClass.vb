@@ -91,10 +91,10 @@ Public Class ToggleValveClass
 		MyBase.New(parentConfigurator, path, owningApp, name)
 		
 		'References
-		Dim dummy2 As New StringClass("CalsaNexInterfaces")
+		Dim importItem As New StringClass("CalsaNexInterfaces")
 		' Registers the interfaces namespace by name, alongside the assembly reference below, so
 		' that names such as Schem, MPCFlowDirection, TopPortType and Utils resolve.
-		[Imports].Add(dummy2)
+		[Imports].Add(importItem)
 		
 		' This is opaque encoded text kept as a separate property value. Editing the methods of
 		' this class does not change it, and it cannot be edited here as plain source.
@@ -215,10 +215,10 @@ Public Class ToggleValveClass
 		OptionsGroup.LocalizedCaptions.Add(lt)
 		
 		'Groups and                             Fields
-		Dim x1 As XComboBoxItem = New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
-		' The locals x1 to x10 are never read again. Each item is tied to its field through the
+		Dim flowDirectionUpstreamItem As XComboBoxItem = New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
+		' These item locals are never read again. Each item is tied to its field through the
 		' field passed as the first constructor argument.
-		Dim x2 As XComboBoxItem = New XComboBoxItem(FlowDirection, "Downstream", "arrow_down_blue.png")
+		Dim flowDirectionDownstreamItem As XComboBoxItem = New XComboBoxItem(FlowDirection, "Downstream", "arrow_down_blue.png")
 		FlowDirection.Name = "FlowDirection"
 		lt = New LanguageTag("Flow Direction", "eng")
 		FlowDirection.LocalizedCaptions.Add(lt)
@@ -243,12 +243,12 @@ Public Class ToggleValveClass
 		SpringReturn.LocalizedCaptions.Add(lt)
 		SpringReturn.UseCustomCaption = True
 		SpringReturn.Value = False
-		Dim x3 As XComboBoxItem = New XComboBoxItem(HandleColor, "Black", "Black.png")
-		Dim x4 As XComboBoxItem = New XComboBoxItem(HandleColor, "Blue", "Blue.png")
-		Dim x5 As XComboBoxItem = New XComboBoxItem(HandleColor, "Green", "Green.png")
-		Dim x6 As XComboBoxItem = New XComboBoxItem(HandleColor, "Orange", "Orange.png")
-		Dim x7 As XComboBoxItem = New XComboBoxItem(HandleColor, "Red", "Red.png")
-		Dim x8 As XComboBoxItem = New XComboBoxItem(HandleColor, "Yellow", "Yellow.png")
+		Dim handleColorBlackItem As XComboBoxItem = New XComboBoxItem(HandleColor, "Black", "Black.png")
+		Dim handleColorBlueItem As XComboBoxItem = New XComboBoxItem(HandleColor, "Blue", "Blue.png")
+		Dim handleColorGreenItem As XComboBoxItem = New XComboBoxItem(HandleColor, "Green", "Green.png")
+		Dim handleColorOrangeItem As XComboBoxItem = New XComboBoxItem(HandleColor, "Orange", "Orange.png")
+		Dim handleColorRedItem As XComboBoxItem = New XComboBoxItem(HandleColor, "Red", "Red.png")
+		Dim handleColorYellowItem As XComboBoxItem = New XComboBoxItem(HandleColor, "Yellow", "Yellow.png")
 		HandleColor.Name = "HandleColor"
 		lt = New LanguageTag("Select the color of the handle.  Standard color is black.", "eng")
 		HandleColor.LocalizedDescriptions.Add(lt)
@@ -262,11 +262,11 @@ Public Class ToggleValveClass
 		' Black is the default, and it is the only colour that adds no designator to the part
 		' number.
 		HandleColor.Value = "Black"
-		Dim x9 As XComboBoxItem = New XComboBoxItem(SealMaterial, "FKM", "")
+		Dim sealMaterialFkmItem As XComboBoxItem = New XComboBoxItem(SealMaterial, "FKM", "")
 		' The second seal item's text must match the literal that Me_OnChildValueChanged compares
 		' SealMaterial against. Any other value, including the default FKM, adds nothing to the
 		' part number or description.
-		Dim x10 As XComboBoxItem = New XComboBoxItem(SealMaterial, "Kalrez", "")
+		Dim sealMaterialKalrezItem As XComboBoxItem = New XComboBoxItem(SealMaterial, "Kalrez", "")
 		SealMaterial.Name = "SealMaterial"
 		lt = New LanguageTag("The material of the stem seal.  Defualt is FKM.", "eng")
 		SealMaterial.LocalizedDescriptions.Add(lt)
