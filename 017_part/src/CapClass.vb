@@ -75,18 +75,18 @@ Public Class CapClass
 
         #End Region
 
-			' These locals only carry each LanguageTag from its creation to its Add call. Their
-			' numbering does not follow the order in which they are used.
-			Dim xComboBoxItem1 As XComboBoxItem
-			Dim langtag1 As LanguageTag
-			Dim langtag2 As LanguageTag
-			Dim langtag3 As LanguageTag
-			Dim langtag4 As LanguageTag
-			Dim langtag5 As LanguageTag
-			Dim langtag6 As LanguageTag
-			Dim langtag7 As LanguageTag
-			Dim langtag8 As LanguageTag
-			Dim langtag9 As LanguageTag
+			' These locals only carry each LanguageTag from its creation to its Add call. Each is
+			' named after the field it belongs to and whether it is its caption or description.
+			Dim flowDirectionUpstreamItem As XComboBoxItem
+			Dim xDescriptionCaption As LanguageTag
+			Dim flowDirectionCaption As LanguageTag
+			Dim xPNCaption As LanguageTag
+			Dim xSupplierDescription As LanguageTag
+			Dim xDescriptionDescription As LanguageTag
+			Dim xPNDescription As LanguageTag
+			Dim optionsGroupCaption As LanguageTag
+			Dim xPageOptionsDescription As LanguageTag
+			Dim xPageOptionsCaption As LanguageTag
 			' The import and the referenced assembly path both name CalsaNexInterfaces, the
 			' namespace that qualifies the Schem, MPCFlowDirection and TopPortType values the
 			' handler compares against. The path begins with the <ConfiguratorDirectory> token
@@ -115,10 +115,10 @@ Public Class CapClass
 			Me.FinishPage.IconFilename = "GREEN_CHECK_32.png"
 			Me.PathToResults.Value = ""
 			Me.CreateConfigurationFolder.Value = True
-			 langtag9 = New LanguageTag("Cap Options","eng")
-			Me.xPageOptions.LocalizedCaptions.Add(langtag9)
-			langtag8 = New LanguageTag("Surface-mount component designed to cover an unused","eng")
-			Me.xPageOptions.LocalizedDescriptions.Add(langtag8)
+			 xPageOptionsCaption = New LanguageTag("Cap Options","eng")
+			Me.xPageOptions.LocalizedCaptions.Add(xPageOptionsCaption)
+			xPageOptionsDescription = New LanguageTag("Surface-mount component designed to cover an unused","eng")
+			Me.xPageOptions.LocalizedDescriptions.Add(xPageOptionsDescription)
 			Me.xPageOptions.UseCustomCaption = True
 			Me.xPageOptions.Name = "xPageOptions"
 			Me.xPageOptions.EncodedOnLoadPageCode = "DQo="
@@ -196,17 +196,17 @@ Public Class CapClass
 			Me.xCv.Name = "xCv"
 			Me.xCv.Value = 0.1
 			Me.InterfaceFields.Name = "InterfaceFields"
-			 langtag7 = New LanguageTag("Options","eng")
-			Me.OptionsGroup.LocalizedCaptions.Add(langtag7)
+			 optionsGroupCaption = New LanguageTag("Options","eng")
+			Me.OptionsGroup.LocalizedCaptions.Add(optionsGroupCaption)
 			 ' The item texts are the values FlowDirection can take. The handler matches
 			 ' "Upstream" and "Downstream" literally, so changing either text here without
 			 ' changing the Case labels leaves the flow direction and top port unset for that
 			 ' choice.
-			 xComboBoxItem1 = New XComboBoxItem(Me.FlowDirection, "Upstream", "arrow_up_blue.png")
-			 Dim xComboBoxItem2 As XComboBoxItem = New XComboBoxItem(Me.FlowDirection, "Downstream", "arrow_down_blue.png")
+			 flowDirectionUpstreamItem = New XComboBoxItem(Me.FlowDirection, "Upstream", "arrow_up_blue.png")
+			 Dim flowDirectionDownstreamItem As XComboBoxItem = New XComboBoxItem(Me.FlowDirection, "Downstream", "arrow_down_blue.png")
 			Me.FlowDirection.Name = "FlowDirection"
-			 langtag2 = New LanguageTag("Flow Direction","eng")
-			Me.FlowDirection.LocalizedCaptions.Add(langtag2)
+			 flowDirectionCaption = New LanguageTag("Flow Direction","eng")
+			Me.FlowDirection.LocalizedCaptions.Add(flowDirectionCaption)
 			' LimitToList keeps FlowDirection to the two item texts, which is why the handler's
 			' inner Select Case can manage without a Case Else.
 			Me.FlowDirection.LimitToList = True
@@ -219,29 +219,29 @@ Public Class CapClass
 			' every change, so edited text would not survive in any case.
 			Me.xPN.Enabled = False
 			Me.xPN.Name = "xPN"
-			 langtag6 = New LanguageTag("Enter a part number for the generic component.  The part number you enter will be used in the BOM.","eng")
-			Me.xPN.LocalizedDescriptions.Add(langtag6)
-			 langtag3 = New LanguageTag("PN","eng")
-			Me.xPN.LocalizedCaptions.Add(langtag3)
+			 xPNDescription = New LanguageTag("Enter a part number for the generic component.  The part number you enter will be used in the BOM.","eng")
+			Me.xPN.LocalizedDescriptions.Add(xPNDescription)
+			 xPNCaption = New LanguageTag("PN","eng")
+			Me.xPN.LocalizedCaptions.Add(xPNCaption)
 			Me.xPN.UseCustomCaption = True
 			' This default equals the value the handler writes, so the field reads the same before
 			' and after the first change event. Both places must be edited together.
 			Me.xPN.Value = "SS-MPC-DM-2-CAP"
 			Me.xDescription.Enabled = False
 			Me.xDescription.Name = "xDescription"
-			 langtag5 = New LanguageTag("Enter the description for the generic component.  The description you enter will be used in the BOM.","eng")
-			Me.xDescription.LocalizedDescriptions.Add(langtag5)
-			 langtag1 = New LanguageTag("Description","eng")
-			Me.xDescription.LocalizedCaptions.Add(langtag1)
+			 xDescriptionDescription = New LanguageTag("Enter the description for the generic component.  The description you enter will be used in the BOM.","eng")
+			Me.xDescription.LocalizedDescriptions.Add(xDescriptionDescription)
+			 xDescriptionCaption = New LanguageTag("Description","eng")
+			Me.xDescription.LocalizedCaptions.Add(xDescriptionCaption)
 			Me.xDescription.UseCustomCaption = True
 			Me.xDescription.Value = "SURFACE MOUNT CAP, 2 PORT"
 			' xSupplier stays hidden, but its value is still set here and again by the handler.
 			Me.xSupplier.Visible = False
 			Me.xSupplier.Name = "xSupplier"
-			 langtag4 = New LanguageTag("The supplier of the component","eng")
-			Me.xSupplier.LocalizedDescriptions.Add(langtag4)
-			Dim langtag10 As LanguageTag = New LanguageTag("Supplier","eng")
-			Me.xSupplier.LocalizedCaptions.Add(langtag10)
+			 xSupplierDescription = New LanguageTag("The supplier of the component","eng")
+			Me.xSupplier.LocalizedDescriptions.Add(xSupplierDescription)
+			Dim xSupplierCaption As LanguageTag = New LanguageTag("Supplier","eng")
+			Me.xSupplier.LocalizedCaptions.Add(xSupplierCaption)
 			Me.xSupplier.UseCustomCaption = True
 			' This must match the supplier string the handler assigns, for the same reason as the
 			' part number default.
