@@ -231,29 +231,29 @@ Public Class AdapterClass
 		Me.xDescription = New Engine.TextField(Me.OptionsGroup, "xDescription")
 		Me.xDescriptionControl = New Engine.XMultilineTextBox(Me.xDescription)
 		Me.xSupplier = New Engine.TextField(Me.OptionsGroup, "xSupplier")
-		' Caption and description tags are declared together here and assigned further down. The
-		' number in each name does not follow the order in which the tags are used.
-		Dim item_LanguageTag1 As Engine.LanguageTag
-		Dim item_LanguageTag2 As Engine.LanguageTag
-		Dim item_LanguageTag3 As Engine.LanguageTag
-		Dim item_LanguageTag4 As Engine.LanguageTag
-		Dim item_LanguageTag5 As Engine.LanguageTag
-		Dim item_LanguageTag6 As Engine.LanguageTag
-		Dim item_LanguageTag7 As Engine.LanguageTag
-		Dim item_LanguageTag8 As Engine.LanguageTag
-		Dim item_LanguageTag9 As Engine.LanguageTag
-		Dim item_LanguageTag10 As Engine.LanguageTag
-		Dim item_LanguageTag11 As Engine.LanguageTag
+		' Caption and description tags are declared together here and assigned further down. Each
+		' is named after the field it belongs to and whether it is its caption or description.
+		Dim tubeFittingCaption As Engine.LanguageTag
+		Dim xDescriptionCaption As Engine.LanguageTag
+		Dim xDescriptionDescription As Engine.LanguageTag
+		Dim xPNCaption As Engine.LanguageTag
+		Dim xPNDescription As Engine.LanguageTag
+		Dim xPageOptionsDescription As Engine.LanguageTag
+		Dim tubeFittingDescription As Engine.LanguageTag
+		Dim xSupplierDescription As Engine.LanguageTag
+		Dim optionsGroupCaption As Engine.LanguageTag
+		Dim xPageOptionsCaption As Engine.LanguageTag
+		Dim xSupplierCaption As Engine.LanguageTag
 		' Adds an imports entry naming the same interface namespace this file imports.
-		Dim String1 As Engine.StringClass = New Engine.StringClass("CalsaNexInterfaces")
-		Me.Imports.Add(String1)
+		Dim importItem As Engine.StringClass = New Engine.StringClass("CalsaNexInterfaces")
+		Me.Imports.Add(importItem)
 		' Stored as encoded text on the project. Nothing in this class reads the text, and it is
 		' not tied to the compiled handler methods below.
 		Me.EncodedRawCode = "J0VudW0gU2NoZW0NCicgICAgRW1wdHkgPSAwDQonICAgIElzb1RocnUgPSAxDQonICAgIElzbyA9IDINCicgICAgUHVyZ2VUaHJ1ID0gMw0KJyAgICBQdXJnZUxlZnQgPSA0DQonICAgIFB1cmdlUmlnaHQgPSA1DQonICAgIFRCb3RUaHJ1ID0gNg0KJyAgICBUQm90TGVmdCA9IDcNCicgICAgVEJvdFJpZ2h0ID0gOA0KJyAgICBUVG9wVGhydSA9IDkNCicgICAgVFRvcExlZnQgPSAxMA0KJyAgICBUVG9wUmlnaHQgPSAxMQ0KJyAgICBCb3dCb3RUaHJ1ID0gMTINCicgICAgQm93Qm90TGVmdCA9IDEzDQonICAgIEJvd0JvdFJpZ2h0ID0gMTQNCicgICAgQm93VG9wVGhydSA9IDE1DQonICAgIEJvd1RvcExlZnQgPSAxNg0KJyAgICBCb3dUb3BSaWdodCA9IDE3DQonICAgIFRocmVlV2F5VGhydSA9IDE4DQonICAgIFRocmVlV2F5TGVmdCA9IDE5DQonICAgIFRocmVlV2F5UmlnaHQgPSAyMA0KJyAgICBJT1VwID0gMjENCicgICAgSU9Eb3duID0gMjINCicgICAgSU9MZWZ0ID0gMjMNCicgICAgSU9SaWdodCA9IDI0DQonICAgIFNwb29sID0gMjUNCicgICAgTWFuU3Bvb2wgPSAyNg0KJyAgICBVcFRocnUgPSAyNw0KJyAgICBVcExlZnQgPSAyOA0KJyAgICBVcFJpZ2h0ID0gMjkNCicgICAgRG93blRocnUgPSAzMA0KJyAgICBEb3duTGVmdCA9IDMxDQonICAgIERvd25SaWdodCA9IDMyDQonICAgIFRocnVUaHJ1ID0gMzMNCicgICAgVGhydUxlZnQgPSAzNA0KJyAgICBUaHJ1UmlnaHQgPSAzNQ0KJyAgICBFbmRVcCA9IDM2DQonCUVuZERvd24gPSAzNw0KJ0VuZCBFbnVtDQo="
 		' The path begins with the placeholder token exactly as written; this code does not expand
 		' it.
-		Dim String2 As Engine.StringClass = New Engine.StringClass("<ConfiguratorDirectory>\CalsaNexInterfaces.dll")
-		Me.ReferencedAssemblyPaths.Add(String2)
+		Dim assemblyPathItem As Engine.StringClass = New Engine.StringClass("<ConfiguratorDirectory>\CalsaNexInterfaces.dll")
+		Me.ReferencedAssemblyPaths.Add(assemblyPathItem)
 		' Encoded handler text kept as a property value. Editing Me_OnChildValueChanged does not
 		' change this string.
 		Me.EncodedOnChildValueChangedCode = "U2VsZWN0IENhc2UgeEZ1bmN0aW9uYWxpdHkuVmFsdWVBc1R5cGUNCglDYXNlIFNjaGVtLkJvd0JvdExlZnQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IFRydWUNCglDYXNlIFNjaGVtLkJvd0JvdFJpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBUcnVlDQoJQ2FzZSBTY2hlbS5Cb3dCb3RUaHJ1DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBUcnVlDQoJQ2FzZSBTY2hlbS5Cb3dCb3RJbmxpbmVFbmQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5Cb3dUb3BMZWZ0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBUcnVlDQoJQ2FzZSBTY2hlbS5Cb3dUb3BSaWdodA0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uQm93VG9wVGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uRG93bkxlZnQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5Eb3duUmlnaHQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5Eb3duVGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gRmFsc2UNCglDYXNlIFNjaGVtLkVtcHR5DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uRW5kRG93bg0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uRW5kVXANCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IFRydWUNCglDYXNlIFNjaGVtLkVuZFRocnUNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IFRydWUNCglDYXNlIFNjaGVtLkVuZExlZnQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IFRydWUNCglDYXNlIFNjaGVtLkVuZFJpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBUcnVlDQoJQ2FzZSBTY2hlbS5JT0Rvd24NCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5JT0xlZnQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5JT1JpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uSU9VcA0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gRmFsc2UNCglDYXNlIFNjaGVtLklzbw0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uSXNvVGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uTWFuU3Bvb2wNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5QdXJnZUxlZnQNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5QdXJnZVJpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uUHVyZ2VUaHJ1DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uU3Bvb2wNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5UQm90TGVmdA0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uVEJvdFJpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBUcnVlDQoJQ2FzZSBTY2hlbS5UQm90VGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uVGhyZWVXYXlMZWZ0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uVGhyZWVXYXlSaWdodA0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gRmFsc2UNCglDYXNlIFNjaGVtLlRocmVlV2F5VGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gRmFsc2UNCglDYXNlIFNjaGVtLlRocnVMZWZ0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uVGhydVJpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uVGhydVRocnUNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQoJQ2FzZSBTY2hlbS5UVG9wTGVmdA0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uVFRvcFJpZ2h0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBUcnVlDQoJQ2FzZSBTY2hlbS5UVG9wVGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gVHJ1ZQ0KCUNhc2UgU2NoZW0uVXBMZWZ0DQoJCXhBbGxvd0Z1bmN0aW9uYWxpdHkuVmFsdWUgPSBGYWxzZQ0KCUNhc2UgU2NoZW0uVXBSaWdodA0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gRmFsc2UNCglDYXNlIFNjaGVtLlVwVGhydQ0KCQl4QWxsb3dGdW5jdGlvbmFsaXR5LlZhbHVlID0gRmFsc2UNCglDYXNlIEVsc2UNCgkJeEFsbG93RnVuY3Rpb25hbGl0eS5WYWx1ZSA9IEZhbHNlDQpFbmQgU2VsZWN0DQoNCg0KeERlc2NyaXB0aW9uLlZhbHVlID0gIlNVUkZBQ0UgTU9VTlQgQURBUFRFUiINCg0KJ2lmIHRoaXMgaXMgYSBvbmUgcG9ydA0KSWYgVXRpbHMuSXNFbmQoeEZ1bmN0aW9uYWxpdHkuVmFsdWUpIFRoZW4NCgl4RGVzY3JpcHRpb24uVmFsdWUgKz0gIiwgMS1QT1JUIg0KCVNlbGVjdCBDYXNlIFR1YmVGaXR0aW5nLlZhbHVlQXNUZXh0DQoJCUNhc2UgIlNXQUdFTE9LIFRVQkUgRklUVElORyAxLzggaW4uIg0KCQkJeFBOLlZhbHVlID0gIlNTLU1QQy1ETS0xLVMyIgkJCQ0KCQlDYXNlICJTV0FHRUxPSyBUVUJFIEZJVFRJTkcgMS80IGluLiINCgkJCXhQTi5WYWx1ZSA9ICJTUy1NUEMtRE0tMS1TNCIJCQkNCgkJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDMgbW0iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTEtUzNNTSIJCQkNCgkJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDYgbW0iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTEtUzZNTSIJCQkNCgkJQ2FzZSAiRkVNQUxFIE5QVCAxLzggaW4uIg0KCQkJeFBOLlZhbHVlID0gIlNTLU1QQy1ETS0xLUYyIgkJCQ0KCQlDYXNlICJGRU1BTEUgTlBUIDEvNCBpbi4iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTEtRjQiCQkJDQoJCUNhc2UgIlRVQkUgU1RVQiAxLzQgeCAwLjAzNSBpbi4iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTEtVDQiCQkJDQoJCUNhc2UgIlRVQkUgU1RVQiA2IHggMS4wIG1tIg0KCQkJeFBOLlZhbHVlID0gIlNTLU1QQy1ETS0xLVQ2TU0iCQkJDQoJRW5kIFNlbGVjdA0KDQpFbHNlICdpdCBpcyBhIDIgcG9ydA0KCXhEZXNjcmlwdGlvbi5WYWx1ZSArPSAiLCAyLVBPUlQiDQoJU2VsZWN0IENhc2UgVHViZUZpdHRpbmcuVmFsdWVBc1RleHQNCgkJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDEvOCBpbi4iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTItUzIiDQoJCQkNCgkJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDEvNCBpbi4iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTItUzQiDQoJCQkNCgkJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDMgbW0iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTItUzNNTSINCgkJCQ0KCQlDYXNlICJTV0FHRUxPSyBUVUJFIEZJVFRJTkcgNiBtbSINCgkJCXhQTi5WYWx1ZSA9ICJTUy1NUEMtRE0tMi1TNk1NIg0KCQkJDQoJCUNhc2UgIkZFTUFMRSBOUFQgMS84IGluLiINCgkJCXhQTi5WYWx1ZSA9ICJTUy1NUEMtRE0tMi1GMiINCgkJCQ0KCQlDYXNlICJGRU1BTEUgTlBUIDEvNCBpbi4iDQoJCQl4UE4uVmFsdWUgPSAiU1MtTVBDLURNLTItRjQiDQoJCQkNCgkJQ2FzZSAiVFVCRSBTVFVCIDEvNCB4IDAuMDM1IGluLiINCgkJCXhQTi5WYWx1ZSA9ICJTUy1NUEMtRE0tMi1UNCINCgkJCQ0KCQlDYXNlICJUVUJFIFNUVUIgNiB4IDEuMCBtbSINCgkJCXhQTi5WYWx1ZSA9ICJTUy1NUEMtRE0tMi1UNk1NIg0KCUVuZCBTZWxlY3QNCkVuZCBJZg0KDQp4RGVzY3JpcHRpb24uVmFsdWUgKz0gIiwgIiArIFR1YmVGaXR0aW5nLlZhbHVlQXNUZXh0DQp4U3VwcGxpZXIuVmFsdWUgPSAiU1dBR0VMT0siDQoNCg0KJ1NldCBQYXRoIE5hbWUNClNlbGVjdCBDYXNlIFR1YmVGaXR0aW5nLlZhbHVlQXNUZXh0DQoJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDEvOCBpbi4iDQoJCXhQYXRoTmFtZS5WYWx1ZSA9ICJBZGFwdGVyMDEyNUZpdHRpbmdQYXJ0UGF0aCINCgkJeFNXTmFtZS5WYWx1ZSA9ICJBZGFwdGVyUzIuc2xkYXNtIg0KCQl4V2VpZ2h0LlZhbHVlID0gMC4yMzANCgkJeFZvbHVtZS5WYWx1ZSA9IDAuMDA0CQkNCgkJeEN2LlZhbHVlID0gMC4xMA0KCUNhc2UgIlNXQUdFTE9LIFRVQkUgRklUVElORyAxLzQgaW4uIg0KCQl4UGF0aE5hbWUuVmFsdWUgPSAiQWRhcHRlcjAyNTBGaXR0aW5nUGFydFBhdGgiDQoJCXhTV05hbWUuVmFsdWUgPSAiQWRhcHRlclM0LnNsZGFzbSINCgkJeFdlaWdodC5WYWx1ZSA9IDAuMjYwDQoJCXhWb2x1bWUuVmFsdWUgPSAwLjAxMAkJDQoJCXhDdi5WYWx1ZSA9IDAuMTANCglDYXNlICJTV0FHRUxPSyBUVUJFIEZJVFRJTkcgMyBtbSINCgkJeFBhdGhOYW1lLlZhbHVlID0gIkFkYXB0ZXIwMTI1Rml0dGluZ1BhcnRQYXRoIg0KCQl4U1dOYW1lLlZhbHVlID0gIkFkYXB0ZXJTMi5zbGRhc20iDQoJCXhXZWlnaHQuVmFsdWUgPSAwLjIzMA0KCQl4Vm9sdW1lLlZhbHVlID0gMC4wMDQJCQ0KCQl4Q3YuVmFsdWUgPSAwLjEwDQoJQ2FzZSAiU1dBR0VMT0sgVFVCRSBGSVRUSU5HIDYgbW0iDQoJCXhQYXRoTmFtZS5WYWx1ZSA9ICJBZGFwdGVyMDI1MEZpdHRpbmdQYXJ0UGF0aCINCgkJeFNXTmFtZS5WYWx1ZSA9ICJBZGFwdGVyUzQuc2xkYXNtIg0KCQl4V2VpZ2h0LlZhbHVlID0gMC4yNjANCgkJeFZvbHVtZS5WYWx1ZSA9IDAuMDEwCQkNCgkJeEN2LlZhbHVlID0gMC4xMA0KCUNhc2UgIkZFTUFMRSBOUFQgMS84IGluLiINCgkJeFBhdGhOYW1lLlZhbHVlID0gIkFkYXB0ZXJGZW1hbGVOUFRQYXJ0UGF0aCINCgkJeFNXTmFtZS5WYWx1ZSA9ICJBZGFwdGVyRjIuc2xkYXNtIg0KCQl4V2VpZ2h0LlZhbHVlID0gMDMwMA0KCQl4Vm9sdW1lLlZhbHVlID0gMC4wMTgJCQ0KCQl4Q3YuVmFsdWUgPSAwLjEwDQoJQ2FzZSAiRkVNQUxFIE5QVCAxLzQgaW4uIg0KCQl4UGF0aE5hbWUuVmFsdWUgPSAiQWRhcHRlckZlbWFsZU5QVFBhcnRQYXRoIg0KCQl4U1dOYW1lLlZhbHVlID0gIkFkYXB0ZXJGNC5zbGRhc20iDQoJCXhXZWlnaHQuVmFsdWUgPSAwLjI4MA0KCQl4Vm9sdW1lLlZhbHVlID0gMC4wMzgJCQ0KCQl4Q3YuVmFsdWUgPSAwLjEwDQoJQ2FzZSAiVFVCRSBTVFVCIDEvNCB4IDAuMDM1IGluLiINCgkJeFBhdGhOYW1lLlZhbHVlID0gIkFkYXB0ZXJUdWJlUGFydFBhdGgiDQoJCXhTV05hbWUuVmFsdWUgPSAiQWRhcHRlclQ0LnNsZGFzbSINCgkJeFdlaWdodC5WYWx1ZSA9IDAuMjYwDQoJCXhWb2x1bWUuVmFsdWUgPSAwLjAzMAkJDQoJCXhDdi5WYWx1ZSA9IDAuMTANCglDYXNlICJUVUJFIFNUVUIgNiB4IDEuMCBtbSINCgkJeFBhdGhOYW1lLlZhbHVlID0gIkFkYXB0ZXJUdWJlUGFydFBhdGgiDQoJCXhTV05hbWUuVmFsdWUgPSAiQWRhcHRlclQ0LnNsZGFzbSINCgkJeFdlaWdodC5WYWx1ZSA9IDAuMjYwDQoJCXhWb2x1bWUuVmFsdWUgPSAwLjAzMAkJDQoJCXhDdi5WYWx1ZSA9IDAuMTANCkVuZCBTZWxlY3QNCg0KDQonU2V0IEFDQUQgTmFtZQ0KSWYgVXRpbHMuSXNFbmQoeEZ1bmN0aW9uYWxpdHkuVmFsdWUpIFRoZW4gJzEgcG9ydA0KCU1lLnhBQ0FETmFtZS5WYWx1ZSA9ICJBZGFwdGVyMVBvcnQiDQplbHNlICcyIHBvcnQNCglNZS54QUNBRE5hbWUuVmFsdWUgPSAiQWRhcHRlcjJQb3J0Ig0KRW5kIElmDQo="
@@ -278,10 +278,10 @@ Public Class AdapterClass
 		' Setting this to True asks for a folder per configuration. The engine decides what that
 		' folder holds.
 		Me.CreateConfigurationFolder.Value = True
-		item_LanguageTag10 = New Engine.LanguageTag("Adapter Options", "eng")
-		Me.xPageOptions.LocalizedCaptions.Add(item_LanguageTag10)
-		item_LanguageTag6 = New Engine.LanguageTag("Surface mount adapter designed with a vertical port on top of the adapter available with Belvotra tube fitting, female NPT, or tube stub connections.", "eng")
-		Me.xPageOptions.LocalizedDescriptions.Add(item_LanguageTag6)
+		xPageOptionsCaption = New Engine.LanguageTag("Adapter Options", "eng")
+		Me.xPageOptions.LocalizedCaptions.Add(xPageOptionsCaption)
+		xPageOptionsDescription = New Engine.LanguageTag("Surface mount adapter designed with a vertical port on top of the adapter available with Belvotra tube fitting, female NPT, or tube stub connections.", "eng")
+		Me.xPageOptions.LocalizedDescriptions.Add(xPageOptionsDescription)
 		Me.xPageOptions.UseCustomCaption = True
 		Me.xPageOptions.Name = "xPageOptions"
 		' Encoded load-page text, apart from the empty xPageOptions_OnLoadPage method.
@@ -349,24 +349,24 @@ Public Class AdapterClass
 		' The group's Name is set only after its child fields are configured; the constructor call
 		' above already passed the same name.
 		Me.InterfaceFields.Name = "InterfaceFields"
-		item_LanguageTag9 = New Engine.LanguageTag("Options", "eng")
-		Me.OptionsGroup.LocalizedCaptions.Add(item_LanguageTag9)
+		optionsGroupCaption = New Engine.LanguageTag("Options", "eng")
+		Me.OptionsGroup.LocalizedCaptions.Add(optionsGroupCaption)
 		' The eight entry texts must match the Case labels in Me_OnChildValueChanged character for
 		' character. Renaming an entry here alone leaves xPN, the model names and the physical
 		' values unchanged for that choice. The empty second argument is passed as given.
-		Dim item_XComboBoxItem1 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 1/8 in.", "")
-		Dim item_XComboBoxItem2 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 1/4 in.", "")
-		Dim item_XComboBoxItem3 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 3 mm", "")
-		Dim item_XComboBoxItem4 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 6 mm", "")
-		Dim item_XComboBoxItem5 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "FEMALE NPT 1/8 in.", "")
-		Dim item_XComboBoxItem6 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "FEMALE NPT 1/4 in.", "")
-		Dim item_XComboBoxItem7 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "TUBE STUB 1/4 x 0.035 in.", "")
-		Dim item_XComboBoxItem8 As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "TUBE STUB 6 x 1.0 mm", "")
+		Dim belvotraEighthInchItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 1/8 in.", "")
+		Dim belvotraQuarterInchItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 1/4 in.", "")
+		Dim belvotra3mmItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 3 mm", "")
+		Dim belvotra6mmItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "BELVOTRA TUBE FITTING 6 mm", "")
+		Dim femaleNptEighthInchItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "FEMALE NPT 1/8 in.", "")
+		Dim femaleNptQuarterInchItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "FEMALE NPT 1/4 in.", "")
+		Dim tubeStubQuarterInchItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "TUBE STUB 1/4 x 0.035 in.", "")
+		Dim tubeStub6mmItem As Engine.XComboBoxItem = New Engine.XComboBoxItem(Me.TubeFitting, "TUBE STUB 6 x 1.0 mm", "")
 		Me.TubeFitting.Name = "TubeFitting"
-		item_LanguageTag7 = New Engine.LanguageTag("Select the fitting type for the vertical port of the adapter", "eng")
-		Me.TubeFitting.LocalizedDescriptions.Add(item_LanguageTag7)
-		item_LanguageTag1 = New Engine.LanguageTag("Vertical Port", "eng")
-		Me.TubeFitting.LocalizedCaptions.Add(item_LanguageTag1)
+		tubeFittingDescription = New Engine.LanguageTag("Select the fitting type for the vertical port of the adapter", "eng")
+		Me.TubeFitting.LocalizedDescriptions.Add(tubeFittingDescription)
+		tubeFittingCaption = New Engine.LanguageTag("Vertical Port", "eng")
+		Me.TubeFitting.LocalizedCaptions.Add(tubeFittingCaption)
 		' Restricts TubeFitting to the eight entries above, so the handler's Select Case blocks
 		' cover every allowed value.
 		Me.TubeFitting.LimitToList = True
@@ -378,28 +378,28 @@ Public Class AdapterClass
 		' be overwritten on the next change of a matched fitting.
 		Me.xPN.Enabled = False
 		Me.xPN.Name = "xPN"
-		item_LanguageTag5 = New Engine.LanguageTag("Enter a part number for the generic component.  The part number you enter will be used in the BOM.", "eng")
-		Me.xPN.LocalizedDescriptions.Add(item_LanguageTag5)
-		item_LanguageTag4 = New Engine.LanguageTag("PN", "eng")
-		Me.xPN.LocalizedCaptions.Add(item_LanguageTag4)
+		xPNDescription = New Engine.LanguageTag("Enter a part number for the generic component.  The part number you enter will be used in the BOM.", "eng")
+		Me.xPN.LocalizedDescriptions.Add(xPNDescription)
+		xPNCaption = New Engine.LanguageTag("PN", "eng")
+		Me.xPN.LocalizedCaptions.Add(xPNCaption)
 		Me.xPN.UseCustomCaption = True
 		Me.xPN.Value = ""
 		' Disabled for the same reason as xPN. The handler restarts the text on every change.
 		Me.xDescription.Enabled = False
 		Me.xDescription.Name = "xDescription"
-		item_LanguageTag3 = New Engine.LanguageTag("Enter the description for the generic component.  The description you enter will be used in the BOM.", "eng")
-		Me.xDescription.LocalizedDescriptions.Add(item_LanguageTag3)
-		item_LanguageTag2 = New Engine.LanguageTag("Description", "eng")
-		Me.xDescription.LocalizedCaptions.Add(item_LanguageTag2)
+		xDescriptionDescription = New Engine.LanguageTag("Enter the description for the generic component.  The description you enter will be used in the BOM.", "eng")
+		Me.xDescription.LocalizedDescriptions.Add(xDescriptionDescription)
+		xDescriptionCaption = New Engine.LanguageTag("Description", "eng")
+		Me.xDescription.LocalizedCaptions.Add(xDescriptionCaption)
 		Me.xDescription.UseCustomCaption = True
 		Me.xDescription.Value = ""
 		' Hidden from the page but still carried with the other fields.
 		Me.xSupplier.Visible = False
 		Me.xSupplier.Name = "xSupplier"
-		item_LanguageTag8 = New Engine.LanguageTag("The supplier of the component", "eng")
-		Me.xSupplier.LocalizedDescriptions.Add(item_LanguageTag8)
-		item_LanguageTag11 = New Engine.LanguageTag("Supplier", "eng")
-		Me.xSupplier.LocalizedCaptions.Add(item_LanguageTag11)
+		xSupplierDescription = New Engine.LanguageTag("The supplier of the component", "eng")
+		Me.xSupplier.LocalizedDescriptions.Add(xSupplierDescription)
+		xSupplierCaption = New Engine.LanguageTag("Supplier", "eng")
+		Me.xSupplier.LocalizedCaptions.Add(xSupplierCaption)
 		Me.xSupplier.UseCustomCaption = True
 		' The default equals the value the change handler assigns, so the supplier is the same
 		' before and after any change.
