@@ -177,33 +177,33 @@ Public Class SSVClass
 
         ' Each tag pairs English text with the "eng" code and is added further down to the caption
         ' or description list of a page, group or field.
-        Dim langTag1 As LanguageTag
-        Dim langTag2 As LanguageTag
-        Dim langTag3 As LanguageTag
-        Dim langTag4 As LanguageTag
-        Dim langTag5 As LanguageTag
-        Dim langTag6 As LanguageTag
-        Dim langTag7 As LanguageTag
-        Dim langTag8 As LanguageTag
-        Dim langTag9 As LanguageTag
-        Dim langTag10 As LanguageTag
-        Dim langTag11 As LanguageTag
-        Dim langTag12 As LanguageTag
-        Dim langTag13 As LanguageTag
-        Dim langTag14 As LanguageTag
-        Dim langTag15 As LanguageTag
+        Dim optionsGroupCaption As LanguageTag
+        Dim xSupplierCaption As LanguageTag
+        Dim xSupplierDescription As LanguageTag
+        Dim sealMaterialDescription As LanguageTag
+        Dim electronicPositionSensorDescription As LanguageTag
+        Dim sealMaterialCaption As LanguageTag
+        Dim xPNDescription As LanguageTag
+        Dim xPageOptionsDescription As LanguageTag
+        Dim xDescriptionDescription As LanguageTag
+        Dim electronicPositionSensorCaption As LanguageTag
+        Dim xPNCaption As LanguageTag
+        Dim intrinsicallySafeCaption As LanguageTag
+        Dim intrinsicallySafeDescription As LanguageTag
+        Dim xDescriptionCaption As LanguageTag
+        Dim xPageOptionsCaption As LanguageTag
 
 
-        Dim comboBoxItem1 As XComboBoxItem
-        Dim comboBoxItem2 As XComboBoxItem
-        Dim comboBoxItem3 As XComboBoxItem
+        Dim sealMaterialSimrizItem As XComboBoxItem
+        Dim sealMaterialKalrezItem As XComboBoxItem
+        Dim sealMaterialFkmItem As XComboBoxItem
         Dim assemblyPath As StringClass
-        Dim ref1 As StringClass
+        Dim importItem As StringClass
 
         ' Adds the interfaces namespace to the project's import list, matching the Imports at the
         ' top of this file. The referenced assembly path is added separately below.
-        ref1 = New StringClass("CalsaNexInterfaces")
-        Me.[Imports].Add(ref1)
+        importItem = New StringClass("CalsaNexInterfaces")
+        Me.[Imports].Add(importItem)
 
         ' Assigned as an encoded string, as is. The handler methods of this class are attached
         ' separately by AddHandler at the end of this constructor.
@@ -234,10 +234,10 @@ Public Class SSVClass
         Me.PathToResults.Value = ""
         Me.CreateConfigurationFolder.Value = True
 
-        langTag15 = New LanguageTag("SSV Options", "eng")
-        Me.xPageOptions.LocalizedCaptions.Add(langTag15)
-        langTag8 = New LanguageTag("Stream Selector Valve", "eng")
-        Me.xPageOptions.LocalizedDescriptions.Add(langTag8)
+        xPageOptionsCaption = New LanguageTag("SSV Options", "eng")
+        Me.xPageOptions.LocalizedCaptions.Add(xPageOptionsCaption)
+        xPageOptionsDescription = New LanguageTag("Stream Selector Valve", "eng")
+        Me.xPageOptions.LocalizedDescriptions.Add(xPageOptionsDescription)
         Me.xPageOptions.UseCustomCaption = True
         Me.xPageOptions.Name = "xPageOptions"
         Me.xPageOptions.EncodedOnLoadPageCode = "DQo="
@@ -310,65 +310,65 @@ Public Class SSVClass
         ' Starts at 1, but every handler run sets it to 0.20.
         Me.xCv.Value = 1
         Me.InterfaceFields.Name = "InterfaceFields"
-        langTag1 = New LanguageTag("Options", "eng")
-        Me.OptionsGroup.LocalizedCaptions.Add(langTag1)
+        optionsGroupCaption = New LanguageTag("Options", "eng")
+        Me.OptionsGroup.LocalizedCaptions.Add(optionsGroupCaption)
         ' These three items are the only seal values the handler recognizes. LimitToList below
         ' keeps the user from typing any other value.
-        comboBoxItem3 = New XComboBoxItem(Me.SealMaterial, "FKM", "")
-        comboBoxItem2 = New XComboBoxItem(Me.SealMaterial, "Kalrez", "")
-        comboBoxItem1 = New XComboBoxItem(Me.SealMaterial, "Simriz", "")
+        sealMaterialFkmItem = New XComboBoxItem(Me.SealMaterial, "FKM", "")
+        sealMaterialKalrezItem = New XComboBoxItem(Me.SealMaterial, "Kalrez", "")
+        sealMaterialSimrizItem = New XComboBoxItem(Me.SealMaterial, "Simriz", "")
         Me.SealMaterial.Name = "SealMaterial"
-        langTag4 = New LanguageTag("Select the material of the seal used in the Stream Selector Valve", "eng")
-        Me.SealMaterial.LocalizedDescriptions.Add(langTag4)
-        langTag6 = New LanguageTag("Seal Material", "eng")
-        Me.SealMaterial.LocalizedCaptions.Add(langTag6)
+        sealMaterialDescription = New LanguageTag("Select the material of the seal used in the Stream Selector Valve", "eng")
+        Me.SealMaterial.LocalizedDescriptions.Add(sealMaterialDescription)
+        sealMaterialCaption = New LanguageTag("Seal Material", "eng")
+        Me.SealMaterial.LocalizedCaptions.Add(sealMaterialCaption)
         Me.SealMaterial.LimitToList = True
         Me.SealMaterial.UseCustomCaption = True
         ' Default seal. On the first handler run it gives the part-number code -V and the phrase
         ' ", FKM SEALS".
         Me.SealMaterial.Value = "FKM"
         Me.ElectronicPositionSensor.Name = "ElectronicPositionSensor"
-        langTag5 = New LanguageTag("Electronic Position Sensors transmit a signal to an electric device indicating the CLOSED position of the SSV", "eng")
-        Me.ElectronicPositionSensor.LocalizedDescriptions.Add(langTag5)
-        langTag10 = New LanguageTag("Electronic Position Sensor", "eng")
-        Me.ElectronicPositionSensor.LocalizedCaptions.Add(langTag10)
+        electronicPositionSensorDescription = New LanguageTag("Electronic Position Sensors transmit a signal to an electric device indicating the CLOSED position of the SSV", "eng")
+        Me.ElectronicPositionSensor.LocalizedDescriptions.Add(electronicPositionSensorDescription)
+        electronicPositionSensorCaption = New LanguageTag("Electronic Position Sensor", "eng")
+        Me.ElectronicPositionSensor.LocalizedCaptions.Add(electronicPositionSensorCaption)
         Me.ElectronicPositionSensor.UseCustomCaption = True
         Me.ElectronicPositionSensor.Value = False
         ' The handler shows this field only while ElectronicPositionSensor is True. When it is
         ' hidden, a leftover True has no effect, because the handler reads it only inside the
         ' sensor branch.
         Me.IntrinsicallySafe.Name = "IntrinsicallySafe"
-        langTag13 = New LanguageTag("Whether or not the Electronic Position Sensor is intrinsically safe.", "eng")
-        Me.IntrinsicallySafe.LocalizedDescriptions.Add(langTag13)
-        langTag12 = New LanguageTag("Intrinsically Safe", "eng")
-        Me.IntrinsicallySafe.LocalizedCaptions.Add(langTag12)
+        intrinsicallySafeDescription = New LanguageTag("Whether or not the Electronic Position Sensor is intrinsically safe.", "eng")
+        Me.IntrinsicallySafe.LocalizedDescriptions.Add(intrinsicallySafeDescription)
+        intrinsicallySafeCaption = New LanguageTag("Intrinsically Safe", "eng")
+        Me.IntrinsicallySafe.LocalizedCaptions.Add(intrinsicallySafeCaption)
         Me.IntrinsicallySafe.UseCustomCaption = True
         Me.IntrinsicallySafe.Value = False
         ' Disabled because the handler rewrites it on every change; it works as a displayed
         ' result, not as an input.
         Me.xPN.Enabled = False
         Me.xPN.Name = "xPN"
-        langTag7 = New LanguageTag("Enter a part number for the generic component.  The part number you enter will be used in the BOM.", "eng")
-        Me.xPN.LocalizedDescriptions.Add(langTag7)
-        langTag11 = New LanguageTag("PN", "eng")
-        Me.xPN.LocalizedCaptions.Add(langTag11)
+        xPNDescription = New LanguageTag("Enter a part number for the generic component.  The part number you enter will be used in the BOM.", "eng")
+        Me.xPN.LocalizedDescriptions.Add(xPNDescription)
+        xPNCaption = New LanguageTag("PN", "eng")
+        Me.xPN.LocalizedCaptions.Add(xPNCaption)
         Me.xPN.UseCustomCaption = True
         Me.xPN.Value = ""
         ' Disabled for the same reason as xPN: the handler rebuilds it on every change.
         Me.xDescription.Enabled = False
         Me.xDescription.Name = "xDescription"
-        langTag9 = New LanguageTag("Enter the description for the generic component.  The description you enter will be used in the BOM.", "eng")
-        Me.xDescription.LocalizedDescriptions.Add(langTag9)
-        langTag14 = New LanguageTag("Description", "eng")
-        Me.xDescription.LocalizedCaptions.Add(langTag14)
+        xDescriptionDescription = New LanguageTag("Enter the description for the generic component.  The description you enter will be used in the BOM.", "eng")
+        Me.xDescription.LocalizedDescriptions.Add(xDescriptionDescription)
+        xDescriptionCaption = New LanguageTag("Description", "eng")
+        Me.xDescription.LocalizedCaptions.Add(xDescriptionCaption)
         Me.xDescription.UseCustomCaption = True
         Me.xDescription.Value = ""
         Me.xSupplier.Enabled = False
         Me.xSupplier.Name = "xSupplier"
-        langTag3 = New LanguageTag("The supplier of the component", "eng")
-        Me.xSupplier.LocalizedDescriptions.Add(langTag3)
-        langTag2 = New LanguageTag("Supplier", "eng")
-        Me.xSupplier.LocalizedCaptions.Add(langTag2)
+        xSupplierDescription = New LanguageTag("The supplier of the component", "eng")
+        Me.xSupplier.LocalizedDescriptions.Add(xSupplierDescription)
+        xSupplierCaption = New LanguageTag("Supplier", "eng")
+        Me.xSupplier.LocalizedCaptions.Add(xSupplierCaption)
         Me.xSupplier.UseCustomCaption = True
         Me.xSupplier.Value = "BELVOTRA"
         ' Hidden and False by default, so on this page the user cannot switch on the vent suffixes
