@@ -42,7 +42,7 @@ namespace CalsaNex
         /// block of LoadConfigurators, so subscribers are told that loading ended whether or not it
         /// succeeded.
         /// </summary>
-        ComponentsFinishedLoadingHandler al;
+        ComponentsFinishedLoadingHandler m_componentsFinishedLoading;
         public event ComponentsFinishedLoadingHandler ComponentsFinishedLoading
         {
             // Synchronized makes each add and remove lock on this instance, so concurrent
@@ -50,12 +50,12 @@ namespace CalsaNex
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
             add
             {
-                al += value;
+                m_componentsFinishedLoading += value;
             }
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
             remove
             {
-                al -= value;
+                m_componentsFinishedLoading -= value;
             }
         }
 
@@ -724,7 +724,7 @@ namespace CalsaNex
                 if (sr2 != null) sr2.Close();
                 this.ConfiguratorsLoaded = true;
                 this.Flush();
-                if (al != null) al();
+                if (m_componentsFinishedLoading != null) m_componentsFinishedLoading();
                 App.Shared.IsDirty = false;//not really dirty, just we mess with this one
             }
 

@@ -133,19 +133,19 @@ namespace CalsaNex
             // case sensitive.
             var gases = from el in App.ComponentManager.XGases.Descendants()
                         where (string)el.Element("Type") == "Gas" select el;
-            var tmp = new System.Collections.Generic.List<FlowMedia>();
+            var mediaList = new System.Collections.Generic.List<FlowMedia>();
             FlowMedia media;
             foreach (var el in gases)
             {
                 // Each picked element must have Media, JTC and SG children. With LINQ to XML, a
                 // missing child makes Element return null, and reading .Value then throws.
                 media = new FlowMedia(){ Name = el.Element("Media").Value, JouleThomsonCoefficient = UtilityFunctions.ConvertToDouble(el.Element("JTC").Value), SpecificGravity = UtilityFunctions.ConvertToDouble(el.Element("SG").Value) };
-                tmp.Add(media);
+                mediaList.Add(media);
             }
             // Sorting uses FlowMedia's own comparison. Items are copied into the
             // ObservableCollection afterwards, so the bound ComboBox sees them in sorted order.
-            tmp.Sort();
-            foreach(FlowMedia item in tmp)
+            mediaList.Sort();
+            foreach(FlowMedia item in mediaList)
                 Gases.Add(item);
             #region liquids
             // Liquids are read from the same XGases document and filtered on Type "Liquid". The
@@ -153,14 +153,14 @@ namespace CalsaNex
             gases = from el in App.ComponentManager.XGases.Descendants()
                     where (string)el.Element("Type") == "Liquid"
                     select el;
-            tmp = new System.Collections.Generic.List<FlowMedia>();
+            mediaList = new System.Collections.Generic.List<FlowMedia>();
             foreach (var el in gases)
             {
                 media = new FlowMedia() { Name = el.Element("Media").Value, JouleThomsonCoefficient = UtilityFunctions.ConvertToDouble(el.Element("JTC").Value), SpecificGravity = UtilityFunctions.ConvertToDouble(el.Element("SG").Value) };
-                tmp.Add(media);
+                mediaList.Add(media);
             }
-            tmp.Sort();
-            foreach (FlowMedia item in tmp)
+            mediaList.Sort();
+            foreach (FlowMedia item in mediaList)
                 Liquids.Add(item);
             // Setting Gas and Liquid runs their callbacks, which look the names up in the lists
             // just filled and copy SpecificGravity and, for gas, the Joule-Thomson coefficient. A

@@ -1687,26 +1687,26 @@ namespace CalsaNex
 
             // In three of the four cases the second CAD designator comes from endFit; only when
             // both ends are fitted does it repeat the start fitting's designator.
-            string io12 = "";
+            string secondCadDesignator = "";
             if(startFit == IOFittingType.None && endFit != IOFittingType.None)
             {
-                io12 = GetIOCADDesignator(endFit);
+                secondCadDesignator = GetIOCADDesignator(endFit);
             }
             else if (startFit != IOFittingType.None && endFit == IOFittingType.None)
             {
-                io12 = GetIOCADDesignator(endFit);
+                secondCadDesignator = GetIOCADDesignator(endFit);
             }
             else if (startFit == IOFittingType.None && endFit == IOFittingType.None)
             {
-                io12 = GetIOCADDesignator(endFit);
+                secondCadDesignator = GetIOCADDesignator(endFit);
             }
             else if (startFit != IOFittingType.None && endFit != IOFittingType.None)
             {
-                io12 = GetIOCADDesignator(startFit);
+                secondCadDesignator = GetIOCADDesignator(startFit);
             }
             // Unlike partNumber, metric fittings map to the inch designators here, so a 3 mm start
             // yields S2 in the CAD name.
-            string cadNumber = "6L-MPC-MS-" + GetIOCADDesignator(startFit) + ID + io12;
+            string cadNumber = "6L-MPC-MS-" + GetIOCADDesignator(startFit) + ID + secondCadDesignator;
             // Model path name from length and end types, for example Manifold05-E-IO for a
             // 5-position manifold fitted only at its end.
             string swName = "Manifold" + length.ToString("00") + 
@@ -2107,13 +2107,13 @@ namespace CalsaNex
             };
 
             // Find the nodes in the parts XML that have an ID that matches id
-            var ie = from el in App.ComponentManager.XParts.Descendants()
+            var partElements = from el in App.ComponentManager.XParts.Descendants()
                      where (string)el.Element(Properties.Resources.xmlID) == id
                      select el;
 
             // Casting a missing child element to string yields null, so elements without an ID
             // child never match; with duplicate ids the first in document order wins.
-            var element = ie.FirstOrDefault();
+            var element = partElements.FirstOrDefault();
 
             // A missing id shows a modal message once per call, and the part is still added with
             // only id, pose and layer.

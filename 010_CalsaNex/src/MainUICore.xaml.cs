@@ -1475,7 +1475,7 @@ namespace CalsaNex
 
                 SchematicCell first = null;
                 SchematicCell last = null;
-                SchematicCell temp = null;
+                SchematicCell lastRoot = null;
 
                 // A multi-position container anywhere in the selection lets a gapped selection
                 // through and changes how the two ends are picked.
@@ -1524,16 +1524,16 @@ namespace CalsaNex
                     if (selectedCells.Last().Functionality == Schem.MultiPositionContainer)
                     {
                         // check upstream and downstream connections and pick the first valid one
-                        temp = sg.Cell(selectedCells.Last().MCRoot.Row, selectedCells.Last().MCRoot.Column) as SchematicCell;
+                        lastRoot = sg.Cell(selectedCells.Last().MCRoot.Row, selectedCells.Last().MCRoot.Column) as SchematicCell;
 
                         // For the bottom end, the container's root cell found through MCRoot is
                         // checked upstream first. An upstream manifold makes that root the end; a
                         // downstream one keeps the bottom selected cell as the end.
-                        if (UtilityFunctions.IsManifold(temp.MCUpstreamFunctionality))
+                        if (UtilityFunctions.IsManifold(lastRoot.MCUpstreamFunctionality))
                         {
-                            last = temp;
+                            last = lastRoot;
                         }
-                        else if (UtilityFunctions.IsManifold(temp.MCDownstreamFunctionality))
+                        else if (UtilityFunctions.IsManifold(lastRoot.MCDownstreamFunctionality))
                         {
                             last = selectedCells.Last();
                         }

@@ -14,12 +14,12 @@ namespace CalsaNex
     {
         public object Convert(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
-            double doub1 = UtilityFunctions.ConvertToDouble(value);
-            doub1 = doub1 * 100;
+            double percent = UtilityFunctions.ConvertToDouble(value);
+            percent = percent * 100;
             // Math.Round with no mode rounds halves to the even neighbour, so 0.125 gives 12.5,
             // then "12%", while 0.135 gives 13.5, then "14%".
-            doub1 = Math.Round(doub1, 0);
-            return System.Convert.ToString(doub1) + "%";
+            percent = Math.Round(percent, 0);
+            return System.Convert.ToString(percent) + "%";
         }
 
         public object ConvertBack(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)

@@ -14,9 +14,9 @@ namespace CalsaNex
     {
         public object Convert(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
-            double doub1 = UtilityFunctions.ConvertToDouble(value);
-            double doub2 = UtilityFunctions.ConvertToDouble(parameter);
-            return doub1 * doub2;
+            double number = UtilityFunctions.ConvertToDouble(value);
+            double factor = UtilityFunctions.ConvertToDouble(parameter);
+            return number * factor;
         }
 
         /// <summary>

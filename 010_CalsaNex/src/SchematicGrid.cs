@@ -912,7 +912,7 @@ namespace CalsaNex
             const double standardComponenetCv = 0.16;
             const double standardComponenetOperatingVolume = 0.029;
             const double standardManifoldThruOperatingVolume = 0.034;
-            List<RowCol> tmp = new List<RowCol>();
+            List<RowCol> countedRoots = new List<RowCol>();
 
             if (this.Mode != GridMode.EngineeringAnalysis)
             {
@@ -926,13 +926,13 @@ namespace CalsaNex
                 // used, and later ones with the same root are skipped.
                 if ((cell.Functionality == Schem.Manifold) | (cell.Functionality == Schem.ManifoldWithStandardPressureZone))
                 {
-                    if (tmp.Where(rc => rc.Row == cell.MCRoot.Row && rc.Column == cell.MCRoot.Column).Count() > 0)
+                    if (countedRoots.Where(rc => rc.Row == cell.MCRoot.Row && rc.Column == cell.MCRoot.Column).Count() > 0)
                     {
                         continue;
                     }
                     else
                     {
-                        tmp.Add(cell.MCRoot);
+                        countedRoots.Add(cell.MCRoot);
                     }
                 }
                 // A cell with Cv 0 makes this term infinite, which drives TotalCv to 0.
@@ -950,7 +950,7 @@ namespace CalsaNex
 
             //Calculate chain wide Volume
 
-            tmp.Clear();
+            countedRoots.Clear();
             // The volume pass restarts manifold de-duplication with the same first-occurrence rule
             // as the Cv pass.
             double totalOperatingVolume = 0;
@@ -958,13 +958,13 @@ namespace CalsaNex
             {
                 if ((cell.Functionality == Schem.Manifold) | (cell.Functionality == Schem.ManifoldWithStandardPressureZone))
                 {
-                    if (tmp.Where(rc => rc.Row == cell.MCRoot.Row && rc.Column == cell.MCRoot.Column).Count() > 0)
+                    if (countedRoots.Where(rc => rc.Row == cell.MCRoot.Row && rc.Column == cell.MCRoot.Column).Count() > 0)
                     {
                         continue;
                     }
                     else
                     {
-                        tmp.Add(cell.MCRoot);
+                        countedRoots.Add(cell.MCRoot);
                     }
                 }
                 // Example: a component-ready cell of volume 0.1 adds 0.1 + 0.029 = 0.129.
