@@ -170,10 +170,10 @@ Public Class NeedleValveClass
     CreateConfigurationFolder.Value = True
     
 		' The page's caption and description are each added as a language tag marked for English.
-		Dim lt4 = New LanguageTag("Needle Valve Options", "eng")
-		xPageOptions.LocalizedCaptions.Add(lt4)
-		Dim lt18 = New LanguageTag("A nonrotating stem needle valve that allows precise regulation of flow rate", "eng")
-		xPageOptions.LocalizedDescriptions.Add(lt18)
+		Dim xPageOptionsCaption = New LanguageTag("Needle Valve Options", "eng")
+		xPageOptions.LocalizedCaptions.Add(xPageOptionsCaption)
+		Dim xPageOptionsDescription = New LanguageTag("A nonrotating stem needle valve that allows precise regulation of flow rate", "eng")
+		xPageOptions.LocalizedDescriptions.Add(xPageOptionsDescription)
 		xPageOptions.UseCustomCaption = True
 		xPageOptions.Name = "xPageOptions"
 		xPageOptions.EncodedOnLoadPageCode = "DQo="
@@ -252,16 +252,16 @@ Public Class NeedleValveClass
     xCv.Name = "xCv"
 		xCv.Value = 0.100
     InterfaceFields.Name = "InterfaceFields"
-		Dim lt20 = New LanguageTag("Options", "eng")
-		OptionsGroup.LocalizedCaptions.Add(lt20)
+		Dim optionsGroupCaption = New LanguageTag("Options", "eng")
+		OptionsGroup.LocalizedCaptions.Add(optionsGroupCaption)
 		' Each combo item is created with its field as the owner, and that call is the only step
 		' that ties it to the field; the local variables are not read afterwards.
 		Dim bDownstream As XComboBoxItem
-    Dim ups As New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
+    Dim bUpstream As New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
 		bDownstream = New XComboBoxItem(FlowDirection, "Downstream", "arrow_down_blue.png")
     FlowDirection.Name = "FlowDirection"
-		Dim lt46 = New LanguageTag("Flow Direction", "eng")
-		FlowDirection.LocalizedCaptions.Add(lt46)
+		Dim flowDirectionCaption = New LanguageTag("Flow Direction", "eng")
+		FlowDirection.LocalizedCaptions.Add(flowDirectionCaption)
     ' LimitToList keeps the value to the two items. The default must match one of their texts
     ' exactly, because the handler compares against Upstream and Downstream as literal strings.
     FlowDirection.LimitToList = True
@@ -277,10 +277,10 @@ Public Class NeedleValveClass
 		Dim bPEEK As XComboBoxItem
 		bPEEK = New XComboBoxItem(StemTip, "PEEK", "")
     StemTip.Name = "StemTip"
-    Dim lt54 = New LanguageTag("Select a material for the stem tip.  Temperature Rating is 0 to 200 F with PCTFE, and 0 to 300 with PEEK.", "eng")
-		StemTip.LocalizedDescriptions.Add(lt54)
-    Dim lt53 = New LanguageTag("Stem Tip", "eng")
-    StemTip.LocalizedCaptions.Add(lt53)
+    Dim stemTipDescription = New LanguageTag("Select a material for the stem tip.  Temperature Rating is 0 to 200 F with PCTFE, and 0 to 300 with PEEK.", "eng")
+		StemTip.LocalizedDescriptions.Add(stemTipDescription)
+    Dim stemTipCaption = New LanguageTag("Stem Tip", "eng")
+    StemTip.LocalizedCaptions.Add(stemTipCaption)
     StemTip.LimitToList = True
     ' An image height of 0 matches these items having empty image names.
     StemTip.ValueListImageHeight = 0
@@ -301,20 +301,20 @@ Public Class NeedleValveClass
 		Dim bYellow As XComboBoxItem
     bYellow = New XComboBoxItem(HandleColor, "Yellow", "Yellow.png")
     HandleColor.Name = "HandleColor"
-    Dim lt48 = New LanguageTag("Select the color of the handle.  Standard color is black.", "eng")
-    HandleColor.LocalizedDescriptions.Add(lt48)
-    Dim lt49 = New LanguageTag("Handle Color", "eng")
-    HandleColor.LocalizedCaptions.Add(lt49)
+    Dim handleColorDescription = New LanguageTag("Select the color of the handle.  Standard color is black.", "eng")
+    HandleColor.LocalizedDescriptions.Add(handleColorDescription)
+    Dim handleColorCaption = New LanguageTag("Handle Color", "eng")
+    HandleColor.LocalizedCaptions.Add(handleColorCaption)
     HandleColor.LimitToList = True
     HandleColor.UseCustomCaption = True
 		' Black is the default and the one colour that adds no designator, so the default part
 		' number has no colour suffix.
 		HandleColor.Value = "Black"
     VisualIndicator.Name = "VisualIndicator"
-    Dim lt47 = New LanguageTag("An optional red band under the handle provides visual indication of the open position", "eng")
-    VisualIndicator.LocalizedDescriptions.Add(lt47)
-    Dim lt50 = New LanguageTag("Visual Indicator", "eng")
-		VisualIndicator.LocalizedCaptions.Add(lt50)
+    Dim visualIndicatorDescription = New LanguageTag("An optional red band under the handle provides visual indication of the open position", "eng")
+    VisualIndicator.LocalizedDescriptions.Add(visualIndicatorDescription)
+    Dim visualIndicatorCaption = New LanguageTag("Visual Indicator", "eng")
+		VisualIndicator.LocalizedCaptions.Add(visualIndicatorCaption)
     VisualIndicator.UseCustomCaption = True
 		' The visual indicator starts off; when checked, the handler appends the PI designator and
 		' a visual indicator phrase.
@@ -326,10 +326,10 @@ Public Class NeedleValveClass
 		Dim bKalrez As XComboBoxItem
 		bKalrez = New XComboBoxItem(StemSealMaterial, "Kalrez", "")
     StemSealMaterial.Name = "StemSealMaterial"
-		Dim lt51 = New LanguageTag("The material of the stem seal.  Defualt is FKM.", "eng")
-    StemSealMaterial.LocalizedDescriptions.Add(lt51)
-    Dim lt52 = New LanguageTag("Stem Seal", "eng")
-    StemSealMaterial.LocalizedCaptions.Add(lt52)
+		Dim stemSealMaterialDescription = New LanguageTag("The material of the stem seal.  Defualt is FKM.", "eng")
+    StemSealMaterial.LocalizedDescriptions.Add(stemSealMaterialDescription)
+    Dim stemSealMaterialCaption = New LanguageTag("Stem Seal", "eng")
+    StemSealMaterial.LocalizedCaptions.Add(stemSealMaterialCaption)
     StemSealMaterial.LimitToList = True
     StemSealMaterial.ValueListImageHeight = 0
     StemSealMaterial.UseCustomCaption = True
@@ -338,31 +338,31 @@ Public Class NeedleValveClass
 		' handler keeps their Enabled flag equal to IsCustom.
 		xPN.Enabled = False
     xPN.Name = "xPN"
-    Dim lt5 = New LanguageTag("PN", "eng")
-    xPN.LocalizedCaptions.Add(lt5)
+    Dim xPNCaption = New LanguageTag("PN", "eng")
+    xPN.LocalizedCaptions.Add(xPNCaption)
     xPN.UseCustomCaption = True
 		xPN.Value = ""
 		xDescription.Enabled = False
     xDescription.Name = "xDescription"
-    Dim lt19 = New LanguageTag("Description", "eng")
-    xDescription.LocalizedCaptions.Add(lt19)
+    Dim xDescriptionCaption = New LanguageTag("Description", "eng")
+    xDescription.LocalizedCaptions.Add(xDescriptionCaption)
     xDescription.UseCustomCaption = True
 		xDescription.Value = ""
 		xSupplier.Enabled = False
 		xSupplier.Name = "xSupplier"
-		Dim lt22 = New LanguageTag("The supplier of the component", "eng")
-		xSupplier.LocalizedDescriptions.Add(lt22)
-		Dim lt23 = New LanguageTag("Supplier", "eng")
-    xSupplier.LocalizedCaptions.Add(lt23)
+		Dim xSupplierDescription = New LanguageTag("The supplier of the component", "eng")
+		xSupplier.LocalizedDescriptions.Add(xSupplierDescription)
+		Dim xSupplierCaption = New LanguageTag("Supplier", "eng")
+    xSupplier.LocalizedCaptions.Add(xSupplierCaption)
     xSupplier.UseCustomCaption = True
 		' The supplier starts with the same fixed text that the handler writes whenever the valve
 		' is not custom.
 		xSupplier.Value = "SWAGELOK"
 		IsCustom.Name = "IsCustom"
-		Dim lt32 = New LanguageTag("Select to enter a custom 3rd party Needle Valve", "eng")
-		IsCustom.LocalizedDescriptions.Add(lt32)
-		Dim lt33 = New LanguageTag("Custom", "eng")
-    IsCustom.LocalizedCaptions.Add(lt33)
+		Dim isCustomDescription = New LanguageTag("Select to enter a custom 3rd party Needle Valve", "eng")
+		IsCustom.LocalizedDescriptions.Add(isCustomDescription)
+		Dim isCustomCaption = New LanguageTag("Custom", "eng")
+    IsCustom.LocalizedCaptions.Add(isCustomCaption)
     IsCustom.EncodedValueChangedCode = "SWYgSXNDdXN0b20uVmFsdWUgPSBUcnVlIFRoZW4NCgl4UE4uVmFsdWUgPSAiIg0KCXhEZXNjcmlwdGlvbi5WYWx1ZSA9ICIiDQoJeFN1cHBsaWVyLlZhbHVlID0gIiINCkVuZCBJZg=="
     IsCustom.UseCustomCaption = True
 		' IsCustom starts False, so by default the handler generates the part number, description
