@@ -657,8 +657,7 @@ namespace CalsaNex
                     // file is opened again to read the names.
                     TotalNumberOfComponents = UtilityFunctions.CountLinesOfRemoteStream(new Uri("pack://siteoforigin:,,,/Components/Components.txt"));
                     StreamResourceInfo sri2 = Application.GetRemoteStream(new Uri("pack://siteoforigin:,,,/Components/Components.txt"));
-                    Stream streamInput = sri2.Stream;
-                    sr2 = new StreamReader(streamInput);
+                    sr2 = new StreamReader(sri2.Stream);
                     string path = "";
                     path = "pack://siteoforigin:,,,";
                     path = UtilityFunctions.PathCombineURLStyle(path, "Components");

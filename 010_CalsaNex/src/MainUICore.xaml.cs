@@ -122,8 +122,7 @@ namespace CalsaNex
             if ((App.Shared.CommandLineArgs.Count > 0) &&
                 !UtilityFunctions.IsXBAP())
             {
-                string s = App.Shared.CommandLineArgs[0];
-                Open(s);
+                Open(App.Shared.CommandLineArgs[0]);
             }
             else
             {

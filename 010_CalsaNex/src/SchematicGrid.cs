@@ -740,8 +740,7 @@ namespace CalsaNex
                 {
                     if (tempDictionary.ContainsKey(row.ToString() + "_" + col.ToString()))
                     {
-                        SchematicCell temp = tempDictionary[row.ToString() + "_" + col.ToString()];
-                        this.SchematicCells.Add(temp);
+                        this.SchematicCells.Add(tempDictionary[row.ToString() + "_" + col.ToString()]);
                     }
                     else
                     {
@@ -800,8 +799,7 @@ namespace CalsaNex
             // A new MPC instance is made for each call, and the result depends only on the grid
             // passed in.
             MPC mpc = new MPC();
-            bool result = mpc.DetermineParts(this);
-            return result;
+            return mpc.DetermineParts(this);
         }
 
         /// <summary>
