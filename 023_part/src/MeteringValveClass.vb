@@ -316,8 +316,8 @@ Public Class MeteringValveClass
                 ' used again; the item text is what FlowDirection.ValueAsText is compared against,
                 ' so "Upstream" and "Downstream" must match the Case labels in
                 ' Me_OnChildValueChanged exactly.
-                Dim Item1 As New Engine.XComboBoxItem(Me.FlowDirection, "Upstream", "arrow_up_blue.png")
-                Dim Item2 As New Engine.XComboBoxItem(Me.FlowDirection, "Downstream", "arrow_down_blue.png")
+                Dim UpstreamItem As New Engine.XComboBoxItem(Me.FlowDirection, "Upstream", "arrow_up_blue.png")
+                Dim DownstreamItem As New Engine.XComboBoxItem(Me.FlowDirection, "Downstream", "arrow_down_blue.png")
 
                 .Name = "FlowDirection"
                 .LocalizedCaptions.Add(New Engine.LanguageTag("Flow Direction", "eng"))
@@ -334,12 +334,12 @@ Public Class MeteringValveClass
             'HandleType
             With Me.HandleType
                 '//Handle Type ComboBox
-                Dim Item6 As New Engine.XComboBoxItem(Me.HandleType, "Knurled", "MeteringValveKnurled.png")
+                Dim KnurledItem As New Engine.XComboBoxItem(Me.HandleType, "Knurled", "MeteringValveKnurled.png")
                 ' Item text is used twice: the part number Cases match it, and it is spliced into
                 ' the file names, so renaming "Vernier" would change both the lookup and the name
                 ' MeteringValveVernier.sldasm.
-                Dim Item7 As New Engine.XComboBoxItem(Me.HandleType, "Vernier", "MeteringValveVernier.png")
-                Dim Item8 As New Engine.XComboBoxItem(Me.HandleType, "Slotted", "MeteringValveSlotted.png")
+                Dim VernierItem As New Engine.XComboBoxItem(Me.HandleType, "Vernier", "MeteringValveVernier.png")
+                Dim SlottedItem As New Engine.XComboBoxItem(Me.HandleType, "Slotted", "MeteringValveSlotted.png")
 
                 .Name = "HandleType"
                 .LocalizedDescriptions.Add(New Engine.LanguageTag("The style of handle to use for the metering valve", "eng"))
@@ -356,10 +356,10 @@ Public Class MeteringValveClass
             'SealMaterial
             With Me.SealMaterial
                 '//Seal Material ComboBox
-                Dim Item8 As New Engine.XComboBoxItem(Me.SealMaterial, "FKM", "")
+                Dim FkmItem As New Engine.XComboBoxItem(Me.SealMaterial, "FKM", "")
                 ' Only the second item changes the outputs: picking it appends -KZ to the part
                 ' number and a seal word to the description, while FKM adds nothing.
-                Dim Item9 As New Engine.XComboBoxItem(Me.SealMaterial, "Kalrez", "")
+                Dim KalrezItem As New Engine.XComboBoxItem(Me.SealMaterial, "Kalrez", "")
 
                 .Name = "SealMaterial"
                 .LocalizedDescriptions.Add(New Engine.LanguageTag("Select a seal material.  Default is FKM.", "eng"))
