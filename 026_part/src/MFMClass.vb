@@ -136,8 +136,8 @@ xSupplier = New TextField(OptionsGroup, "xSupplier")
 xSupplierControl = New XTextBox(xSupplier)
 ' Declared here but filled only after FlowDirection exists; each item is created with
 ' FlowDirection as its owner, a caption and an icon file.
-Dim Item1 As XComboBoxItem
-Dim Item2 As XComboBoxItem
+Dim FlowDirectionUpstreamItem As XComboBoxItem
+Dim FlowDirectionDownstreamItem As XComboBoxItem
 ' Registers the same namespace the class imports at its top, together with the DLL path under the
 ' configurator directory.
 [Imports].Add(New StringClass("CalsaNexInterfaces"))
@@ -236,11 +236,11 @@ InterfaceFields.Name = "InterfaceFields"
 Dim OptionsGroupCaption As New LanguageTag("Options", "eng")
 OptionsGroup.LocalizedCaptions.Add(OptionsGroupCaption)
 ' These two items are the only values FlowDirection accepts, since LimitToList is set below.
-Item1 = New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
-Item2 = New XComboBoxItem(FlowDirection, "Downstream", "arrow_down_blue.png")
+FlowDirectionUpstreamItem = New XComboBoxItem(FlowDirection, "Upstream", "arrow_up_blue.png")
+FlowDirectionDownstreamItem = New XComboBoxItem(FlowDirection, "Downstream", "arrow_down_blue.png")
 FlowDirection.Name = "FlowDirection"
-Dim FlowDirectionDescription As New LanguageTag("Flow Direction", "eng")
-FlowDirection.LocalizedCaptions.Add(FlowDirectionDescription)
+Dim FlowDirectionCaption As New LanguageTag("Flow Direction", "eng")
+FlowDirection.LocalizedCaptions.Add(FlowDirectionCaption)
 FlowDirection.LimitToList = True
 FlowDirection.UseCustomCaption = True
 ' Once the handler runs, this default yields ArrowDown and the symbol MFM.
