@@ -1,6 +1,6 @@
 /*
  * Lets the user choose a Port value from a combo box inside a grey-bordered box. Port is a
- * dependency property registered on this control with a default of the Port value cast from 1. The
+ * dependency property registered on this control with a default of Port.ManifoldPort. The
  * combo's {Binding Port} reads and writes it through the DataContext that the constructor sets to
  * the control itself.
  */
@@ -38,7 +38,7 @@ namespace CalsaNex
         //Port Dependency Property items
         public static readonly DependencyProperty PortProperty =
             DependencyProperty.Register("Port", typeof(Port), typeof(PortSelectBox),
-            new PropertyMetadata((Port)1, new PropertyChangedCallback(PortPropertyChanged)));
+            new PropertyMetadata(Port.ManifoldPort, new PropertyChangedCallback(PortPropertyChanged)));
 
         //Port Property wrapper
         public Port Port
