@@ -343,10 +343,10 @@ Public Class IOConnectorClass
         ' The four item texts must stay identical to the Case strings in Me_OnChildValueChanged;
         ' for example, renaming "6 mm" to "6mm" would stop xIOFitting from ever being set to
         ' Swagelok6mm.
-        Dim xComboBoxItem1 As New XComboBoxItem(TubeFitting, "1/8 inch", "")
-        Dim xComboBoxItem2 As New XComboBoxItem(TubeFitting, "1/4 inch", "")
-        Dim xComboBoxItem3 As New XComboBoxItem(TubeFitting, "3 mm", "")
-        Dim xComboBoxItem4 As New XComboBoxItem(TubeFitting, "6 mm", "")
+        Dim tubeFittingEighthInchItem As New XComboBoxItem(TubeFitting, "1/8 inch", "")
+        Dim tubeFittingQuarterInchItem As New XComboBoxItem(TubeFitting, "1/4 inch", "")
+        Dim tubeFitting3mmItem As New XComboBoxItem(TubeFitting, "3 mm", "")
+        Dim tubeFitting6mmItem As New XComboBoxItem(TubeFitting, "6 mm", "")
 
 
         TubeFitting.Name = "TubeFitting"
