@@ -1,6 +1,6 @@
 /*
  * Fills a copy of a spreadsheet template for one output project through the Open XML SDK. Generate
- * checks setup and the output folder. BuildWordDocument then makes sure the template exists,
+ * checks setup and the output folder. BuildExcelDocument then makes sure the template exists,
  * asking the user to find it if not, and lets event handlers cancel or redirect it. It copies the
  * template to the output folder and opens the copy. Each output field is routed by type to a
  * FillIn overload that writes a cell, a table or a new sheet, and every cell write records its
@@ -43,7 +43,7 @@ namespace OfficeDriver
 		}
 
         /// <summary>
-        /// The destination copy opened for editing. BuildWordDocument sets it, and every write
+        /// The destination copy opened for editing. BuildExcelDocument sets it, and every write
         /// helper works on it, so they can only run while it is open. Dispose releases it if it is
         /// still held.
         /// </summary>
@@ -84,7 +84,7 @@ namespace OfficeDriver
             {
                 // m_mainProject is passed as OutputExcel, so a template path updated by
                 // LoadTemplates is seen by the build through the same object.
-                BuildWordDocument(m_mainProject as OutputExcel);
+                BuildExcelDocument(m_mainProject as OutputExcel);
             }
             catch(Exception ex)
             {
@@ -93,7 +93,7 @@ namespace OfficeDriver
             return m_isBuildError;
         }
 
-        private void BuildWordDocument(OutputExcel excelOut)
+        private void BuildExcelDocument(OutputExcel excelOut)
         {
             // Stops before anything is copied when the source settings are rejected or the
             // template cannot be found or located.
@@ -192,19 +192,19 @@ namespace OfficeDriver
 
         }
 
-        private bool LoadTemplates(OutputExcel word)
+        private bool LoadTemplates(OutputExcel excelOut)
         {
             // An empty source path is rejected before any file is touched.
             if (m_sourcePath.Length == 0)
             {
-                Log(word, ResourceStrings.OC007, LogMessageType.Error);
+                Log(excelOut, ResourceStrings.OC007, LogMessageType.Error);
                 return false;
             }
 
             // Source and destination paths may not be equal, compared ignoring case.
             if (m_sourcePath.ToLower() == m_destinationPath.ToLower())
             {
-                Log(word, ResourceStrings.OC013, LogMessageType.Error);
+                Log(excelOut, ResourceStrings.OC013, LogMessageType.Error);
                 return false;
             }
 
