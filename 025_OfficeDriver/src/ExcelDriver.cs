@@ -221,9 +221,8 @@ namespace OfficeDriver
                     Microsoft.Win32.OpenFileDialog openFileDlg = new Microsoft.Win32.OpenFileDialog();
                     openFileDlg.DefaultExt = Path.GetExtension(m_mainProject.FilePath);
                     openFileDlg.FileName = Path.GetFileName(m_mainProject.FilePath);
-                    string temp = string.Format("Excel files (*{0})|*{0}|All files (*.*)|*.*",
+                    openFileDlg.Filter = string.Format("Excel files (*{0})|*{0}|All files (*.*)|*.*",
                         new object[] { Path.GetExtension(m_mainProject.FilePath) });
-                    openFileDlg.Filter = temp;
                     openFileDlg.CheckFileExists = true;
                     openFileDlg.FileName = m_mainProject.FilePath;
                     bool dialogResult;
