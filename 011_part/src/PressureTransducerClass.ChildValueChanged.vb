@@ -566,24 +566,24 @@ Partial Public Class PressureTransducerClass
             'PN handling
 
 
-            Dim NOS As New List(Of String)
+            Dim optionLetters As New List(Of String)
 
-            ' Each checked option adds one letter to NOS, and each letter later becomes a trailing
-            ' part-number segment. Options add nothing to the description.
+            ' Each checked option adds one letter to optionLetters, and each letter later becomes a
+            ' trailing part-number segment. Options add nothing to the description.
             If CleanedToASMEB40.Value = True Then
-                NOS.Add("A")
+                optionLetters.Add("A")
             End If
 
             If CalibrationCertificate.Value = True Then
-                NOS.Add("C")
+                optionLetters.Add("C")
             End If
 
             If QACertificate.Value = True Then
-                NOS.Add("D")
+                optionLetters.Add("D")
             End If
 
             If MaterialTestCertificate.Value = True Then
-                NOS.Add("E")
+                optionLetters.Add("E")
             End If
 
             ' At most one cable letter is added. It is added only if AddCable is still true after
@@ -591,24 +591,24 @@ Partial Public Class PressureTransducerClass
             If AddCable.Value = True Then
                 Select Case CableLength.ValueAsText
                     Case "9 ft."
-                        NOS.Add("T")
+                        optionLetters.Add("T")
                     Case "16 ft."
-                        NOS.Add("Y")
+                        optionLetters.Add("Y")
                     Case "32 ft."
-                        NOS.Add("Z")
+                        optionLetters.Add("Z")
                 End Select
             End If
 
             ' Sorting puts the suffixes in alphabetical order regardless of the order in which the
             ' letters were collected. The same set of options therefore always produces the same
             ' part number.
-            NOS.Sort()
+            optionLetters.Sort()
 
-            For Each NO As String In NOS
+            For Each optionLetter As String In optionLetters
                 ' Each letter becomes a separate dash-separated segment. For example, with the
                 ' cleaning and calibration certificate options checked, "PTI-S-NG100-1-1-AQ"
                 ' becomes "PTI-S-NG100-1-1-AQ-A-C".
-                xPN.Value = xPN.ValueAsType + "-" + NO
+                xPN.Value = xPN.ValueAsType + "-" + optionLetter
             Next
 
             ' The adapter depends on the fitting and on whether Utils.IsEnd returns true for the

@@ -285,8 +285,8 @@ Partial Public Class PressureTransducerClass
         '================================================
         'BEGIN GENERATED CODE SECTION: FieldProperties
         '================================================
-        Dim SystemItem1 As New Engine.StringClass("CalsaNexInterfaces")
-        [Imports].Add(SystemItem1)
+        Dim ImportsItem1 As New Engine.StringClass("CalsaNexInterfaces")
+        [Imports].Add(ImportsItem1)
 
         Dim ReferencedAssembliesItem2 As New Engine.StringClass("<ConfiguratorDirectory>\CalsaNexInterfaces.dll")
         ReferencedAssemblyPaths.Add(ReferencedAssembliesItem2)
