@@ -192,9 +192,9 @@ namespace CalsaNex
         public void m_btnSaveReport_Click(object sender, RoutedEventArgs e)
         {
             MemoryStream ms = new MemoryStream();
-            SerializerWriter wrter =
+            SerializerWriter writer =
                 new XpsSerializerFactory().CreateSerializerWriter(ms);
-            wrter.Write((FixedDocument)docViewer.Document);
+            writer.Write((FixedDocument)docViewer.Document);
             if (SaveReportRequested != null)
                 SaveReportRequested(App.Shared.ActiveProject.Name + ".xps", ms.ToArray());
         }

@@ -175,16 +175,16 @@ namespace CalsaNex
         /// </summary>
         public void PopupCellTemplate_MouseDown(object sender, System.Windows.Input.MouseButtonEventArgs e)
         {
-            SchematicCell tmpitem = (sender as FrameworkElement).DataContext as SchematicCell;
+            SchematicCell cell = (sender as FrameworkElement).DataContext as SchematicCell;
             if (App.Shared.ActiveGrid != null)
             {
                 switch (Mode) 
                 {
                     case SchemSelectBoxForMultPosModeEnum.Upstream:
-                        App.Shared.ActiveCell.MCUpstreamFunctionality = tmpitem.Functionality;
+                        App.Shared.ActiveCell.MCUpstreamFunctionality = cell.Functionality;
                         break;
                     case SchemSelectBoxForMultPosModeEnum.Downstream:
-                        App.Shared.ActiveCell.MCDownstreamFunctionality = tmpitem.Functionality;
+                        App.Shared.ActiveCell.MCDownstreamFunctionality = cell.Functionality;
                         break;
                 }
             }
