@@ -713,7 +713,7 @@ namespace Engine
             var control = (ConfiguratorPage)sender;
             if (control.ParentConfigurator != null)
             {
-                return control.ParentConfigurator.GetUniqueName(value.ToString(), control as ConfiguratorPage);
+                return control.ParentConfigurator.GetUniqueName(value.ToString(), control);
             }
             else
             {

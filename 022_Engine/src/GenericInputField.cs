@@ -1426,7 +1426,7 @@ namespace Engine
 
         public XComboBoxItem GetValueListItem(object value)
         {
-            XComboBoxItem rtrn = (XComboBoxItem)ValueList.GetItemWithPropertyValue("Item", value);
+            XComboBoxItem rtrn = ValueList.GetItemWithPropertyValue("Item", value);
             return rtrn;
         }
 

@@ -263,40 +263,40 @@ namespace Engine
         /// callback, so an output with no script returns an empty string rather than null.
         /// </summary>
         public static readonly DependencyProperty OnLoadMainComponentCodeProperty =
-        DependencyProperty.Register("OnLoadMainComponentCode", typeof(string), typeof(OutputSW), new PropertyMetadata((string)"",
+        DependencyProperty.Register("OnLoadMainComponentCode", typeof(string), typeof(OutputSW), new PropertyMetadata("",
         OnLoadMainComponentCodePropertyChanged));
         /// <summary>
         /// The registered name must match the CLR property that wraps it, since WPF and the change
         /// callback refer to the property by that string.
         /// </summary>
         public static readonly DependencyProperty OnModifyDimensionCodeProperty =
-        DependencyProperty.Register("OnModifyDimensionCode", typeof(string), typeof(OutputSW), new PropertyMetadata((string)"",
+        DependencyProperty.Register("OnModifyDimensionCode", typeof(string), typeof(OutputSW), new PropertyMetadata("",
         OnModifyDimensionCodePropertyChanged));
         /// <summary>
         /// Registered with owner type OutputSW, which is why the change callback can cast its
         /// sender to OutputSW.
         /// </summary>
         public static readonly DependencyProperty OnModifyFeatureCodeProperty =
-        DependencyProperty.Register("OnModifyFeatureCode", typeof(string), typeof(OutputSW), new PropertyMetadata((string)"",
+        DependencyProperty.Register("OnModifyFeatureCode", typeof(string), typeof(OutputSW), new PropertyMetadata("",
         OnModifyFeatureCodePropertyChanged));
         /// <summary>
         /// Default and callback work as for the other script properties.
         /// </summary>
         public static readonly DependencyProperty OnModifyComponentCodeProperty =
-        DependencyProperty.Register("OnModifyComponentCode", typeof(string), typeof(OutputSW), new PropertyMetadata((string)"",
+        DependencyProperty.Register("OnModifyComponentCode", typeof(string), typeof(OutputSW), new PropertyMetadata("",
         OnModifyComponentCodePropertyChanged));
         /// <summary>
         /// Registered separately from OnModifyComponentCode, so each component event keeps its own
         /// script text.
         /// </summary>
         public static readonly DependencyProperty OnModifyDynComponentCodeProperty =
-        DependencyProperty.Register("OnModifyDynComponentCode", typeof(string), typeof(OutputSW), new PropertyMetadata((string)"",
+        DependencyProperty.Register("OnModifyDynComponentCode", typeof(string), typeof(OutputSW), new PropertyMetadata("",
         OnModifyDynComponentCodePropertyChanged));
         /// <summary>
         /// The last of the six script registrations; each has its own changed callback.
         /// </summary>
         public static readonly DependencyProperty OnOpenDrawingsCodeProperty =
-        DependencyProperty.Register("OnOpenDrawingsCode", typeof(string), typeof(OutputSW), new PropertyMetadata((string)"",
+        DependencyProperty.Register("OnOpenDrawingsCode", typeof(string), typeof(OutputSW), new PropertyMetadata("",
         OnOpenDrawingsCodePropertyChanged));
         #endregion
         #endregion

@@ -604,7 +604,7 @@ namespace Engine
             int i = 0;
             i = modelDoc.GetConfigurationCount();
             //The returned array is an array of String variants.
-            string[] ConfNames = new string[(int)(((i - 1) - 0) + 1)];
+            string[] ConfNames = new string[((i - 1) - 0) + 1];
 
             ConfNames = (string[])modelDoc.GetConfigurationNames();
 
@@ -640,7 +640,7 @@ namespace Engine
                 int i = 0;
                 i = swModel.GetConfigurationCount();
                 //The returned array is an array of String variants.
-                string[] ConfNames = new string[(int)(((i - 1) - 0) + 1)];
+                string[] ConfNames = new string[((i - 1) - 0) + 1];
 
                 ConfNames = (string[])swModel.GetConfigurationNames();
 

@@ -180,7 +180,7 @@ namespace Engine
 			}
 			set
 			{
-				m_filePath = (string)value;
+				m_filePath = value;
 				NotifyPropertyChanged("FilePath");
 			}
 		}

@@ -1382,7 +1382,7 @@ namespace Engine
             // the table.
             if ((string.IsNullOrEmpty(ParentField.EasySQLTableName))
                 & (EasySQLTableName.ValueList.Count > 0))
-                ParentField.EasySQLTableName = (string)((XComboBoxItem)EasySQLTableName.ValueList[0]).Item;
+                ParentField.EasySQLTableName = (string)EasySQLTableName.ValueList[0].Item;
         }
 
         /// <summary>

@@ -503,7 +503,7 @@ namespace Engine
                     // IncludeRuleEventsFrom follow with IsFromFriend true, which later routes
                     // their binding through that object.
                     AddRuleEventsFromObject(ParentObject, false);
-                    ICodeOwner pObject = ParentObject as ICodeOwner;
+                    ICodeOwner pObject = ParentObject;
                     if (pObject != null)
                     {
                         object o = pObject.IncludeRuleEventsFrom;
@@ -1095,7 +1095,7 @@ namespace Engine
             object[] args = new object[4];
 
             args[0] = GetTempCodeFile();
-            args[1] = new Compiler() as Compiler;
+            args[1] = new Compiler();
             args[2] = Configurator.Info;
             args[3] = Configurator.ConfiguratorDirectory;
 

@@ -129,7 +129,7 @@ namespace Engine
         // -1 is the "not set" value, matching the DefaultValue attribute below.
         private int m_codeLineEnd = -1;
 
-        [System.ComponentModel.DefaultValue((int)(-1))]
+        [System.ComponentModel.DefaultValue(-1)]
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
         public virtual int CodeLineEnd
         {
@@ -145,7 +145,7 @@ namespace Engine
         private int m_codeLineStart = -1;
 
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
-        [System.ComponentModel.DefaultValue((int)(-1))]
+        [System.ComponentModel.DefaultValue(-1)]
         public virtual int CodeLineStart
         {
             get
