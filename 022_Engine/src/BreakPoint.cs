@@ -63,8 +63,7 @@ namespace Engine
         /// </summary>
         public object Clone()
         {
-            object retval = new BreakPoint(LineNumber, Enable);
-            return retval;
+            return new BreakPoint(LineNumber, Enable);
         }
 
         object ICloneable.Clone()

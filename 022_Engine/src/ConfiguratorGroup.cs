@@ -854,10 +854,7 @@ namespace Engine {
         // Passes this group to the TextField constructor and returns the new field; the menu
         // handler above ignores the returned value.
         public IGenericInputField AddTextField() {
-            var NewField = new TextField(this);
-            IGenericInputField Result;
-            Result = NewField;
-            return Result;
+            return new TextField(this);
         }
         #endregion
     }

@@ -1195,8 +1195,7 @@ namespace Engine
         // collection is not touched in this method, and AddNewGroup does the same.
         public ConfiguratorGroup AddGroup()
         {
-            ConfiguratorGroup ret = new ConfiguratorGroup(this);
-            return ret;
+            return new ConfiguratorGroup(this);
         }
 
 
@@ -1462,8 +1461,7 @@ namespace Engine
         {
             // Same as AddGroup: it only constructs the group with this page as argument and
             // returns it.
-            ConfiguratorGroup ret = new ConfiguratorGroup(this);
-            return ret;
+            return new ConfiguratorGroup(this);
         }
 
     }

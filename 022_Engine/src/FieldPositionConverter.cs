@@ -98,9 +98,7 @@ namespace Engine
             try
             {
                 System.Windows.Media.Color color = (System.Windows.Media.Color)value;
-                System.Windows.Media.Brush brush = new System.Windows.Media.SolidColorBrush(color);
-
-                return brush;
+                return new System.Windows.Media.SolidColorBrush(color);
 
             }
             catch (System.Exception)

@@ -22,9 +22,7 @@ namespace Engine
                 // ColorConverter accepts names such as "Red" or hex such as "#FF0000"; null or
                 // unparsable text reaches the catch, asserts in debug builds and gives white.
                 Color color = (Color)ColorConverter.ConvertFromString(colorStr);
-                Brush brush = new SolidColorBrush(color);
-
-                return brush;
+                return new SolidColorBrush(color);
             }
             catch (Exception excep)
             {

@@ -291,9 +291,7 @@ namespace Engine
 
     public static Rect Get2DBoundingBox(Viewport3D vp)
     {
-      Rect rect = new Rect();
-
-      return rect;
+      return new Rect();
     }
   }
 }

@@ -73,14 +73,12 @@ namespace Engine
 		// the new control; no state is copied from this instance.
 		public IGenericFieldControl		Clone(IGenericInputField parentField)
 		{
-			IGenericFieldControl		aNewIFC = new XCADDrawingBox(parentField);
-			return aNewIFC;
+			return new XCADDrawingBox(parentField);
 		}
 		
 		public IGenericFieldControl		Clone()
 		{
-			IGenericFieldControl		aNewIFC = new XCADDrawingBox();
-			return aNewIFC;
+			return new XCADDrawingBox();
 		}
 		
 		// Only ObjectField accepts this control; every other field type is refused.

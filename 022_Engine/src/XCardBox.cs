@@ -66,14 +66,12 @@ namespace Engine
         // field's FieldControl. No state of this instance is carried over.
         public IGenericFieldControl Clone(IGenericInputField MyParentField)
         {
-            XCardBox textBox = new XCardBox(MyParentField);
-            return textBox;
+            return new XCardBox(MyParentField);
         }
 
         public IGenericFieldControl Clone()
         {
-            XCardBox textBox = new XCardBox();
-            return textBox;
+            return new XCardBox();
         }
 
         // Refuses Number and Date, and anything that reaches default; the other four listed types

@@ -104,15 +104,13 @@ namespace Engine
         // FieldControl. Code-line and watch values are not copied and start from their defaults.
         public IGenericFieldControl Clone(IGenericInputField MyParentField)
         {
-            IGenericFieldControl clone = new XCardBoxOld(MyParentField);
-            return clone;
+            return new XCardBoxOld(MyParentField);
         }
         // The clone has no parent field, so ParentField must be assigned before it handles focus
         // or enabled changes.
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl clone = new XCardBoxOld();
-            return clone;
+            return new XCardBoxOld();
         }
         // Text, Number, Equation and Integer fields are accepted. Yes_No, Yes_No_Either and any
         // other type return false.

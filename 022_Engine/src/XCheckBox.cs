@@ -66,14 +66,12 @@ namespace Engine
         // FieldControl, the field ends up pointing at the clone rather than at this instance.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl clone = new XCheckBox(parentField);
-            return clone;
+            return new XCheckBox(parentField);
         }
         // Builds a control with no parent field; nothing from this instance is carried over.
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl clone = new XCheckBox();
-            return clone;
+            return new XCheckBox();
         }
 
 

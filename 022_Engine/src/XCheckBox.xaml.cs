@@ -49,14 +49,12 @@ namespace Engine
         // attaches the new control to that field.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {   
-            IGenericFieldControl c = new XCheckBoxOld(parentField);
-            return c;
+            return new XCheckBoxOld(parentField);
         }
 
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl c = new XCheckBoxOld();
-            return c;
+            return new XCheckBoxOld();
         }        
        
         public bool AllowType(FieldTypeEnum type)

@@ -61,18 +61,14 @@ namespace Engine
         // FieldControl to the new instance.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl targetObject;
-            targetObject = new XColorPicker(parentField);
-            return targetObject;
+            return new XColorPicker(parentField);
         }
 
         // Returns an unbound instance whose ParentField stays null. The focus, enabled and button
         // handlers need a field set before they run.
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl targetObject;
-            targetObject = new XColorPicker();
-            return targetObject;
+            return new XColorPicker();
         }
 
         // Accepts colour fields only; every other type, including unlisted ones, is refused.

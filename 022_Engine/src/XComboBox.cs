@@ -67,14 +67,12 @@ namespace Engine
         // field's FieldControl. Nothing from this instance is copied.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            XComboBox textBox = new XComboBox(parentField);
-            return textBox;
+            return new XComboBox(parentField);
         }
 
         public IGenericFieldControl Clone()
         {
-            XComboBox textBox = new XComboBox();
-            return textBox;
+            return new XComboBox();
         }
 
         // Number and Date fields are refused, as is any value that falls to default.

@@ -37,15 +37,11 @@ namespace Engine
         }
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl cloneFieldControl = new XComboBoxOld(parentField);
-
-            return cloneFieldControl;
+            return new XComboBoxOld(parentField);
         }
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl cloneFieldControl = new XComboBoxOld();
-
-            return cloneFieldControl;
+            return new XComboBoxOld();
         }
         public bool AllowType(FieldTypeEnum type)
         {

@@ -114,8 +114,7 @@ namespace Engine
         // instance.
         public IPageControl Clone(ConfiguratorPage newParentPage)
         {
-            XCustomPage newPage = new XCustomPage(newParentPage);
-            return newPage;
+            return new XCustomPage(newParentPage);
         }
 
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
@@ -579,8 +578,7 @@ namespace Engine
         {
             try
             {
-                System.Windows.GridLength gl = new GridLength((double)value, GridUnitType.Star);
-                return gl;
+                return new GridLength((double)value, GridUnitType.Star);
             }
             catch (Exception e)
             {

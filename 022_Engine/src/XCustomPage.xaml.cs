@@ -77,8 +77,7 @@ namespace Engine
         {
             // Builds a fresh page for newParentPage; the constructor also makes the new control
             // that page's PageControl.
-            XCustomPageOld result = new XCustomPageOld(newParentPage);
-            return result;
+            return new XCustomPageOld(newParentPage);
         }
 
 

@@ -75,21 +75,13 @@ namespace Engine
         // instance's constructor registers itself as that field's FieldControl.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl targetObject;
-
-            targetObject = new XDBComboBoxOld(parentField);
-
-            return targetObject;
+            return new XDBComboBoxOld(parentField);
         }
 
         // Produces an unbound instance whose ParentField stays null until it is set.
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl targetObject;
-
-            targetObject = new XDBComboBoxOld();
-
-            return targetObject;
+            return new XDBComboBoxOld();
         }
 
         // The dropdown accepts boolean, date, number, string and selected-list fields. It refuses

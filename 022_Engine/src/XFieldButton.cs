@@ -138,14 +138,12 @@ namespace Engine
         // instance.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            XFieldButton fieldButton = new XFieldButton(parentField);
-            return fieldButton;
+            return new XFieldButton(parentField);
         }
 
         public IGenericFieldControl Clone()
         {
-            XFieldButton fieldButton = new XFieldButton();
-            return fieldButton;
+            return new XFieldButton();
         }
 
         // Only Folder and Boolean fields may use a button. Every other listed type, and any value

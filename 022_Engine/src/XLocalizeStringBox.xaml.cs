@@ -37,15 +37,11 @@ namespace Engine
         }
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl cloneFieldControl = new XLocalizeStringBox(parentField);
-
-            return cloneFieldControl;
+            return new XLocalizeStringBox(parentField);
         }
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl cloneFieldControl = new XLocalizeStringBox();
-
-            return cloneFieldControl;
+            return new XLocalizeStringBox();
         }
         public bool AllowType(FieldTypeEnum type)
         {

@@ -82,8 +82,7 @@ namespace Engine
 		// The new control links itself to the given page, replacing that page's PageControl.
 		public IPageControl				Clone(ConfiguratorPage newParentPage)
 		{
-			IPageControl				aNewIPC = new XPage(newParentPage);
-			return aNewIPC;
+			return new XPage(newParentPage);
 		}
 		#endregion
 		

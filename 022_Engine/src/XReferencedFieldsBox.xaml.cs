@@ -164,8 +164,7 @@ namespace Engine
         {
             // A new control bound to the given field. Columns starts empty, and CodeLineStart,
             // CodeLineEnd and IsWatched go back to their defaults.
-            IGenericFieldControl control = new XReferencedFieldsBox(parentField);
-            return control;
+            return new XReferencedFieldsBox(parentField);
         }
         /// <summary>
         /// Returns a new copy of the control.
@@ -173,8 +172,7 @@ namespace Engine
         /// <returns>A new copy of the control.</returns>
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl control = new XReferencedFieldsBox();
-            return control;
+            return new XReferencedFieldsBox();
         }
         /// <summary>
         /// Determines whether or not the control is valid for use with the specified type.

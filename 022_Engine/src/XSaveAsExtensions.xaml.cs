@@ -168,8 +168,7 @@ namespace Engine
         {
             // The copy is a new control bound to the given field. CodeLineStart, CodeLineEnd and
             // IsWatched go back to their defaults rather than being carried over.
-            IGenericFieldControl control = new XSaveAsExtensionsBox(parentField);
-            return control;
+            return new XSaveAsExtensionsBox(parentField);
         }
         /// <summary>
         /// Returns a new copy of the control.
@@ -177,8 +176,7 @@ namespace Engine
         /// <returns>A new copy of the control.</returns>
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl control = new XSaveAsExtensionsBox();
-            return control;
+            return new XSaveAsExtensionsBox();
         }
         /// <summary>
         /// Determines whether or not the control is valid for use with the specified type.

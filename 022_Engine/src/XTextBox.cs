@@ -100,8 +100,7 @@ namespace Engine
         // parentField.FieldControl.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl field = new XTextBox(parentField);
-            return field;
+            return new XTextBox(parentField);
         }
 
         /// <summary>
@@ -112,8 +111,7 @@ namespace Engine
         {
             // The copy has no ParentField, so Name returns an empty string and UserDefined returns
             // false until a field is assigned.
-            IGenericFieldControl field = new XTextBox();
-            return field;
+            return new XTextBox();
         }
 
         /// <summary>

@@ -603,8 +603,7 @@ namespace Engine
             // The new control registers itself as the given field's control. Only the button
             // behavior is copied, so Filter, CanOnlyDelete and the rule code start at their
             // defaults.
-            IGenericFieldControl clone = new XTextBoxButton(parentField, ButtonBehavior);
-            return clone;
+            return new XTextBoxButton(parentField, ButtonBehavior);
         }
 
         /// <summary>

@@ -318,9 +318,7 @@ namespace Engine
         // defaults in the clone.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl returnValue;
-            returnValue = new XTextBoxButtonOld(parentField, ButtonBehavior);
-            return returnValue;
+            return new XTextBoxButtonOld(parentField, ButtonBehavior);
         }
 
         // Goes through the parameterless constructor, so the clone has no ParentField and carries

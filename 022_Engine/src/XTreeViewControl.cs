@@ -29,8 +29,7 @@ namespace Engine
         /// </summary>
         protected override DependencyObject GetContainerForItemOverride()
         {
-            DependencyObject tvi = new XTreeViewItem();
-            return tvi;
+            return new XTreeViewItem();
         }
 
         /// <summary>

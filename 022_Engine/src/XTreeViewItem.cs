@@ -28,8 +28,7 @@ namespace Engine
         /// </summary>
         protected override DependencyObject GetContainerForItemOverride()
         {
-            DependencyObject container = new XTreeViewItem();
-            return container;
+            return new XTreeViewItem();
         }
 
         /// <summary>

@@ -21,9 +21,7 @@ namespace Engine
                     // Counting starts at 1, so a top-level item gets a margin of 12, its child 24
                     // and a grandchild 36.
                     int nLevel = this.GetItemLevel(item, 1);
-                    Thickness thick = new Thickness((double)(nLevel * 12), 0, 0, 0);
-
-                    return thick;
+                    return new Thickness((double)(nLevel * 12), 0, 0, 0);
                 }
                 catch (System.Exception)
                 {

@@ -131,14 +131,12 @@ namespace Engine
         // that field's FieldControl becomes the new control.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl aCopy = new XPathBox(parentField);
-            return aCopy;
+            return new XPathBox(parentField);
         }
 
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl aCopy = new XPathBox();
-            return aCopy;
+            return new XPathBox();
         }
 
         public bool AllowType(FieldTypeEnum type)

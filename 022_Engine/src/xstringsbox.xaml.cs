@@ -120,14 +120,12 @@ namespace Engine
         // registers itself as parentField's FieldControl.
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            IGenericFieldControl aCopy = new XStringsBox(parentField);
-            return aCopy;
+            return new XStringsBox(parentField);
         }
 
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl aCopy = new XStringsBox();
-            return aCopy;
+            return new XStringsBox();
         }
 
         // Accepts only ObjectField; every other field type returns false.

@@ -54,9 +54,7 @@ namespace Engine
         }
         public IGenericFieldControl Clone()
         {
-            IGenericFieldControl tmpControl = new XWizardResult();
-
-            return tmpControl;
+            return new XWizardResult();
         }
 
         // Only wizard result fields can be shown by this control, and every other field type
