@@ -44,8 +44,7 @@ namespace Engine
             {
                 // Only the Name of this output is used, as the receiver in front of the dot in the
                 // rule text, such as "Asm" in "Asm.AddComponent(...)".
-                IOutput ParentOutput = (IOutput)this.GetValue(ParentOutputProperty);
-                return ParentOutput;
+                return (IOutput)this.GetValue(ParentOutputProperty);
             }
             set { this.SetValue(ParentOutputProperty, value); }
         }
@@ -81,8 +80,7 @@ namespace Engine
             {
                 // Defaults to Standard, so a new node produces the AddComponent form once any
                 // input changes.
-                AddComponentMode Mode = (AddComponentMode)this.GetValue(ModeProperty);
-                return Mode;
+                return (AddComponentMode)this.GetValue(ModeProperty);
             }
             set { this.SetValue(ModeProperty, value); }
         }
@@ -122,8 +120,7 @@ namespace Engine
             {
                 // Defaults to the empty string, which is still emitted in quotes, so an unset
                 // plane appears as "" in the rule text.
-                string AsmPlaneX = (string)this.GetValue(AsmPlaneXProperty);
-                return AsmPlaneX;
+                return (string)this.GetValue(AsmPlaneXProperty);
             }
             set { this.SetValue(AsmPlaneXProperty, value); }
         }
@@ -160,8 +157,7 @@ namespace Engine
         {
             get
             {
-                string AsmPlaneY = (string)this.GetValue(AsmPlaneYProperty);
-                return AsmPlaneY;
+                return (string)this.GetValue(AsmPlaneYProperty);
             }
             set { this.SetValue(AsmPlaneYProperty, value); }
         }
@@ -196,8 +192,7 @@ namespace Engine
         {
             get
             {
-                string AsmPlaneZ = (string)this.GetValue(AsmPlaneZProperty);
-                return AsmPlaneZ;
+                return (string)this.GetValue(AsmPlaneZProperty);
             }
             set { this.SetValue(AsmPlaneZProperty, value); }
         }
@@ -234,8 +229,7 @@ namespace Engine
             {
                 // The component planes use the same quoting as the assembly planes and follow them
                 // directly in the argument list.
-                string CompPlaneX = (string)this.GetValue(CompPlaneXProperty);
-                return CompPlaneX;
+                return (string)this.GetValue(CompPlaneXProperty);
             }
             set { this.SetValue(CompPlaneXProperty, value); }
         }
@@ -270,8 +264,7 @@ namespace Engine
         {
             get
             {
-                string CompPlaneY = (string)this.GetValue(CompPlaneYProperty);
-                return CompPlaneY;
+                return (string)this.GetValue(CompPlaneYProperty);
             }
             set { this.SetValue(CompPlaneYProperty, value); }
         }
@@ -305,8 +298,7 @@ namespace Engine
         {
             get
             {
-                string CompPlaneZ = (string)this.GetValue(CompPlaneZProperty);
-                return CompPlaneZ;
+                return (string)this.GetValue(CompPlaneZProperty);
             }
             set { this.SetValue(CompPlaneZProperty, value); }
         }
@@ -343,8 +335,7 @@ namespace Engine
             {
                 // Emitted unquoted through Convert.ToString, which gives "True" or "False" for a
                 // bool.
-                bool AlignedX = (bool)this.GetValue(AlignedXProperty);
-                return AlignedX;
+                return (bool)this.GetValue(AlignedXProperty);
             }
             set { this.SetValue(AlignedXProperty, value); }
         }
@@ -378,8 +369,7 @@ namespace Engine
         {
             get
             {
-                bool AlignedY = (bool)this.GetValue(AlignedYProperty);
-                return AlignedY;
+                return (bool)this.GetValue(AlignedYProperty);
             }
             set { this.SetValue(AlignedYProperty, value); }
         }
@@ -413,8 +403,7 @@ namespace Engine
         {
             get
             {
-                bool AlignedZ = (bool)this.GetValue(AlignedZProperty);
-                return AlignedZ;
+                return (bool)this.GetValue(AlignedZProperty);
             }
             set { this.SetValue(AlignedZProperty, value); }
         }
@@ -451,8 +440,7 @@ namespace Engine
             get
             {
                 // Defaults to 0.0, which Convert.ToString writes as "0" in the rule text.
-                double DistanceX = (double)this.GetValue(DistanceXProperty);
-                return DistanceX;
+                return (double)this.GetValue(DistanceXProperty);
             }
             set { this.SetValue(DistanceXProperty, value); }
         }
@@ -567,8 +555,7 @@ namespace Engine
             {
                 // The last argument of the call, written with no trailing comma; with the default
                 // 0.0 the call ends in "0)".
-                double DistanceZ = (double)this.GetValue(DistanceZProperty);
-                return DistanceZ;
+                return (double)this.GetValue(DistanceZProperty);
             }
             set { this.SetValue(DistanceZProperty, value); }
         }
@@ -620,8 +607,7 @@ namespace Engine
             {
                 // The only text argument that both call forms share; it is always the first
                 // argument inside the parentheses.
-                string ComponentPath = (string)this.GetValue(ComponentPathProperty);
-                return ComponentPath;
+                return (string)this.GetValue(ComponentPathProperty);
             }
             set { this.SetValue(ComponentPathProperty, value); }
         }
@@ -659,8 +645,7 @@ namespace Engine
             {
                 // Emitted only in Standard mode, as the second quoted argument; the Nested form
                 // leaves it out.
-                string ComponentConfiguration = (string)this.GetValue(ComponentConfigurationProperty);
-                return ComponentConfiguration;
+                return (string)this.GetValue(ComponentConfigurationProperty);
             }
             set { this.SetValue(ComponentConfigurationProperty, value); }
         }
@@ -698,8 +683,7 @@ namespace Engine
             {
                 // Emitted without quotes and only when it is neither null nor empty, so the value
                 // is written into the call exactly as typed.
-                string RelativeToID = (string)this.GetValue(RelativeToIDProperty);
-                return RelativeToID;
+                return (string)this.GetValue(RelativeToIDProperty);
             }
             set { this.SetValue(RelativeToIDProperty, value); }
         }
@@ -736,8 +720,7 @@ namespace Engine
             {
                 // Emitted only in Standard mode, as the third quoted argument after the
                 // configuration.
-                string ComponentNewName = (string)this.GetValue(ComponentNewNameProperty);
-                return ComponentNewName;
+                return (string)this.GetValue(ComponentNewNameProperty);
             }
             set { this.SetValue(ComponentNewNameProperty, value); }
         }
@@ -774,8 +757,7 @@ namespace Engine
             {
                 // Holds the output of SetRuleText; other code reads it rather than building the
                 // call itself.
-                string RuleText = (string)this.GetValue(RuleTextProperty);
-                return RuleText;
+                return (string)this.GetValue(RuleTextProperty);
             }
             set { this.SetValue(RuleTextProperty, value); }
         }
@@ -811,8 +793,7 @@ namespace Engine
             get
             {
                 // Not read by SetRuleText, so the node's name has no effect on the emitted call.
-                string Name = (string)this.GetValue(NameProperty);
-                return Name;
+                return (string)this.GetValue(NameProperty);
             }
             // A change to Name does nothing in its callback, so no PropertyChanged event is raised
             // for it.

@@ -464,8 +464,7 @@ namespace Engine
         {
             get
             {
-                ICodeOwner owner = null;
-                return owner;
+                return null;
             }
         }
         #endregion
@@ -659,8 +658,7 @@ namespace Engine
         {
             get
             {
-                bool retVal = true;
-                return retVal;
+                return true;
             }
             set
             {

@@ -638,8 +638,7 @@ namespace Engine {
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
         public ICodeOwner IncludeRuleEventsFrom {
             get {
-                ICodeOwner Result = null;
-                return Result;
+                return null;
             }
         }
         #endregion

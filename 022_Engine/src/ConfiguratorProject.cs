@@ -1456,8 +1456,7 @@ namespace Engine
             {
                 // Always null for a configurator, so GetAllChildCodeOwners adds no extra owner
                 // next to the project itself.
-                ICodeOwner result = null;
-                return result;
+                return null;
             }
         }
         #endregion
@@ -3050,8 +3049,7 @@ namespace Engine
             get
             {
                 // A new image is fetched on every read rather than cached.
-                ImageSource image = UtilityFunctions.GetImageFromConfigurator(null, "CONFIGURATOR.png", 16);
-                return image;
+                return UtilityFunctions.GetImageFromConfigurator(null, "CONFIGURATOR.png", 16);
             }
         }
 

@@ -162,8 +162,7 @@ namespace Engine
             // The base field has no icon; ExcelCellField and CADDimensionField override this.
             get
             {
-                ImageSource icon = null;
-                return icon;
+                return null;
             }
         }
 
@@ -174,8 +173,7 @@ namespace Engine
         {
             get
             {
-                ImageSource largeIcon = null;
-                return largeIcon;
+                return null;
             }
         }
 
@@ -328,8 +326,7 @@ namespace Engine
             {
                 // Excluded from files directly; the text is saved and restored through
                 // EncodedValueRuleCode.
-                string strVal = (string)GetValue(ValueRuleCodeProperty);
-                return strVal;
+                return (string)GetValue(ValueRuleCodeProperty);
             }
             set { SetValue(ValueRuleCodeProperty, value); }
         }
@@ -370,8 +367,7 @@ namespace Engine
             {
                 // Follows the current, possibly coerced, Name. A field named Depth gives
                 // Depth_ValueRule, and renaming the field renames its rule.
-                string ruleName = Name + "_ValueRule";
-                return ruleName;
+                return Name + "_ValueRule";
             }
         }
 
@@ -383,8 +379,7 @@ namespace Engine
             {
                 // True only when rule code exists, so a field with no binding and no custom code
                 // reports nothing to add.
-                bool temp = !string.IsNullOrEmpty(ValueRuleCode);
-                return temp;
+                return !string.IsNullOrEmpty(ValueRuleCode);
             }
         }
 
@@ -397,8 +392,7 @@ namespace Engine
         {
             get
             {
-                ITreeviewInterop myParent = ParentOutput;
-                return myParent;
+                return ParentOutput;
             }
             set
             {
@@ -425,8 +419,7 @@ namespace Engine
             // Output fields are leaves in the tree view, so both child lists are null.
             get
             {
-                object children = null;
-                return children;
+                return null;
             }
         }
 
@@ -437,8 +430,7 @@ namespace Engine
         {
             get
             {
-                object children = null;
-                return children;
+                return null;
             }
         }
 
@@ -448,8 +440,7 @@ namespace Engine
         {
             get
             {
-                ImageSource icon = null;
-                return icon;
+                return null;
             }
         }
 
@@ -618,8 +609,7 @@ namespace Engine
             get
             {
                 // The root is the configurator, so a detached field has no root.
-                IHierarchicalObject root = ParentConfigurator;
-                return root;
+                return ParentConfigurator;
             }
         }
 
@@ -709,8 +699,7 @@ namespace Engine
         {
             get
             {
-                string temp = (string)GetValue(NameProperty);
-                return temp;
+                return (string)GetValue(NameProperty);
             }
             set { SetValue(NameProperty, value); }
         }

@@ -59,8 +59,7 @@ namespace Engine
 		public string					MasterListCellRuleCode
 		{
 			get {
-				string theString = (string)GetValue(MasterListCellRuleCodeProperty);
-				return theString;
+				return (string)GetValue(MasterListCellRuleCodeProperty);
 			}
 			set {
 				SetValue(MasterListCellRuleCodeProperty, value);
@@ -90,8 +89,7 @@ namespace Engine
 		public virtual string			EncodedMasterListCellRuleCode
 		{
 			get {
-				string				theEncodedString = UtilityFunctions.EncodeString(MasterListCellRuleCode);
-				return theEncodedString;
+				return UtilityFunctions.EncodeString(MasterListCellRuleCode);
 			}
 			set {
 				MasterListCellRuleCode = UtilityFunctions.DecodeString(value);
@@ -109,8 +107,7 @@ namespace Engine
 		public string					FunctionName
 		{
 			get {
-				string		theString = Name + "_ValueFunction";
-				return theString;
+				return Name + "_ValueFunction";
 			}
 		}
 
@@ -120,8 +117,7 @@ namespace Engine
 		public string					ColumnName
 		{
 			get {
-				string				theString = m_columnName;
-				return theString;
+				return m_columnName;
 			}
 			set {
 				m_columnName = value;
@@ -135,8 +131,7 @@ namespace Engine
 		public T						Value
 		{
 			get {
-				T						theType = m_value;
-				return theType;
+				return m_value;
 			}
 			// Also announces ValueAsObject, since that property returns the same stored value
 			// boxed as object.
@@ -151,8 +146,7 @@ namespace Engine
 		public object					ValueAsObject
 		{
 			get {
-				object				theObject = m_value;
-				return theObject;
+				return m_value;
 			}
 		}
 
@@ -161,8 +155,7 @@ namespace Engine
 		{
 			get {
 				// True for any non-empty rule code; both null and "" count as no rule.
-				bool				theBool = !string.IsNullOrEmpty(MasterListCellRuleCode);
-				return theBool;
+				return !string.IsNullOrEmpty(MasterListCellRuleCode);
 			}
 		}
 
@@ -170,8 +163,7 @@ namespace Engine
 		public System.Type				DataType
 		{
 			get {
-				System.Type			theType = typeof(T);
-				return theType;
+				return typeof(T);
 			}
 		}
 
@@ -180,8 +172,7 @@ namespace Engine
 		public MasterListRow			ParentMasterListRow
 		{
 			get {
-				MasterListRow		theMasterListRow = m_parentMasterListRow;
-				return theMasterListRow;
+				return m_parentMasterListRow;
 			}
 			// Keeps the cell's membership in step with its parent: it leaves the old row's Cells
 			// and joins the new row's Cells, but only when the row really changes, so assigning
@@ -205,8 +196,7 @@ namespace Engine
 		public MasterListCellValueDelegate	Callback
 		{
 			get {
-				MasterListCellValueDelegate theCallback = m_callback;
-				return theCallback;
+				return m_callback;
 			}
 			set {
 				m_callback = value;
@@ -282,8 +272,7 @@ namespace Engine
 		public virtual int			CodeLineEnd
 		{
 			get {
-				int					theInt = m_codeLineEnd;
-				return theInt;
+				return m_codeLineEnd;
 			}
 			set {
 				m_codeLineEnd = value;
@@ -297,8 +286,7 @@ namespace Engine
 		public virtual int			CodeLineStart
 		{
 			get {
-				int					theInt = m_codeLineStart;
-				return theInt;
+				return m_codeLineStart;
 			}
 			set {
 				m_codeLineStart = value;
@@ -311,8 +299,7 @@ namespace Engine
 		public ICodeOwner				IncludeRuleEventsFrom
 		{
 			get {
-				ICodeOwner			theCodeOwner = null;
-				return theCodeOwner;
+				return null;
 			}
 		}
 
@@ -323,8 +310,7 @@ namespace Engine
 		public bool						UserDefined
 		{
 			get {
-				bool				theBool = true;
-				return theBool;
+				return true;
 			}
 			set {}
 		}
@@ -334,8 +320,7 @@ namespace Engine
 		public bool						IsWatched
 		{
 			get {
-				bool				theBool = m_isWatched;
-				return theBool;
+				return m_isWatched;
 			}
 			// Notifies only on a real change, unlike CodeLineStart and CodeLineEnd.
 			set {

@@ -357,8 +357,7 @@ namespace Engine
         {
             get
             {
-                ImageSource retValue = UtilityFunctions.GetImageFromConfigurator(null, "ACTION.png", 16);
-                return retValue;
+                return UtilityFunctions.GetImageFromConfigurator(null, "ACTION.png", 16);
             }
         }
 

@@ -93,8 +93,7 @@ namespace Engine
         {
             get
             {
-                var result = (string)GetValue(OnLoadConfigurationCodeProperty);
-                return result;
+                return (string)GetValue(OnLoadConfigurationCodeProperty);
             }
             set
             {
@@ -118,8 +117,7 @@ namespace Engine
         {
             get
             {
-                string result = UtilityFunctions.EncodeString(OnLoadConfigurationCode);
-                return result;
+                return UtilityFunctions.EncodeString(OnLoadConfigurationCode);
             }
             set
             {
@@ -170,8 +168,7 @@ namespace Engine
         {
             get
             {
-                var result = (string)GetValue(OnPreLoadTemplateCodeProperty);
-                return result;
+                return (string)GetValue(OnPreLoadTemplateCodeProperty);
             }
             set
             {
@@ -194,8 +191,7 @@ namespace Engine
         {
             get
             {
-                string result = UtilityFunctions.EncodeString(OnPreLoadTemplateCode);
-                return result;
+                return UtilityFunctions.EncodeString(OnPreLoadTemplateCode);
             }
             set
             {
@@ -243,8 +239,7 @@ namespace Engine
         {
             get
             {
-                var result = (string)GetValue(OnStartModifyBlocksCodeProperty);
-                return result;
+                return (string)GetValue(OnStartModifyBlocksCodeProperty);
             }
             set
             {
@@ -272,8 +267,7 @@ namespace Engine
         {
             get
             {
-                string result = UtilityFunctions.EncodeString(OnStartModifyBlocksCode);
-                return result;
+                return UtilityFunctions.EncodeString(OnStartModifyBlocksCode);
             }
             set
             {
@@ -321,8 +315,7 @@ namespace Engine
         {
             get
             {
-                var result = (string)GetValue(OnModifyBlockCodeProperty);
-                return result;
+                return (string)GetValue(OnModifyBlockCodeProperty);
             }
             set
             {
@@ -344,8 +337,7 @@ namespace Engine
         {
             get
             {
-                string result = UtilityFunctions.EncodeString(OnModifyBlockCode);
-                return result;
+                return UtilityFunctions.EncodeString(OnModifyBlockCode);
             }
             set
             {
@@ -391,8 +383,7 @@ namespace Engine
         {
             get
             {
-                var result = (string)GetValue(OnEndModifyBlocksCodeProperty);
-                return result;
+                return (string)GetValue(OnEndModifyBlocksCodeProperty);
             }
             set
             {
@@ -416,8 +407,7 @@ namespace Engine
         {
             get
             {
-                string result = UtilityFunctions.EncodeString(OnEndModifyBlocksCode);
-                return result;
+                return UtilityFunctions.EncodeString(OnEndModifyBlocksCode);
             }
             set
             {
@@ -467,8 +457,7 @@ namespace Engine
         {
             get
             {
-                var result = (string)GetValue(OnDrawingSaveCodeProperty);
-                return result;
+                return (string)GetValue(OnDrawingSaveCodeProperty);
             }
             set
             {
@@ -492,8 +481,7 @@ namespace Engine
         {
             get
             {
-                string result = UtilityFunctions.EncodeString(OnDrawingSaveCode);
-                return result;
+                return UtilityFunctions.EncodeString(OnDrawingSaveCode);
             }
             set
             {
@@ -548,8 +536,7 @@ namespace Engine
         {
             get
             {
-                var imageIconSource = UtilityFunctions.GetImageFromConfigurator(null, "ACAD_16x16.png", 16);
-                return imageIconSource;
+                return UtilityFunctions.GetImageFromConfigurator(null, "ACAD_16x16.png", 16);
             }
         }
 

@@ -176,8 +176,7 @@ namespace Engine
             get
             {
                 // The image is loaded anew on every read rather than cached.
-                ImageSource ret = UtilityFunctions.GetImageFromConfigurator(null, "EXCEL.gif", 16);
-                return ret;
+                return UtilityFunctions.GetImageFromConfigurator(null, "EXCEL.gif", 16);
             }
         }
         #endregion 

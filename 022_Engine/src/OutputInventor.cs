@@ -423,9 +423,7 @@ namespace Engine
 			{
                 // No copy is kept here, so every read asks UtilityFunctions again for the 16-pixel
                 // icon by file name.
-                ImageSource source = UtilityFunctions.GetImageFromConfigurator(null, "INVENTOR_16x16.png", 16);
-
-                return source;
+                return UtilityFunctions.GetImageFromConfigurator(null, "INVENTOR_16x16.png", 16);
 			}
 		}
 

@@ -630,11 +630,9 @@ namespace Engine
             {
                 // The icon is found by matching this file name among the configurator's images.
                 const string sourceMatch = "SW.gif";
-                ImageSource retVal;
                 // Passes null as the first argument and 16 as the size; the getter stores nothing,
                 // so every read repeats the lookup.
-                retVal = UtilityFunctions.GetImageFromConfigurator(null, sourceMatch, 16);
-                return retVal;
+                return UtilityFunctions.GetImageFromConfigurator(null, sourceMatch, 16);
             }
         }
 

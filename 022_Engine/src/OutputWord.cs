@@ -110,8 +110,7 @@ namespace Engine
             get
             {
                 // The value is encoded anew on every read; no encoded copy is cached.
-                string OnLoadConfigurationCodeNoQuote = UtilityFunctions.EncodeString(OnLoadConfigurationCode);
-                return OnLoadConfigurationCodeNoQuote;
+                return UtilityFunctions.EncodeString(OnLoadConfigurationCode);
             }
             set
             {
@@ -181,8 +180,7 @@ namespace Engine
         {
             get
             {
-                string OnPreLoadTemplateCodeNoQuote = UtilityFunctions.EncodeString(OnPreLoadTemplateCode);
-                return OnPreLoadTemplateCodeNoQuote;
+                return UtilityFunctions.EncodeString(OnPreLoadTemplateCode);
             }
             set
             {
@@ -254,8 +252,7 @@ namespace Engine
         {
             get
             {
-                string OnModifyContentControlCodeNoQuote = UtilityFunctions.EncodeString(OnModifyContentControlCode);
-                return OnModifyContentControlCodeNoQuote;
+                return UtilityFunctions.EncodeString(OnModifyContentControlCode);
             }
             set
             {

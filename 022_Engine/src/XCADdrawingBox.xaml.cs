@@ -53,8 +53,7 @@ namespace Engine
 		public IGenericInputField		ParentField
 		{
 			get {
-				IGenericInputField	theIFF = (IGenericInputField)GetValue(ParentFieldProperty);
-				return theIFF;
+				return (IGenericInputField)GetValue(ParentFieldProperty);
 			}
 			set {
 				SetValue(ParentFieldProperty, value);
@@ -97,8 +96,7 @@ namespace Engine
 		public YesNoEither			LimitToList
 		{
 			get {
-				YesNoEither			limitToList = YesNoEither.No;
-				return limitToList;
+				return YesNoEither.No;
 			}
 		}
 		#endregion
@@ -124,8 +122,7 @@ namespace Engine
 		public virtual int			CodeLineEnd
 		{
 			get {
-				int					theInt = m_codeLineEnd;
-				return theInt;
+				return m_codeLineEnd;
 			}
 			set {
 				m_codeLineEnd = value;
@@ -139,8 +136,7 @@ namespace Engine
 		public virtual int			CodeLineStart
 		{
 			get {
-				int					theInt = m_codeLineStart;
-				return theInt;
+				return m_codeLineStart;
 			}
 			set {
 				m_codeLineStart = value;
@@ -153,8 +149,7 @@ namespace Engine
 		public ICodeOwner				IncludeRuleEventsFrom
 		{
 			get {
-				ICodeOwner			theCodeOwner = null;
-				return theCodeOwner;
+				return null;
 			}
 		}
 
@@ -162,8 +157,7 @@ namespace Engine
 		public bool					UserDefined
 		{
 			get {
-				bool				theBool = ParentField != null ? ParentField.UserDefined : false;
-				return theBool;
+				return ParentField != null ? ParentField.UserDefined : false;
 			}
 			set {}
 		}
@@ -173,8 +167,7 @@ namespace Engine
 		public bool					IsWatched
 		{
 			get {
-				bool				theBool = m_isWatched;
-				return theBool;
+				return m_isWatched;
 			}
 			set {
 				bool				bChanged = !Equals(m_isWatched, value);

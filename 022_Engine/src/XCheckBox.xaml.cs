@@ -157,8 +157,7 @@ namespace Engine
             get
             {
                 // Always null here.
-                ICodeOwner m = null;
-                return m;
+                return null;
             }
         }
 

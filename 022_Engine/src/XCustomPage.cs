@@ -208,8 +208,7 @@ namespace Engine
         {
             get
             {
-                ICodeOwner codeOwner = null;
-                return codeOwner;
+                return null;
             }
         }
 

@@ -45,8 +45,7 @@ namespace Engine
 		public ConfiguratorPage			ParentPage
 		{
 			get {
-				ConfiguratorPage	theConfiguratorPage = (ConfiguratorPage)GetValue(ParentPageProperty);
-				return theConfiguratorPage;
+				return (ConfiguratorPage)GetValue(ParentPageProperty);
 			}
 			set {
 				SetValue(ParentPageProperty, value);
@@ -72,8 +71,7 @@ namespace Engine
 			// example before a template is set.
 			get {
 				StackPanel			theSP = GetTemplateChild("spProperties") as StackPanel;
-				UIElementCollection	theCollection = theSP == null ? null : theSP.Children;
-				return theCollection;
+				return theSP == null ? null : theSP.Children;
 			}
 		}
 		#endregion
@@ -95,8 +93,7 @@ namespace Engine
 		public ConfigureSettingsClass	ConfigureSettings
 		{
 			get {
-				ConfigureSettingsClass	theConfigureSettings = ConfigureSettingsClass._me;
-				return theConfigureSettings;
+				return ConfigureSettingsClass._me;
 			}
 		}
 		
@@ -107,8 +104,7 @@ namespace Engine
 			get {
 				// For example, a page named "Options" gives "OptionsControl"; the name is empty
 				// without a parent page.
-				string				theName = ParentPage != null ? ParentPage.Name + "Control" : "";
-				return theName;
+				return ParentPage != null ? ParentPage.Name + "Control" : "";
 			}
 			set {}
 		}
@@ -118,8 +114,7 @@ namespace Engine
 		public virtual int			CodeLineEnd
 		{
 			get {
-				int					theInt = m_codeLineEnd;
-				return theInt;
+				return m_codeLineEnd;
 			}
 			set {
 				m_codeLineEnd = value;
@@ -133,8 +128,7 @@ namespace Engine
 		public virtual int			CodeLineStart
 		{
 			get {
-				int					theInt = m_codeLineStart;
-				return theInt;
+				return m_codeLineStart;
 			}
 			set {
 				m_codeLineStart = value;
@@ -147,8 +141,7 @@ namespace Engine
 		public ICodeOwner				IncludeRuleEventsFrom
 		{
 			get {
-				ICodeOwner			theCodeOwner = null;
-				return theCodeOwner;
+				return null;
 			}
 		}
 
@@ -156,8 +149,7 @@ namespace Engine
 		public bool					UserDefined
 		{
 			get {
-				bool				theBool = ParentPage != null ? ParentPage.UserDefined : false;
-				return theBool;
+				return ParentPage != null ? ParentPage.UserDefined : false;
 			}
 			set {}
 		}
@@ -167,8 +159,7 @@ namespace Engine
 		public bool					IsWatched
 		{
 			get {
-				bool				theBool = m_isWatched;
-				return theBool;
+				return m_isWatched;
 			}
 			set {
 				bool				bChanged = !Equals(m_isWatched, value);

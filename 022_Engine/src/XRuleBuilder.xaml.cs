@@ -369,8 +369,7 @@ namespace Engine
         {
             get
             {
-				RuleBuilderModeEnum ret = m_mode;
-                return ret;
+                return m_mode;
             }
             set
             {
@@ -459,8 +458,7 @@ namespace Engine
         {
             get
             {
-                string ret = m_caption;
-                return ret;
+                return m_caption;
             }
             set
             {
@@ -482,8 +480,7 @@ namespace Engine
         {
             get
             {
-                ObservableCollectionItemEvents<IRuleAttribute> ret = m_ruleEvents;
-                return ret;
+                return m_ruleEvents;
             }
         }
 

@@ -105,9 +105,7 @@ namespace Engine
         {
             get
             {
-                IGenericInputField returnValue;
-                returnValue = (IGenericInputField)GetValue(ParentFieldProperty);
-                return returnValue;
+                return (IGenericInputField)GetValue(ParentFieldProperty);
             }
             set
             {
@@ -164,8 +162,7 @@ namespace Engine
         {
             get
             {
-                YesNoEither limitToList = YesNoEither.No;
-                return limitToList;
+                return YesNoEither.No;
             }
         }
 
@@ -309,8 +306,7 @@ namespace Engine
         {
             get
             {
-                ICodeOwner returnValue = null;
-                return returnValue;
+                return null;
             }
         }
 

@@ -79,8 +79,7 @@ namespace Engine
         {
             get
             {
-                ConfiguratorGroup parentGroup = (ConfiguratorGroup)GetValue(ParentGroupProperty);
-                return parentGroup;
+                return (ConfiguratorGroup)GetValue(ParentGroupProperty);
             }
 
             set
@@ -169,8 +168,7 @@ namespace Engine
             {
                 // Callers add a group's controls here. This needs the template applied, otherwise
                 // stackpanel is null.
-                UIElementCollection children = stackpanel.Children;
-                return children;
+                return stackpanel.Children;
             }
         }
 

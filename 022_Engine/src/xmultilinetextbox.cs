@@ -72,9 +72,7 @@ namespace Engine
 		{
 			get
 			{
-				YesNoEither tmpLimit = YesNoEither.No;
-
-				return tmpLimit;
+				return YesNoEither.No;
 			}
 		}
 
@@ -133,8 +131,7 @@ namespace Engine
 		{
 			get
 			{
-				ICodeOwner tmpCodeOwner = null;
-				return tmpCodeOwner;
+				return null;
 			}
 		}
 

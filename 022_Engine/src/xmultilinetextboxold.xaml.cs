@@ -75,9 +75,7 @@ namespace Engine
         {
             get
             {
-                YesNoEither tmpLimit = YesNoEither.No;
-
-                return tmpLimit;
+                return YesNoEither.No;
             }
         }
 
@@ -137,8 +135,7 @@ namespace Engine
             get
             {
                 // Always null, so no other code owner supplies rule events.
-                ICodeOwner tmpCodeOwner = null;
-                return tmpCodeOwner;
+                return null;
             }
         }
 

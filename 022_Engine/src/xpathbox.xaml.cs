@@ -109,8 +109,7 @@ namespace Engine
         {
             get
             {
-                IGenericInputField parentField = (IGenericInputField)GetValue(ParentFieldProperty);
-                return parentField;
+                return (IGenericInputField)GetValue(ParentFieldProperty);
             }
 
             set

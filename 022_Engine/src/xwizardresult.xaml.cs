@@ -75,9 +75,7 @@ namespace Engine
         {
             get
             {
-                YesNoEither tmpLimit = YesNoEither.No;
-
-                return tmpLimit;
+                return YesNoEither.No;
             }
         }
 
@@ -169,8 +167,7 @@ namespace Engine
         {
             get
             {
-                ICodeOwner tmpCodeOwner = null;
-                return tmpCodeOwner;
+                return null;
             }
         }
 
