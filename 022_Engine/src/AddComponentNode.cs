@@ -500,8 +500,7 @@ namespace Engine
                 // Emitted through Convert.ToString(double), which follows the current culture, so
                 // 2.5 is written as "2.5" under a culture that uses a point as the decimal
                 // separator.
-                double DistanceY = (double)this.GetValue(DistanceYProperty);
-                return DistanceY;
+                return (double)this.GetValue(DistanceYProperty);
             }
             set { this.SetValue(DistanceYProperty, value); }
         }

@@ -303,8 +303,7 @@ namespace Engine
         /// <returns>return false to cancel the deletion</returns>
         public bool BeforeDelete()
         {
-            bool result = true;
-            return result;
+            return true;
         }
         // Another drawing is a sibling drop target (NextTo), and a 3D CAD output takes the drawing
         // as a child (Into). Null or any other node rejects the drop.
@@ -389,8 +388,7 @@ namespace Engine
         // Returns the same menu as GetContextMenuInfo.
         public virtual ContextMenuClass GetContextMenuInfo2()
         {
-            ContextMenuClass myClass = GetContextMenuInfo();
-            return myClass;
+            return GetContextMenuInfo();
         }
         // Creates a sheet with this drawing as its owner and an empty name.
         void addCADDrawingSheetMenuItem_Click(object sender, RoutedEventArgs e)
@@ -434,8 +432,7 @@ namespace Engine
         public ITreeviewInterop Clone(ITreeviewInterop newParent)
         {
             System.Diagnostics.Debug.Assert(false, "Cannot clone CADDrawings");
-            ITreeviewInterop retVal = null;
-            return retVal;
+            return null;
 
         }
 

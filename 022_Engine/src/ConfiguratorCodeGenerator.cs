@@ -1330,9 +1330,7 @@ namespace Engine
         /// </summary>
         public int CompareKBProperties(KBProperty a, KBProperty b)
         {
-            int Result = a.Order - b.Order;
-
-            return Result;
+            return a.Order - b.Order;
         }
 
 

@@ -842,8 +842,7 @@ namespace Engine {
 
         // The explicit interface version returns exactly what GetContextMenuInfo builds.
         ContextMenuClass ITreeviewInterop.GetContextMenuInfo2() {
-            ContextMenuClass result = GetContextMenuInfo();
-            return result;
+            return GetContextMenuInfo();
         }
 
         public void AddFieldMenuItemClicked(object sender, RoutedEventArgs e) {

@@ -87,9 +87,7 @@ namespace Engine
             if (configAssy == null) return null;
 
             //create an instance of the configuratorproject class, and then return it...it will have the subclassed Configurator project class inside...
-            var config = GetConfiguratorInstanceFromAssembly(configAssy, parentConfigurator, configFilePath, owningApp, configName);
-
-            return config;
+            return GetConfiguratorInstanceFromAssembly(configAssy, parentConfigurator, configFilePath, owningApp, configName);
         }
 
         public ConfiguratorProject GetConfigurationFromPath(string configFilePath, FileExtensions.KBAppEnum owningApp)
@@ -108,9 +106,7 @@ namespace Engine
             if (configAssy == null) return null;
 
             //create an instance of the configuratorproject class, and then return the Configurator project class inside...
-            var config = GetConfiguratorInstanceFromAssembly(configAssy, null, configFilePath, owningApp, "");
-
-            return config;
+            return GetConfiguratorInstanceFromAssembly(configAssy, null, configFilePath, owningApp, "");
         }
 
         public Assembly MakeConfiguratorAssembly(string configFilePath, bool withDebug, bool openForStudio)
@@ -480,15 +476,13 @@ namespace Engine
         public static bool SaveConfigurationAsCodeFile(ConfiguratorProject config, string filename)
         {
             var generator = new ConfiguratorCodeGenerator(config, IncludeInFileAttribute.FileTypeEnum.kbcfg);
-            bool result = generator.WriteToFile(filename);
-            return result;
+            return generator.WriteToFile(filename);
         }
 
         public static bool SaveConfiguratorAsCodeFile(ConfiguratorProject config, string filename)
         {
             var generator = new ConfiguratorCodeGenerator(config, IncludeInFileAttribute.FileTypeEnum.kbc);
-            bool result = generator.WriteToFile(filename);
-            return result;
+            return generator.WriteToFile(filename);
         }
 
         #endregion
@@ -498,8 +492,7 @@ namespace Engine
         public static bool SaveConfiguratorAsAssembly(ConfiguratorProject config, string filename)
         {
             var generator = new ConfiguratorCodeGenerator(config, IncludeInFileAttribute.FileTypeEnum.kbc);
-            bool result = SaveConfiguratorAsAssembly(generator.GetCodeString(), filename, config.Info, config.ConfiguratorDirectory);
-            return result;
+            return SaveConfiguratorAsAssembly(generator.GetCodeString(), filename, config.Info, config.ConfiguratorDirectory);
         }
 
         public static bool SaveConfiguratorAsAssembly(string codeString, string filename, ConfiguratorInfo configInfo, string configuratorDirectory)
@@ -570,8 +563,7 @@ namespace Engine
 
         public static string GetRecordingFromConfigurationFile(string configFilePath)
         {
-            string content = GetContentStringFromPackage(configFilePath, Properties.Resources.PackagePathRecording);
-            return content;
+            return GetContentStringFromPackage(configFilePath, Properties.Resources.PackagePathRecording);
         }
 
         public static string GetContentStringFromPackage(string packageFilePath, string contentPath)

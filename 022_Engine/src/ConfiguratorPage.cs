@@ -1079,8 +1079,7 @@ namespace Engine
         public bool BeforeDelete()
         {
             // Pages never refuse deletion from the tree context menu.
-            bool ret = true;
-            return ret;
+            return true;
         }       
 
         //Verifies that the drop is allowed
@@ -1184,8 +1183,7 @@ namespace Engine
         }
         ContextMenuClass ITreeviewInterop.GetContextMenuInfo2()
         {
-            ContextMenuClass ret = GetContextMenuInfo();
-            return ret;
+            return GetContextMenuInfo();
         }
         public void AddGroupMenuItemClicked(object sender, RoutedEventArgs e)
         {
@@ -1427,8 +1425,7 @@ namespace Engine
 
         public List<IGenericInputField> GetAllInputFieldsAsList()
         {
-            var ret = (from g in Groups from f in g.Fields select f).ToList();
-            return ret;
+            return (from g in Groups from f in g.Fields select f).ToList();
         }
 
 

@@ -2138,8 +2138,7 @@ namespace Engine
             }
             else
             {
-                ConfiguratorProject result = GetConfiguratorByNameNested(ConfiguratorName, this);
-                return result;
+                return GetConfiguratorByNameNested(ConfiguratorName, this);
             }
         }
 
@@ -2745,9 +2744,7 @@ namespace Engine
         public List<IGenericInputField> GetAllInputFieldsAsList()
         {
             var enumeratedList = Pages.SelectMany(p => p.Groups).SelectMany(g => g.Fields);
-            List<IGenericInputField> list = enumeratedList.ToList<IGenericInputField>();
-
-            return list;
+            return enumeratedList.ToList<IGenericInputField>();
         }
 
         public List<IGenericOutputField> GetAllOutputFields()
@@ -3119,8 +3116,7 @@ namespace Engine
         public bool BeforeDelete()
         {
             // Always allows deletion; there is no clean-up or veto step for the project itself.
-            bool result = true;
-            return result;
+            return true;
         }
         
         public void MoveAbove(ITreeviewInterop target)
@@ -3132,16 +3128,13 @@ namespace Engine
         {
             // Always returns null; configurators are never duplicated through the tree.
             System.Diagnostics.Debug.Assert(false, "configurators cannot be cloned");
-            ITreeviewInterop result = null;
-            return result;
+            return null;
         }
         
         public TreeviewDragTypeEnum ValidateTarget(ITreeviewInterop Target)
         {
             // Always None, so nothing can be dropped onto the project node.
-            TreeviewDragTypeEnum target = TreeviewDragTypeEnum.None;
-
-            return target;
+            return TreeviewDragTypeEnum.None;
         }
         
         public ContextMenuClass GetContextMenuInfo()
@@ -3453,8 +3446,7 @@ namespace Engine
             myCompiler.Compile(configCode, false, false, false, false, "", this.Info, this.ConfiguratorDirectory);
             SetErrorViewMessages(myCompiler);
 
-            bool result = this.XCompilerMessages.Count == 0;
-            return result;
+            return this.XCompilerMessages.Count == 0;
         }
 
         public bool IsValidSynch(String codeString)
@@ -3470,8 +3462,7 @@ namespace Engine
             myCompiler.Compile(codeString, false, false, false, false, "", Info, ConfiguratorDirectory);
             SetErrorViewMessages(myCompiler);
 
-            bool result = this.XCompilerMessages.Count == 0;
-            return result;
+            return this.XCompilerMessages.Count == 0;
         }
 
         public void ValidateASynch()

@@ -26,8 +26,7 @@ namespace Engine
         {
             try
             {
-                ObservableCollection<XComboBoxItem> List = (ObservableCollection<XComboBoxItem>)value;
-                return List;
+                return (ObservableCollection<XComboBoxItem>)value;
             }
             catch (Exception ex)
             {

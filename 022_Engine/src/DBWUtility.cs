@@ -172,8 +172,7 @@ namespace Engine
         /// </summary>
         public string CallCategoryMaker(string inputFilePath, string prjCode)
         {
-            string result = this.CallCategoryMaker(GetSldWorks, inputFilePath, prjCode);
-            return result;
+            return this.CallCategoryMaker(GetSldWorks, inputFilePath, prjCode);
         }
 
         /// <summary>
@@ -297,8 +296,7 @@ namespace Engine
         /// </summary>
         private bool ReadLocalization(int localization)
         {
-            bool result = this.ReadLocalization(GetSldWorks, localization);
-            return result;
+            return this.ReadLocalization(GetSldWorks, localization);
         }
 
         private bool ReadLocalization(ISldWorks sldApp, int localization)

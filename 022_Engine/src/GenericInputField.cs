@@ -1426,8 +1426,7 @@ namespace Engine
 
         public XComboBoxItem GetValueListItem(object value)
         {
-            XComboBoxItem rtrn = ValueList.GetItemWithPropertyValue("Item", value);
-            return rtrn;
+            return ValueList.GetItemWithPropertyValue("Item", value);
         }
 
         public void SetValueList(params T[] values)

@@ -349,8 +349,7 @@ namespace Engine
                 // decodes the stored text back into ValueRuleCode. That assignment also fires
                 // ValueRuleCodePropertyChanged, so both notifications are raised once from the
                 // callback and once more below.
-                string strVal = UtilityFunctions.EncodeString(ValueRuleCode);
-                return strVal;
+                return UtilityFunctions.EncodeString(ValueRuleCode);
             }
             set
             {
@@ -490,8 +489,7 @@ namespace Engine
         public bool BeforeDelete()
         {
             // Deletion is never vetoed by the field itself.
-            bool deleteIt = true;
-            return deleteIt;
+            return true;
         }
 
         /// <summary>
@@ -587,8 +585,7 @@ namespace Engine
         {
             // Reuses GetContextMenuInfo, so a subclass override of that method also shapes this
             // second menu.
-            ContextMenuClass c = GetContextMenuInfo();
-            return c;
+            return GetContextMenuInfo();
 
         }
 
@@ -682,8 +679,7 @@ namespace Engine
         private object GenericOutputField_CoerceValueRequest(object proposedValue)
         {
             // Casts with the InputField kind whatever this field's own FieldType is.
-            object temp = UtilityFunctions.PerformTypeCast(proposedValue, typeof(T), FieldTypeEnum.InputField);
-            return temp;
+            return UtilityFunctions.PerformTypeCast(proposedValue, typeof(T), FieldTypeEnum.InputField);
         }
         #endregion // Protected Instance Members
 
@@ -812,16 +808,14 @@ namespace Engine
         public bool IsNumber()
         {
             // Numeric when UtilityFunctions.IsItNumeric accepts the current Value.
-            bool retBool = UtilityFunctions.IsItNumeric(this.Value);
-            return retBool;
+            return UtilityFunctions.IsItNumeric(this.Value);
         }
 
         public bool IsFormula()
         {
             // Checks the first character of the typed value, so a value starting with "=" counts
             // as a formula. An empty value gives false because Left returns an empty string.
-            bool retBool = Microsoft.VisualBasic.Strings.Left(this.ValueAsType, 1) == "=";
-            return retBool;
+            return Microsoft.VisualBasic.Strings.Left(this.ValueAsType, 1) == "=";
         }
     }
 

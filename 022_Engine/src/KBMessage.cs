@@ -121,9 +121,7 @@ namespace Engine
                 CMSG.Owner = Owner;
             }
 
-            string r = CMSG.ShowDialog();
-
-            return r;
+            return CMSG.ShowDialog();
         }
 
         /// <summary>

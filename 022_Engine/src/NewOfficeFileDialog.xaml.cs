@@ -104,9 +104,7 @@ namespace Engine
             if (dlg.Configurator == null)
                 return (string)value;
 
-            var n = dlg.Configurator.GetUniqueName((string)value, null);
-
-            return n;
+            return dlg.Configurator.GetUniqueName((string)value, null);
         }
 
         #endregion

@@ -392,9 +392,7 @@ namespace Engine
         // Always allows deletion.
         public bool BeforeDelete()
         {
-            bool retValue = true;
-            
-            return retValue;
+            return true;
         }
 
         // Drag-and-drop reorder that places this action directly before target. If the target sits
@@ -493,8 +491,7 @@ namespace Engine
 
         ContextMenuClass ITreeviewInterop.GetContextMenuInfo2()
         {
-            ContextMenuClass retValue = GetContextMenuInfo();
-            return retValue;
+            return GetContextMenuInfo();
         }
 
         #endregion

@@ -562,8 +562,7 @@ namespace Engine
         /// </summary>
         public override ContextMenuClass GetContextMenuInfo2()
         {
-            ContextMenuClass contextMenuInfo = GetContextMenuInfo();
-            return contextMenuInfo;
+            return GetContextMenuInfo();
         }
 
         /// <summary>

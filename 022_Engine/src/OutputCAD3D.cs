@@ -1693,9 +1693,7 @@ namespace Engine
         public override ContextMenuClass GetContextMenuInfo2()
         {
             // Returns exactly what GetContextMenuInfo builds.
-            ContextMenuClass contextMenu = GetContextMenuInfo();
-            
-            return contextMenu;
+            return GetContextMenuInfo();
         }
         #endregion
 

@@ -119,8 +119,7 @@ namespace Engine
 
       public string GetLog()
       {
-          String retVal = m_log.ToString();
-          return retVal;
+          return m_log.ToString();
       }
       
       
@@ -131,8 +130,7 @@ namespace Engine
       /// </summary>
       public System.Array GetLogArray()
       {
-          System.Array retVal = m_logArray.ToArray();
-          return retVal;
+          return m_logArray.ToArray();
       }
       public bool IsBuildErrors
       {

@@ -315,8 +315,7 @@ namespace Engine
         /// </summary>
         public override ContextMenuClass GetContextMenuInfo2()
         {
-            ContextMenuClass ParentMenu = this.GetContextMenuInfo();
-            return ParentMenu;
+            return this.GetContextMenuInfo();
         }        
         private void SelectOutputFieldsMenuItemClicked(object sender, RoutedEventArgs e)
         {

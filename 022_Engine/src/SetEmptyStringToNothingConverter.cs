@@ -38,8 +38,7 @@ namespace Engine
             // Meant only for one-way bindings; a debug build asserts, and null is returned either
             // way.
             Debug.Assert(false);
-            object returnValue = null;
-            return returnValue;
+            return null;
         }
         #endregion
     }

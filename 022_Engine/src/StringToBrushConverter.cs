@@ -39,9 +39,7 @@ namespace Engine
         public object ConvertBack(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
             Debug.Assert(false);
-            object retVal = null;
-
-            return retVal;
+            return null;
         }//ConvertBack
 
 

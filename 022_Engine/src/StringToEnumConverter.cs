@@ -17,8 +17,7 @@ namespace Engine
 
         public object Convert(object value, Type targetType, object parameter, CultureInfo culture)
         {
-            object returnValue = value.ToString();
-            return returnValue;
+            return value.ToString();
         }
 
         public object ConvertBack(object value, Type targetType, object parameter, CultureInfo culture)
@@ -26,8 +25,7 @@ namespace Engine
             string valueString = (string) value;
             // Matching ignores case, so "red" parses to a member named Red. A name that matches no
             // member throws from Enum.Parse.
-            object returnValue = Enum.Parse(targetType, valueString, true);
-            return returnValue;
+            return Enum.Parse(targetType, valueString, true);
         }
 
         #endregion

@@ -17,8 +17,7 @@ namespace Engine
         public object Convert(object[] values, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
             int selectedIndex = System.Convert.ToInt32(values[1]);
-            object retVal = (selectedIndex == 0) ? null : values[0];
-            return retVal;
+            return (selectedIndex == 0) ? null : values[0];
         }
 
         public object[] ConvertBack(object value, Type[] targetTypes, object parameter, System.Globalization.CultureInfo culture)

@@ -506,8 +506,7 @@ namespace Engine
     {
         object System.Windows.Data.IValueConverter.Convert(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
-            object results = Convert(value, targetType, parameter, culture);
-            return results;
+            return Convert(value, targetType, parameter, culture);
         }
 
         /// <summary>
@@ -518,7 +517,6 @@ namespace Engine
         {
             bool hidden = true;
             Visibility vi = Visibility.Visible;
-            object o;
             if ((bool)value == false)
             {
                 vi = Visibility.Visible;
@@ -527,13 +525,11 @@ namespace Engine
             {
                 vi = Visibility.Collapsed;
             }
-            o = vi;
-            return o;
+            return vi;
         }
         object System.Windows.Data.IValueConverter.ConvertBack(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
-            object results = ConvertBack(value, targetType, parameter, culture);
-            return results;
+            return ConvertBack(value, targetType, parameter, culture);
         }
 
         /// <summary>

@@ -1297,8 +1297,7 @@ namespace Engine
                     }
             }
 
-            string retStr = retString.ToString();
-            return retStr;
+            return retString.ToString();
         }
 
         //Responds to double clicks on XErrorViewer

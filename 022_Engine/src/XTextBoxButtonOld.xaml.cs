@@ -324,8 +324,7 @@ namespace Engine
         	XTextBoxButtonOld returnValue = new XTextBoxButtonOld();
         	returnValue.ButtonBehavior = this.ButtonBehavior;
 
-            IGenericFieldControl extendingPanel = returnValue;
-            return extendingPanel;
+            return returnValue;
         }
 
         // Read through from the parent, or false without one; the setter discards the value.

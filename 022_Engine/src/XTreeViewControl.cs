@@ -38,8 +38,7 @@ namespace Engine
         /// </summary>
         protected override bool IsItemItsOwnContainerOverride(object item)
         {
-            bool goahead = item is XTreeViewItem;
-            return goahead;
+            return item is XTreeViewItem;
         }
 
         #region UseChildren2 Property

@@ -41,8 +41,7 @@ namespace Engine
         public object ConvertBack(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
             Debug.Assert(false);
-            object retVal = null;
-            return retVal;
+            return null;
         }//ConvertBack
 
 
