@@ -66,9 +66,7 @@ namespace Engine
         /// </summary>
         public ObservableCollection<string> ConfiguratorResources
         {
-            get { ObservableCollection<string> tmpResources = UtilityFunctions.GetConfiguratorResourcesFromPackage(this.Configurator);
-            return (tmpResources);
-            }
+            get { return UtilityFunctions.GetConfiguratorResourcesFromPackage(this.Configurator); }
         }
         private string m_ResourceName = "";
         public string ResourceName

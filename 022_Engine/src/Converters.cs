@@ -97,8 +97,7 @@ namespace Engine
         {
             try
             {
-                bool temp = (bool)value;
-                return !temp;
+                return !(bool)value;
             }
             catch (Exception ex)
             {
@@ -115,8 +114,7 @@ namespace Engine
         {
             try
             {
-                bool temp = (bool)value;
-                return !temp;
+                return !(bool)value;
             }
             catch (Exception ex)
             {

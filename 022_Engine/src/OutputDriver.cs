@@ -134,7 +134,7 @@ namespace Engine
       }
       public bool IsBuildErrors
       {
-        get { bool retVal = m_isBuildError; return retVal; }
+        get { return m_isBuildError; }
       } //m_isBuildErrors
       
       /// <summary>

@@ -243,8 +243,7 @@ namespace Engine
         public object ConvertBack(object value, Type targetType, object parameter, System.Globalization.CultureInfo culture)
         {
             Debug.Assert(false);
-            object v = null;
-            return (v);
+            return null;
         }
 
         #endregion

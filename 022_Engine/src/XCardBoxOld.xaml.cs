@@ -187,7 +187,7 @@ namespace Engine
         public ICodeOwner IncludeRuleEventsFrom
         {
             // Always returns null.
-            get { ICodeOwner retVal = null; return retVal; }
+            get { return null; }
         }
         public bool UserDefined
         {

@@ -274,7 +274,7 @@ namespace Engine
         public ICodeOwner IncludeRuleEventsFrom
         {
             // Always null for this control.
-            get { ICodeOwner owner = null; return owner; }
+            get { return null; }
         }
         /// <summary>
         /// Gets or sets the user-define attribute for the generic
