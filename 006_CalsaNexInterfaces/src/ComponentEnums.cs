@@ -210,7 +210,7 @@ namespace CalsaNexInterfaces
         IO = IOUp,
         BranchIO = IOLeft,
         Off = Empty,
-        // The names of MPC.cs, CAD.cs, SchematicGrid.cs, Page_ComponentSelect, UtilityFunctions and the
+        // The names of MPC.cs, CAD.cs, SchematicGrid.cs, ComponentSelectConverters, UtilityFunctions and the
         // visibility converters.
         TeeW = BowBotThru,
         TeeW_V = BowBotLeft,
