@@ -33,15 +33,14 @@ namespace CalsaNex
             try
             {
                 bool result = true;
-                // Created once per call, outside the grid loop, so names found missing for one
-                // grid stay in it and are listed again in the warning for every later grid. It
-                // works as a set: key and value are the same name, and a repeated name just
-                // overwrites itself.
-                Dictionary<string, string> missingComponents = new Dictionary<string, string>();
                 foreach (SchematicGrid grid in project.Grids)
                 {
                     if (!grid.IsEmpty)
                     {
+                        // Created for each grid, so the warning lists only the names this grid
+                        // uses. It works as a set: key and value are the same name, and a
+                        // repeated name just overwrites itself.
+                        Dictionary<string, string> missingComponents = new Dictionary<string, string>();
                         // A fresh ConfiguratorProject for each grid, named and coded after the
                         // grid, so every grid produces its own package and build.
                         ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, grid.Name);
@@ -129,11 +128,11 @@ namespace CalsaNex
             try
             {
                 bool result = true;
-                Dictionary<string, string> missingComponents = new Dictionary<string, string>();
                 foreach (SchematicGrid grid in project.Grids)
                 {
                     if (!grid.IsEmpty)
                     {
+                        Dictionary<string, string> missingComponents = new Dictionary<string, string>();
                         ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, grid.Name);
                         configuratorProject.PathToResults.Value = Path.Combine(grid.GetPathToResults(), "AutoCAD");
                         if (!UtilityFunctions.CreateFolder(configuratorProject.PathToResults.ValueAsType))
@@ -288,11 +287,11 @@ namespace CalsaNex
             try
             {
                 bool result = true;
-                Dictionary<string, string> missingComponents = new Dictionary<string, string>();
                 foreach (SchematicGrid grid in project.Grids)
                 {
                     if (!grid.IsEmpty)
                     {
+                        Dictionary<string, string> missingComponents = new Dictionary<string, string>();
                         ConfiguratorProject configuratorProject = new ConfiguratorProject(null, "", Engine.FileExtensions.KBAppEnum.Classic3D, grid.Name);
                         configuratorProject.PathToResults.Value = Path.Combine(grid.GetPathToResults(), "AutoCAD Schematic");
                         if (!UtilityFunctions.CreateFolder(configuratorProject.PathToResults.ValueAsType))
