@@ -20,6 +20,9 @@ namespace CalsaNex
     {
         public MultiPostionOptionsBox()
         {
+            // Each instance gets its own list of counts; the metadata default is one collection
+            // shared by every instance, so refilling it would change the others' lists too.
+            PositionOptions = new ObservableCollection<int>();
             // Set before InitializeComponent so the XAML bindings resolve against this control as
             // soon as they are created.
             this.DataContext = this;
