@@ -777,7 +777,7 @@ namespace CalsaNex
                     if (iso.GetDirectoryNames(directoryName).Count() == 0)
                         iso.CreateDirectory(directoryName);
                     
-                    IsolatedStorageFileStream zipStream = new IsolatedStorageFileStream(fileName, FileMode.OpenOrCreate, FileAccess.ReadWrite, iso);
+                    IsolatedStorageFileStream zipStream = new IsolatedStorageFileStream(fileName, FileMode.Create, FileAccess.ReadWrite, iso);
                     using (Package machinePackage = System.IO.Packaging.Package.Open(zipStream,
                                                                     FileMode.OpenOrCreate,
                                                                     FileAccess.ReadWrite))
@@ -790,7 +790,7 @@ namespace CalsaNex
                         xpsDocument.Close();
                     }
 
-                    iso.Remove();  // otherwise changes to file on disk will be refused
+                    iso.Close();  // releases the store; Remove would delete it with every file in it
                 }
 
                 return true;

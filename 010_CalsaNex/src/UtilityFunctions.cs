@@ -585,12 +585,12 @@ namespace CalsaNex
                     // The directory is created only when GetDirectoryNames finds no match.
                     isoStore.CreateDirectory(directoryName);
                 }
-                System.IO.IsolatedStorage.IsolatedStorageFileStream fs = new System.IO.IsolatedStorage.IsolatedStorageFileStream(fileName, FileMode.OpenOrCreate, FileAccess.ReadWrite, isoStore);
+                System.IO.IsolatedStorage.IsolatedStorageFileStream fs = new System.IO.IsolatedStorage.IsolatedStorageFileStream(fileName, FileMode.Create, FileAccess.ReadWrite, isoStore);
                 // Engine.UtilityFunctions.CopyStream writes the incoming stream into the isolated
                 // file.
                 Engine.UtilityFunctions.CopyStream(fileStream, fs);
                 fs.Close();
-                isoStore.Remove();
+                isoStore.Close();
             }
             // Returns true on every path that gets here; failures surface as exceptions.
             return true;
