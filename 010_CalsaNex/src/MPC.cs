@@ -1066,7 +1066,8 @@ namespace CalsaNex
 
                     // Branch order: find a start; else close at the last row; else close at a
                     // non-cradle cell; else close at 14 positions. A cell that closes a run is not
-                    // itself part of that run unless the 14-position branch closes it.
+                    // itself part of that run unless the 14-position branch closes it or it is a
+                    // cradle cell on the last row.
                     if (startRow == -1)
                     {
                         // Despite its name, lastCell is the cell directly below. Only the
@@ -1076,14 +1077,18 @@ namespace CalsaNex
                         if (TakesCradle(cell, true, lastCell))
                         {
                             startRow = row;
+                            // A run that starts on the last row is that one cell.
+                            if (row == grid.Rows)
+                                DefineCradle(grid, row, col, 1, startMountingBlock, MountingBlockType.MountingFoot);
                         }
                     }
                     else if (row == grid.Rows)
                     {
                         // last row in manifold
-                        DefineCradle(grid, startRow, col, row - startRow, startMountingBlock, MountingBlockType.MountingFoot);
-                        // The run closed at the last row spans row − startRow positions; for
-                        // example a start at row 10 on a 12-row grid gives 2.
+                        DefineCradle(grid, startRow, col, row - startRow + (TakesCradle(cell, false, null) ? 1 : 0), startMountingBlock, MountingBlockType.MountingFoot);
+                        // The run closed at the last row spans row − startRow positions, plus the
+                        // last row itself when it takes a cradle; for example a start at row 10 on a
+                        // 12-row grid gives 2, or 3 with a cradle cell on row 12.
                         startRow = -1;
                         startMountingBlock = MountingBlockType.MountingFoot;
                     }
