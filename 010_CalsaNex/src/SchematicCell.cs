@@ -2391,7 +2391,7 @@ namespace CalsaNex
         /// </summary>
         public void DeleteInlineManifold()
         {
-            // Check if this cell is an Inline Manifold Start or End,
+            // Check if this cell is an Inline Manifold Start, End or Thru,
             // and clear the inline flags of all spool cells
             if (IsInlineStart)
             {
@@ -2445,6 +2445,25 @@ namespace CalsaNex
                         cell.IsInlineStart = false;
 
                         // End of inline manifold, break the loop
+                        return;
+                    }
+
+                    NextCell++;
+                }
+            }
+            else if (IsInlineThru)
+            {
+                int NextCell = 1;
+
+                // A through cell deletes the spool from its start, the first start above it,
+                // whose downward walk also clears this cell.
+                while (Row - NextCell >= 1)
+                {
+                    var cell = (ParentGrid.Cell(Row - NextCell, Column) as SchematicCell);
+
+                    if (cell.IsInlineStart)
+                    {
+                        cell.DeleteInlineManifold();
                         return;
                     }
 
