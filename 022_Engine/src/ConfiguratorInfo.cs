@@ -20,7 +20,7 @@ namespace Engine
     /// Information about the configurator
     /// </summary>
     [Serializable]
-    public class ConfiguratorInfo
+    public class ConfiguratorInfo : INotifyPropertyChanged
     {
         #region INotifyPropertyChanged
         #region notification
