@@ -1862,11 +1862,8 @@ namespace Engine
             //so we should always open to propertiespage first so all the important fields get updated...
             CurrentPage = PropertiesPage;
 
-            //clear XCompilerMessages
-            if (XCompilerMessages != null)
-            {
-                XCompilerMessages.Clear();
-            }            
+            //each project starts with its own empty XCompilerMessages
+            XCompilerMessages = new ObservableCollection<XCompilerMessage>();
         }
         
 
@@ -3414,9 +3411,9 @@ namespace Engine
         #endregion
 
         #region XCompilerMessages
-        // The default ObservableCollection is created once in this static registration, so every
-        // project that never assigns XCompilerMessages reads, clears and fills that same instance.
-        public static readonly DependencyProperty XCompilerMessagesProperty = DependencyProperty.Register("XCompilerMessages", typeof(ObservableCollection<XCompilerMessage>), typeof(ConfiguratorProject), new PropertyMetadata(new ObservableCollection<XCompilerMessage>(),
+        // No default collection here: one made in this static registration would be shared by every
+        // project, so Initialize gives each project its own.
+        public static readonly DependencyProperty XCompilerMessagesProperty = DependencyProperty.Register("XCompilerMessages", typeof(ObservableCollection<XCompilerMessage>), typeof(ConfiguratorProject), new PropertyMetadata(null,
            new PropertyChangedCallback(XCompilerMessagesPropertyChanged)));
 
         [IncludeInFile(IncludeInFileAttribute.FileTypeEnum.None)]
