@@ -158,11 +158,11 @@ namespace Engine
         {
             if (enabled)
             {
-                sldApp.CallBack("DBWORKS.DLL@DBWorksShell", (int)swCallBackType_e.swCallBackPlugin, "TrackEvents 0");
+                sldApp.CallBack("DBWORKS.DLL@DBWorksShell", (int)swCallBackType_e.swCallBackPlugin, "TrackEvents 1");
             }
             else
             {
-                sldApp.CallBack("DBWORKS.DLL@DBWorksShell", (int)swCallBackType_e.swCallBackPlugin, "TrackEvents 1");
+                sldApp.CallBack("DBWORKS.DLL@DBWorksShell", (int)swCallBackType_e.swCallBackPlugin, "TrackEvents 0");
             }
         }
 
