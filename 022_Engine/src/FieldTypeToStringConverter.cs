@@ -105,6 +105,10 @@ namespace Engine
                 return FieldTypeEnum.CADPartOrAssemblyField;
             else if (stringValue.ToLower() == Engine.Properties.Resources.FieldTypeCADPlane.ToLower())
                 return FieldTypeEnum.CADPlaneField;
+            else if (stringValue.ToLower() == Engine.Properties.Resources.FieldTypeCADDrawingView.ToLower())
+                return FieldTypeEnum.CADDrawingViewField;
+            else if (stringValue.ToLower() == Engine.Properties.Resources.FieldTypeCADDrawingSheet.ToLower())
+                return FieldTypeEnum.CADDrawingSheetField;
             else
             {
                 // Text that matches none of the names asserts in Debug builds and falls back to
@@ -132,8 +136,8 @@ namespace Engine
         }
 
         /// <summary>
-        /// Lists only the six CAD kinds that ConvertBack can parse, with Axis first. Like the input
-        /// list, it is a fresh collection on each call.
+        /// Lists the six 3D CAD kinds, with Axis first; the drawing view and sheet are left out. Like
+        /// the input list, it is a fresh collection on each call.
         /// </summary>
         public static System.Collections.ObjectModel.ObservableCollection<string> Get3DCADFieldTypeStrings()
         {
