@@ -536,7 +536,7 @@ namespace Engine
                     return;
                 }
                 int beginIndx = ParentOutput.OutputFields.IndexOf(this);
-                int endIndx = ParentOutput.OutputFields.IndexOf((CADDrawingView)target);
+                int endIndx = ParentOutput.OutputFields.IndexOf((IGenericOutputField)target);
                 int newIndex = 0;
                 // Move removes the item first, so a target further down shifts up by one. In
                 // [A,B,C,D], moving A above C gives begin 0, end 2, new index 1, and the result is
