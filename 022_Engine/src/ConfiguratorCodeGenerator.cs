@@ -468,7 +468,7 @@ namespace Engine
                 {
                     kbSpecialAtt = (KBSpecialTreatmentAttribute)specialAtts.First();
                     if (kbSpecialAtt != null)
-                        AddSpecial(kbSpecialAtt, kbo, ref codePack, conProperty);
+                        AddSpecial(kbSpecialAtt, kbo, sb, conProperty);
                 }
                 else
                     AddObjectValue(o, codePack.KBO, sb);
@@ -594,7 +594,7 @@ namespace Engine
 
             if (kbp.KBSpecialAtt != null)
             {
-                AddSpecial(kbp.KBSpecialAtt, kbo, ref codePack, kbp.PropInfo);
+                AddSpecial(kbp.KBSpecialAtt, kbo, codePack.Constructor, kbp.PropInfo);
                 return;
             }
 
@@ -653,11 +653,12 @@ namespace Engine
         }
 
         /// <summary>
-        /// Writes a treatment-specific expression into the constructor text at the current
-        /// position. DeclareKBObject uses it for constructor arguments and AddProperty uses it for
-        /// property values. Unknown treatment IDs write nothing.
+        /// Writes a treatment-specific expression into sb at the current position. DeclareKBObject
+        /// uses it for constructor arguments, passing the declaration line it is building, and
+        /// AddProperty uses it for property values, passing the constructor text. Unknown treatment
+        /// IDs write nothing.
         /// </summary>
-        private void AddSpecial(KBSpecialTreatmentAttribute kbSpecialAtt, IKBObject kbo, ref ClassCodePack codePack,
+        private void AddSpecial(KBSpecialTreatmentAttribute kbSpecialAtt, IKBObject kbo, StringBuilder sb,
             PropertyInfo propInfo)
         {
             Debug.Assert(kbSpecialAtt != null);
@@ -673,9 +674,9 @@ namespace Engine
                     // A cell that has a rule gets a delegate to its generated rule function, named
                     // by FunctionName; a cell without a rule gets Nothing.
                     if (mlc.HasRule)
-                        codePack.Constructor.Append("New MasterListCellValueDelegate(AddressOf " + mlc.FunctionName + ")");
+                        sb.Append("New MasterListCellValueDelegate(AddressOf " + mlc.FunctionName + ")");
                     else
-                        codePack.Constructor.Append("Nothing");
+                        sb.Append("Nothing");
                     break;
                 default:
                     break;
