@@ -26,8 +26,8 @@ namespace Engine
         /// </summary>
         private AddComponentCaller m_caller;
         /// <summary>
-        /// Holds the same list object the caller passed in, not a copy, so names the caller adds
-        /// later are seen by GetConfNewName.
+        /// Holds the same list object the caller passed in, not a copy. GetConfNewName reads it
+        /// when the constructor prefills the name box.
         /// </summary>
         private List<string> m_confNames;
 
@@ -411,11 +411,11 @@ namespace Engine
 
                 if (m_caller == AddComponentCaller.AddConfigurator)
                 {
-                    // Produces the path, the generated name and the visibility flag, for example
-                    // Me.AddConfigurator("C:\a.kbc","Comp2",True). The name is recomputed by
-                    // GetConfNewName, not read from the combo box.
+                    // Produces the path, the internal name and the visibility flag, for example
+                    // Me.AddConfigurator("C:\a.kbc","Comp2",True). The name is the combo box text,
+                    // which the constructor prefilled from GetConfNewName and the user may edit.
                     sb.Append("Me.AddConfigurator(\"").Append(m_txtPath.Text).Append("\",\"");
-                    sb.Append(GetConfNewName()).Append("\",").Append(m_chkVisible.IsChecked.ToString()).Append(")");
+                    sb.Append(m_cmbInternalName.Text).Append("\",").Append(m_chkVisible.IsChecked.ToString()).Append(")");
                 }
                 else if (m_caller == AddComponentCaller.AddSWxComponent)
                 {
