@@ -4,8 +4,8 @@
  * group of text, check box and numeric fields, each wrapped in its control. Each field's Value is
  * two-way bound through the DrawingView property of this panel, so edits go straight to the view
  * and the view's values fill the fields. Assigning a new view moves the PropertyChanged
- * subscription from the old view to the new one. Events from the view then resync the name and
- * scale fields and switch the scale inputs on or off.
+ * subscription from the old view to the new one and sets the scale inputs on or off for it. Events
+ * from the view then resync the name and scale fields and switch the scale inputs on or off.
  */
 using Microsoft.Win32;
 using System;
@@ -132,6 +132,8 @@ namespace Engine
             if (view != null)
             {
                 view.PropertyChanged += properties.DrawingView_PropertyChanged;
+                // The scale inputs follow the new view's flags at once, not only after one changes.
+                properties.RefreshEnableds();
             }
 
 			// The cast also passes null through, so clearing DrawingView clears the rule builder's
