@@ -59,7 +59,8 @@ namespace Engine
             else if (doc.DocumentType == DocumentTypeEnum.kPartDocumentObject)
             {
                 Inventor.PartDocument partDoc = doc as Inventor.PartDocument;
-                Inventor.ComponentOccurrence c = (Inventor.ComponentOccurrence)partDoc.ComponentDefinition;
+                // A part's component definition is not an occurrence, so a part document gives null.
+                Inventor.ComponentOccurrence c = partDoc.ComponentDefinition as Inventor.ComponentOccurrence;
                 return c;
 
             }
