@@ -65,14 +65,22 @@ namespace Engine
                         break;
                 }
 
+                // Turns the captions into the WPF button set that shows them, the reverse of the
+                // mapping in the MessageBoxResult overload; captions without Yes or Cancel show OK.
+                var customBoxButtons = MessageBoxButton.OK;
+                if (Array.IndexOf(buttons, Properties.Resources.Yes) >= 0)
+                    customBoxButtons = Array.IndexOf(buttons, Properties.Resources.Cancel) >= 0 ? MessageBoxButton.YesNoCancel : MessageBoxButton.YesNo;
+                else if (Array.IndexOf(buttons, Properties.Resources.Cancel) >= 0)
+                    customBoxButtons = MessageBoxButton.OKCancel;
+
                 MessageBoxResult result = MessageBoxResult.None;
                 if (Owner != null)
                 {
-                    result = MessageBox.Show(Owner, message, Properties.Resources.AppName, MessageBoxButton.OK, customBoxImage, MessageBoxResult.OK);
+                    result = MessageBox.Show(Owner, message, Properties.Resources.AppName, customBoxButtons, customBoxImage, MessageBoxResult.OK);
                 }
                 else
                 {
-                    result = MessageBox.Show(message, Properties.Resources.AppName, MessageBoxButton.OK, customBoxImage, MessageBoxResult.OK);
+                    result = MessageBox.Show(message, Properties.Resources.AppName, customBoxButtons, customBoxImage, MessageBoxResult.OK);
                 }
 
 
