@@ -95,7 +95,12 @@ namespace Engine
                         break;
                     }
                 }
-                existingCell = value;
+                // The cell takes the place of the one with that column name, or joins the row
+                // when there is none.
+                if (existingCell != null)
+                    Cells[Cells.IndexOf(existingCell)] = value;
+                else
+                    Cells.Add(value);
             }
         }
         #endregion
