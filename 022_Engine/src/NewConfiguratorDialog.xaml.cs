@@ -189,8 +189,8 @@ namespace Engine
                         CustomMessageBox message_box = new CustomMessageBox(Properties.Resources.ConfiguratorAlreadyExists + config_path + System.Environment.NewLine  + System.Environment.NewLine + Properties.Resources.WantToOverwrite,
                             Properties.Resources.AppName, CustomMessageBox.CustomMessageBoxIconEnum.Error, new string[] { Properties.Resources.OK, Properties.Resources.Cancel });
                         // Choosing OK continues, and the later package write goes to the same
-                        // existing path.
-                        if (message_box.ShowDialog() == Properties.Resources.Cancel)
+                        // existing path; Cancel or closing the box stops.
+                        if (message_box.ShowDialog() != Properties.Resources.OK)
                             return false;
                     }
 
@@ -246,6 +246,15 @@ namespace Engine
                     // value is what gets stored.
                     config_path = Path.Combine(ConfiguratorDirectory, ConfiguratorName + ".kbc");
                     config_dir = ConfiguratorDirectory;
+                    // An existing package is overwritten only after the same confirmation as in
+                    // the project-folder branch.
+                    if (File.Exists(config_path) == true)
+                    {
+                        CustomMessageBox message_box = new CustomMessageBox(Properties.Resources.ConfiguratorAlreadyExists + config_path + System.Environment.NewLine  + System.Environment.NewLine + Properties.Resources.WantToOverwrite,
+                            Properties.Resources.AppName, CustomMessageBox.CustomMessageBoxIconEnum.Error, new string[] { Properties.Resources.OK, Properties.Resources.Cancel });
+                        if (message_box.ShowDialog() != Properties.Resources.OK)
+                            return false;
+                    }
                 }
 
                 // The project is given one page with one group holding one text field before it is
