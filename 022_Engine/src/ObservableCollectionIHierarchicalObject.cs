@@ -243,6 +243,15 @@ namespace Engine
                     }
 
                     break;
+                case NotifyCollectionChangedAction.Reset:
+                    // Raised by Clear(), which names no old items and leaves none, so the lookup
+                    // is emptied too.
+                    if (this.BackWithDictionary)
+                    {
+                        this.Items.Clear();
+                    }
+
+                    break;
             }
 
         }
