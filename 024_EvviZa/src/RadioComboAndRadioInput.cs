@@ -9,6 +9,7 @@ namespace EvviZa
     /// <summary>
     /// RadioComboClass
     /// </summary>
+    [ComImport()]
     [CoClass(typeof(RadioComboClass))]
     [Guid("78C69FFA-AC3F-4855-ABAB-BEED8BAF6237")]
     public interface RadioCombo : RadioCombo_Dispatch
@@ -18,6 +19,7 @@ namespace EvviZa
     /// <summary>
     /// RadioInputClass
     /// </summary>
+    [ComImport()]
     [CoClass(typeof(RadioInputClass))]
     [Guid("B570891E-80D9-44EB-A017-442EED48CEEB")]
     public interface RadioInput : RadioInput_Dispatch
@@ -201,9 +203,10 @@ namespace EvviZa
     /// <summary>
     /// RadioInput_Dispatch
     /// </summary>
+    [ComImport()]
     [Guid("B570891E-80D9-44EB-A017-442EED48CEEB")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDual)))]
+    [TypeLibType(((short)(TypeLibTypeFlags.FDispatchable)))]
     public interface RadioInput_Dispatch
     {
         /// <summary>
