@@ -36,8 +36,8 @@ namespace Engine
                             // EndPoint at the top edge (offset 1).
                             brush.StartPoint = new Point(.5, 1);
                             brush.EndPoint = new Point(.5, 0);
-                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarBottomBackcolor1, 1.0));
-                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarTopBackcolor1, 0.0));
+                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarBottomBackcolor1, 0.0));
+                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarTopBackcolor1, 1.0));
                             return brush;
                         }
                     case XPathBarItem.ItemTypeEnum.Page:
@@ -45,8 +45,8 @@ namespace Engine
                             LinearGradientBrush brush = new LinearGradientBrush();
                             brush.StartPoint = new Point(.5, 1);
                             brush.EndPoint = new Point(.5, 0);
-                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarBottomBackcolor2, 1.0));
-                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarTopBackcolor2, 0.0));
+                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarBottomBackcolor2, 0.0));
+                            brush.GradientStops.Add(new GradientStop(ConfigureSettingsClass._me.PathBarTopBackcolor2, 1.0));
                             return brush;
 
                         }
