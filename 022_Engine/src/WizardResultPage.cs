@@ -44,7 +44,7 @@ namespace Engine
 			lt.Lang = curLang;
 			lt.Value = Properties.Resources.ConfigureResultsPageCaption;
 			this.LocalizedCaptions.Add(lt);
-			lt.Value = Properties.Resources.ConfigureResultsPageDescription;
+			lt = new LanguageTag(Properties.Resources.ConfigureResultsPageDescription, curLang);
             this.LocalizedDescriptions.Add(lt);
 
             cadgroup.Name = Properties.Resources.ConfigureResultsGroupCADModelsCaption;
