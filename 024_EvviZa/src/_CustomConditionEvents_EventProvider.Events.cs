@@ -26,5 +26,40 @@ namespace EvviZa
         event _CustomConditionEvents_mouseLeaveEventHandler _CustomConditionEvents_Event.mouseLeave { add { add_mouseLeave(value); } remove { remove_mouseLeave(value); } }
         event _CustomConditionEvents_mouseWheelEventHandler _CustomConditionEvents_Event.mouseWheel { add { add_mouseWheel(value); } remove { remove_mouseWheel(value); } }
         event _CustomConditionEvents_mouseUpEventHandler _CustomConditionEvents_Event.mouseUp { add { add_mouseUp(value); } remove { remove_mouseUp(value); } }
+
+        /// <summary>
+        /// What the finalizer does, and Dispose before it suppresses finalization: under the lock,
+        /// unadvises every sink still listed and releases the connection point. Errors are ignored, as
+        /// the COM object may already be gone.
+        /// </summary>
+        private void Cleanup()
+        {
+            Monitor.Enter(this);
+            try
+            {
+                if (m_ConnectionPoint != null)
+                {
+                    int count = m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < count; i++)
+                    {
+                        _CustomConditionEvents_SinkHelper sinkHelper = (_CustomConditionEvents_SinkHelper)m_aEventSinkHelpers[i];
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (Exception)
+            {
+            }
+            finally
+            {
+                Monitor.Exit(this);
+            }
+        }
+
+        ~_CustomConditionEvents_EventProvider()
+        {
+            Cleanup();
+        }
     }
 }

@@ -1305,11 +1305,12 @@ namespace EvviZa
         }
 
         /// <summary>
-        /// Only suppresses finalization. It does not touch the sink list or the connection point,
-        /// so existing subscriptions remain until their remove methods are called.
+        /// Runs Cleanup, which unadvises every sink still listed and releases the connection point,
+        /// then suppresses finalization so it does not run again.
         /// </summary>
         public void Dispose()
         {
+            Cleanup();
             GC.SuppressFinalize(this);
         }
     }
