@@ -665,7 +665,7 @@ namespace Engine
 
             var outputLayer = new CADLayerField(this, layerName);
             outputLayer.LayerName = layerName;
-            outputLayer.SetActive = true;
+            outputLayer.SetActive = setActive;
             outputLayer.IsFreeze = isFreeze;
             outputLayer.IsLock = isLock;
             outputLayer.IsPlottable = isPlottable;
@@ -686,7 +686,7 @@ namespace Engine
 
             var outputLayer = new CADLayerField(this, layerName);
             outputLayer.LayerName = layerName;
-            outputLayer.SetActive = true;
+            outputLayer.SetActive = setActive;
             outputLayer.ToAdd = true;
         }
 
@@ -700,7 +700,7 @@ namespace Engine
 
             var outputLayer = new CADLayerField(this, layerName);
             outputLayer.LayerName = layerName;
-            outputLayer.SetActive = true;
+            outputLayer.SetActive = setActive;
             outputLayer.IsFreeze = isFreeze;
             outputLayer.IsLock = isLock;
             outputLayer.IsPlottable = isPlottable;
