@@ -197,7 +197,13 @@ namespace Engine
                       throw new Exception(Engine.Properties.Resources.TemplateModelNameChanged);
                       
                   }
+                  // The new folder must pass the same destination check as the old one.
+                  if (Path.GetDirectoryName(dlg.FileName).ToLower() == m_destinationPath.ToLower())
+                  {
+                      throw new Exception(Engine.Properties.Resources.DestFileSameSource);
+                  }
                   m_mainProject.FilePath = dlg.FileName;
+                  m_sourcePath = Path.GetDirectoryName(dlg.FileName);
                   validResult = true;
               }
               else

@@ -247,8 +247,13 @@ namespace OfficeDriver
                     if (Path.GetFileName(openFileDlg.FileName).ToLower() != Path.GetFileName(m_mainProject.FilePath).ToLower())
                         throw new Exception(ResourceStrings.OC017);
 
+                    // The new folder must pass the same destination check as the old one.
+                    if (Path.GetDirectoryName(openFileDlg.FileName).ToLower() == m_destinationPath.ToLower())
+                        throw new Exception(ResourceStrings.OC013);
+
                     // Ruta global actualizada.
                     this.m_mainProject.FilePath = openFileDlg.FileName;
+                    m_sourcePath = Path.GetDirectoryName(openFileDlg.FileName);
                     
                     bLoaded = true;
                 }
