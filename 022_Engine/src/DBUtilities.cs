@@ -70,13 +70,15 @@ namespace Engine
             bool flagSuccess = false;
             try
             {
-                OleDbConnection con = new OleDbConnection(connStr);
-                OleDbCommand com = new OleDbCommand(query, con);
-                con.Open();
-                // ExecuteScalar is used only to run the statement; its return value is dropped,
-                // and success means no OleDbException was thrown.
-                com.ExecuteScalar();
-                flagSuccess = true;
+                using (OleDbConnection con = new OleDbConnection(connStr))
+                using (OleDbCommand com = new OleDbCommand(query, con))
+                {
+                    con.Open();
+                    // ExecuteScalar is used only to run the statement; its return value is dropped,
+                    // and success means no OleDbException was thrown.
+                    com.ExecuteScalar();
+                    flagSuccess = true;
+                }
 
             }
             catch (OleDbException ex)
