@@ -56,6 +56,15 @@ namespace Engine
 			}
 		}
 
+		// Clear raises only a Reset, which names no old items, so the items are unsubscribed here
+		// while they are still in the collection.
+		protected override void ClearItems()
+		{
+			foreach (T item in this)
+				RemoveItemChangedEventFromItem(item);
+			base.ClearItems();
+		}
+
 		private void AddItemChangedEventToItem(T item)
 		{
 			INotifyPropertyChanged iPropertyItem = item as INotifyPropertyChanged;
