@@ -674,6 +674,9 @@ namespace CalsaNex
         /// </summary>
         public void schematicGridControl_MouseRightButtonDown(object sender, MouseButtonEventArgs e)
         {
+            // A press before a grid is bound does nothing.
+            if (SchematicGridObject == null) return;
+
             this.Focus();
 
 
