@@ -417,6 +417,14 @@ namespace Engine
                 {
                     switch (e.Key)
                     {
+                        // These keys add no digit, so the decimal limit never blocks them.
+                        case Key.Back:
+                        case Key.Delete:
+                        case Key.Left:
+                        case Key.Up:
+                        case Key.Right:
+                        case Key.Down:
+                            break;
                         case Key.D0:
                         case Key.D1:
                         case Key.D2:
@@ -437,12 +445,6 @@ namespace Engine
                         case Key.NumPad7:
                         case Key.NumPad8:
                         case Key.NumPad9:
-                        case Key.Back:
-                        case Key.Delete:
-                        case Key.Left:
-                        case Key.Up:
-                        case Key.Right:
-                        case Key.Down:
                             // The selected text is removed before counting decimals, because
                             // typing over a selection replaces it.
                             string remaining = textControl.Text;
@@ -453,10 +455,10 @@ namespace Engine
                             if (remaining.IndexOf(separator) + 1 != 0)
                             {
                                 // For example, "12.34" with no selection and Precision 2 gives 5 -
-                                // 3 = 2 decimals, and every key in this group is then handled,
-                                // whatever the caret position.
+                                // 3 = 2 decimals, and a digit is then blocked only when the caret
+                                // is after the separator; digits before it edit the integer part.
                                 int decimals = remaining.Length - (remaining.IndexOf(separator) + 1);
-                                if (decimals >= ParentField.Precision)
+                                if (decimals >= ParentField.Precision && textControl.SelectionStart > remaining.IndexOf(separator))
                                 {
                                     e.Handled = true;
                                 }
