@@ -81,13 +81,13 @@ namespace Engine
         //----
         public IGenericFieldControl Clone(IGenericInputField parentField)
         {
-            return new XLocalizeStringBox(parentField);
+            return new XOutputFieldBox(parentField);
         }
 
         //----
         public IGenericFieldControl Clone()
         {
-            return new XLocalizeStringBox();
+            return new XOutputFieldBox();
         }
 
         //----
