@@ -561,11 +561,11 @@ namespace Engine
         /// </summary>
         public void UpdateBindToPropertyName()
         {
-            BindingOperations.ClearBinding(this, BindToPropertyNameProperty);
-
             if (Mode != RuleBuilderModeEnum.RawCode)
                 //only the rawcode mode binds to the named property; the other modes bind to the selected rule.
                 return;
+
+            BindingOperations.ClearBinding(this, TextProperty);
 
             if (string.IsNullOrEmpty(BindToPropertyName))
                 return;
