@@ -222,6 +222,13 @@ namespace Engine
             // Mouse moved away from the start point while the left mouse button was
             // pressed. Initiate a drag & drop operation.
 
+            // The dragged item is the current selection; with no selection, or no generated
+            // container for it, the drag does not start.
+            ITreeviewInterop ITI = (ITreeviewInterop)TheTreeView.SelectedItem;
+            if (null == ITI) return;
+            XTreeViewItem container = GetContainerFromTreeviewInterop(ITI);
+            if (null == container) return;
+
             DragScope = TheTreeView;
             Debug.Assert(null != DragScope);
             // AllowDrop must be true for DragOver and Drop to fire on the tree; the old value is
@@ -235,13 +242,6 @@ namespace Engine
             TheTreeView.DragEnter += new DragEventHandler(DragScope_DragOver);
             DragScope.DragLeave += new DragEventHandler(DragScope_DragLeave);
             DragScope.QueryContinueDrag += new QueryContinueDragEventHandler(DragScope_QueryContinueDrag);
-
-            // The dragged item is the current selection; with no selection, or no generated
-            // container for it, the drag does not start.
-            ITreeviewInterop ITI = (ITreeviewInterop)TheTreeView.SelectedItem;
-            if (null == ITI) return;
-            XTreeViewItem container = GetContainerFromTreeviewInterop(ITI);
-            if (null == container) return;
 
             Point relativePos = Mouse.GetPosition(container);
 
