@@ -403,15 +403,16 @@ namespace Engine
 
             Debug.Assert(ParentField != null, "parent field needs to be declared");
             String ot;
-            // For doubles, comma and period both produce a period. Digits, arrows, Delete and
-            // Backspace pass unless the decimal places would exceed the limit, and every other key
-            // is swallowed.
+            // For doubles, comma, period and the keypad point all produce a period. Digits, arrows,
+            // Delete and Backspace pass unless the decimal places would exceed the limit, and every
+            // other key is swallowed.
             if (ParentField.DataType.Equals(typeof(double)))
             {
                 switch (e.Key)
                 {
                     case Key.OemComma:
                     case Key.OemPeriod:
+                    case Key.Decimal:
                         // The check runs on the text as it will be once the selection is replaced,
                         // so a selected point does not block a new one.
                         ot = _tb.Text;
@@ -455,7 +456,6 @@ namespace Engine
                     case Key.NumPad7:
                     case Key.NumPad8:
                     case Key.NumPad9:
-                    case Key.Decimal:
                     case Key.Back: // Accepts a backspace
                         // Counts the digits already after the point in the text with the selection
                         // removed. InStr is 1-based, so "3.14" gives length 4 minus position 2, or
