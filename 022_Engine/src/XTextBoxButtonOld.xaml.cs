@@ -403,8 +403,8 @@ namespace Engine
 
             Debug.Assert(ParentField != null, "parent field needs to be declared");
             String ot;
-            // For doubles, comma, period and the keypad point all produce a period. Digits, arrows,
-            // Delete and Backspace pass unless the decimal places would exceed the limit, and every
+            // For doubles, comma, period and the keypad point all produce a period. Arrows, Delete
+            // and Backspace pass, digits pass unless they would exceed the decimal limit, and every
             // other key is swallowed.
             if (ParentField.DataType.Equals(typeof(double)))
             {
@@ -436,6 +436,8 @@ namespace Engine
                     case Key.Right:
                     case Key.Down:
                     case Key.Delete:
+                    case Key.Back: // Accepts a backspace
+                        break;
                     case Key.D0:
                     case Key.D1:
                     case Key.D2:
@@ -456,17 +458,16 @@ namespace Engine
                     case Key.NumPad7:
                     case Key.NumPad8:
                     case Key.NumPad9:
-                    case Key.Back: // Accepts a backspace
                         // Counts the digits already after the point in the text with the selection
                         // removed. InStr is 1-based, so "3.14" gives length 4 minus position 2, or
-                        // 2 decimals; with Precision 2 the key is swallowed.
+                        // 2 decimals; with Precision 2 a digit after the point is swallowed.
                         ot = _tb.Text;
                         ot = ot.Remove(_tb.SelectionStart, _tb.SelectionLength);
                         if (ot.IndexOf(".") + 1 != 0)
                         {
                             int extra;
                             extra = ot.Length - (Strings.InStr(Convert.ToString(ot), ".", CompareMethod.Text));
-                            if (extra >= ParentField.Precision)
+                            if (extra >= ParentField.Precision && _tb.SelectionStart > ot.IndexOf("."))
                             {
                                 e.Handled = true;
                             }
