@@ -641,7 +641,7 @@ namespace Engine
     /// <summary>
     /// This class checks for property change events below the configurator and sets the dirty bit to true
     /// </summary>
-    public class ConfiguratorWatcher
+    public class ConfiguratorWatcher : INotifyPropertyChanged
     {
         #region Property change notification
 
