@@ -1112,6 +1112,9 @@ namespace Engine
         /// </summary>
         private void FieldTypeChanged()
         {
+            if ((ParentField == null) || (ParentField.ParentConfigurator == null))
+                return;
+
             XComboBoxItem theXCBI;
             foreach (KeyValuePair<string, IGenericFieldControl> theEntry in ParentField.ParentConfigurator.FieldControlTemplates)
             {
@@ -1182,6 +1185,9 @@ namespace Engine
         /// </summary>
         private void UpdateUI()
         {
+            if (ParentField == null)
+                return;
+
             // The caption editor is shown only while the field uses a custom caption.
             LocalizedCaptions.Visible = ParentField.UseCustomCaption;
             Precision.Visible = ParentField.FieldType == FieldTypeEnum.DoubleField;
