@@ -217,7 +217,11 @@ namespace Engine
             da.AccelerationRatio = .5;
 
             // animate viewer!!!!!!!!
-            Viewer.BeginAnimation(UIElement.OpacityProperty, da);
+            // When the fade ends the old viewer is taken out of the grid, so hidden viewers do
+            // not pile up.
+            AnimationClock clock = da.CreateClock();
+            clock.Completed += delegate { grViewer.Children.Remove(Viewer); };
+            Viewer.ApplyAnimationClock(UIElement.OpacityProperty, clock);
         }
 
         #endregion
