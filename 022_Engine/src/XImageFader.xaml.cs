@@ -132,7 +132,11 @@ namespace Engine
             da.To = 0;
             da.Duration = new Duration(TimeSpan.FromSeconds(0.3));
             da.AccelerationRatio = 0.5;
-            Img.BeginAnimation(Image.OpacityProperty, da);
+            // When the fade ends the old image is taken out of the grid, so hidden images do not
+            // pile up.
+            AnimationClock clock = da.CreateClock();
+            clock.Completed += delegate { grFader.Children.Remove(Img); };
+            Img.ApplyAnimationClock(Image.OpacityProperty, clock);
         }
 
 		#region "Constructors"
@@ -142,8 +146,8 @@ namespace Engine
 			// looks up are present when it loads.
 			this.Resources.MergedDictionaries.Add(SharedResourceDictionaryManager._me.SharedDictionary);
             Debug.Assert(parentPage != null);
-            this.ParentPage = parentPage;
 			InitializeComponent();            
+            this.ParentPage = parentPage;
 		}
 
         /// <summary>
