@@ -11,6 +11,7 @@ using Engine.Properties;
 using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
+using System.Globalization;
 using System.Linq;
 using System.Text;
 using System.Windows;
@@ -497,9 +498,8 @@ namespace Engine
         {
             get
             {
-                // Emitted through Convert.ToString(double), which follows the current culture, so
-                // 2.5 is written as "2.5" under a culture that uses a point as the decimal
-                // separator.
+                // Emitted with the invariant culture, so 2.5 is written as "2.5" under any
+                // culture.
                 return (double)this.GetValue(DistanceYProperty);
             }
             set { this.SetValue(DistanceYProperty, value); }
@@ -1014,13 +1014,13 @@ namespace Engine
             ruleTextStringBuilder.Append(Convert.ToString(this.AlignedX) + ", ");
             ruleTextStringBuilder.Append(Convert.ToString(this.AlignedY) + ", ");
             ruleTextStringBuilder.Append(Convert.ToString(this.AlignedZ) + ", ");
-            // The distances are written with the current culture's number format, in X, Y, Z
-            // order.
-            ruleTextStringBuilder.Append(Convert.ToString(this.DistanceX) + ", ");
-            ruleTextStringBuilder.Append(Convert.ToString(this.DistanceY) + ", ");
+            // The distances are written with the invariant culture's number format, so 2.5 is
+            // "2.5" under any culture, in X, Y, Z order.
+            ruleTextStringBuilder.Append(Convert.ToString(this.DistanceX, CultureInfo.InvariantCulture) + ", ");
+            ruleTextStringBuilder.Append(Convert.ToString(this.DistanceY, CultureInfo.InvariantCulture) + ", ");
             // DistanceZ gets no trailing separator, so the closing parenthesis follows it
             // directly.
-            ruleTextStringBuilder.Append(Convert.ToString(this.DistanceZ));
+            ruleTextStringBuilder.Append(Convert.ToString(this.DistanceZ, CultureInfo.InvariantCulture));
 
             ruleTextStringBuilder.Append(")");
             // Assigning RuleText runs RuleTextPropertyChanged only when the new text differs from
