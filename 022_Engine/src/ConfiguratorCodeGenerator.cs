@@ -431,9 +431,9 @@ namespace Engine
                 for (int i = 0; i < genericArguments.Length; i++)
                 {
                     Type genericArgument = genericArguments[i];
-                    sb.Append("Of " + GetTypeName(genericArgument));
+                    sb.Append((i == 0 ? "Of " : "") + GetTypeName(genericArgument));
 
-                    if (genericArgument != kbo.GetType().GetGenericArguments().Last())
+                    if (i < genericArguments.Length - 1)
                         sb.Append(", ");
                 }
                 sb.Append(")");
