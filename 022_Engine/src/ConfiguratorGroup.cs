@@ -178,7 +178,6 @@ namespace Engine {
             foreach (ITreeviewInterop field in Fields) {
                 var c = (IGenericInputField)field.Clone(Result);
             }
-            Result.GroupControl = new XGroup(Result);
             Result.HasIcon = HasIcon;
             Result.IconFilename = IconFilename;
             // Caption tags are added through LanguageTag.Clone rather than as the original
