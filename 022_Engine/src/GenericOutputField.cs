@@ -396,9 +396,9 @@ namespace Engine
             set
             {
                 // A rejected value asserts in debug builds and returns without touching the
-                // parent. An accepted value is cast to CADDrawing and routed through ParentOutput,
+                // parent. An accepted value is cast to IOutput and routed through ParentOutput,
                 // so OutputFields membership moves with it; null detaches the field.
-                bool notJustDoingAnAsssert = value == null || value.GetType().BaseType == null || value.GetType().BaseType.Equals(typeof(IOutput));
+                bool notJustDoingAnAsssert = value == null || value is IOutput;
                 if (!notJustDoingAnAsssert)
                 {
                     Debug.Assert(false, "trying to set the treeview parent of an Output to something other than an Output");
@@ -406,7 +406,7 @@ namespace Engine
                 }
                 else
                 {
-                    ParentOutput = (CADDrawing)value;
+                    ParentOutput = (IOutput)value;
                 }
             }
         }
