@@ -1245,11 +1245,13 @@ namespace Engine
         {
             XRuleBuilderDialog wnd = new XRuleBuilderDialog();
             // Configurator is copied before ParentObject, so the owner change can set up the
-            // editor language, and before Mode, so the header regenerates. The rule selection is
-            // copied last, once the list exists.
+            // editor language, and before Mode, so the header regenerates. BindToPropertyName
+            // follows Mode, so in raw-code mode it binds the dialog's text to the owner. The rule
+            // selection is copied last, once the list exists.
             wnd.RuleBuilder.Configurator = this.Configurator;
             wnd.RuleBuilder.ParentObject = this.ParentObject;
             wnd.RuleBuilder.Mode = this.Mode;
+            wnd.RuleBuilder.BindToPropertyName = this.BindToPropertyName;
             wnd.RuleBuilder.comboRule.SelectedItem = this.comboRule.SelectedItem;
 
             Window parentWindow = Window.GetWindow(this);
