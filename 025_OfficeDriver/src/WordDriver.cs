@@ -244,8 +244,8 @@ namespace OfficeDriver
 						Val = wordLineField.Color
 					});
 
-				runProperties.Append(new DocumentFormat.OpenXml.Wordprocessing.Text(wordLineField.ValueAsType));
 				run.Append(runProperties);
+				run.Append(new DocumentFormat.OpenXml.Wordprocessing.Text(wordLineField.ValueAsType));
 				paragraph.Append(run);
 				yourBody.Append(paragraph);
 
