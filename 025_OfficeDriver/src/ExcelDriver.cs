@@ -513,8 +513,8 @@ namespace OfficeDriver
 
             // If the worksheet does not contain a row with the specified row index, insert one.
             Row row;
-            // Rows are matched by RowIndex; a missing row is appended at the end of the sheet
-            // data.
+            // Rows are matched by RowIndex; a missing row is inserted before the first row with a
+            // higher RowIndex, or appended at the end of the sheet data if there is none.
             if (sheetData.Elements<Row>().Where(r => r.RowIndex == iRowHumanIndex).Count() != 0)
             {
                 row = sheetData.Elements<Row>().Where(r => r.RowIndex == iRowHumanIndex).First();
@@ -522,7 +522,7 @@ namespace OfficeDriver
             else
             {
                 row = new Row() { RowIndex = iRowHumanIndex };
-                sheetData.Append(row);
+                sheetData.InsertBefore(row, sheetData.Elements<Row>().FirstOrDefault(r => r.RowIndex > iRowHumanIndex));
             }
             // Every row touched gets its span set to the full column range 1 to 16384.
             row.Spans = new ListValue<StringValue>() { InnerText = "1:16384" };
