@@ -1853,8 +1853,8 @@ namespace CalsaNex
         }
 
         /// <summary>
-        /// Adds the channel, the body, four Screw500 and two ORING entries; length counts rows
-        /// inclusive, so rows 2 to 4 give 3.
+        /// Adds the channel, the body, four Screw500 and two m_sealID seal entries; length counts
+        /// rows inclusive, so rows 2 to 4 give 3.
         /// </summary>
         private void DefineParallelManifold(SchematicGrid grid, SchematicCell startManifold, SchematicCell endManifold)
         {
@@ -1875,8 +1875,8 @@ namespace CalsaNex
             AddToPartsListXML(grid, "Screw500", 0, 0, 0, 0, RealViewLayer.Substrates);
             AddToPartsListXML(grid, "Screw500", 0, 0, 0, 0, RealViewLayer.Substrates);
             AddToPartsListXML(grid, "Screw500", 0, 0, 0, 0, RealViewLayer.Substrates);
-            AddToPartsListXML(grid, "ORING", 0, 0, 0, 0, RealViewLayer.Substrates);
-            AddToPartsListXML(grid, "ORING", 0, 0, 0, 0, RealViewLayer.Substrates);
+            AddToPartsListXML(grid, m_sealID, 0, 0, 0, 0, RealViewLayer.Substrates);
+            AddToPartsListXML(grid, m_sealID, 0, 0, 0, 0, RealViewLayer.Substrates);
 
 
         }
