@@ -454,6 +454,7 @@ namespace Engine
                             CustomMessageBox.CustomMessageBoxIconEnum.Error,
                             new string[] { Engine.Properties.Resources.OK }, null);
                         xcmb.ShowDialog();
+                        this.Table.Rows.Remove(dtNewRow);
                         return (null);
                     }
                     try
@@ -483,6 +484,7 @@ namespace Engine
                             CustomMessageBox.CustomMessageBoxIconEnum.Error,
                             new string[] { Engine.Properties.Resources.OK }, exc);
                         xcmb.ShowDialog();
+                        this.Table.Rows.Remove(dtNewRow);
                         return (null);
                     }
                 }
