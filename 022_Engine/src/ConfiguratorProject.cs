@@ -228,13 +228,13 @@ namespace Engine
             // cannot re-enter either.
             m_onChildValueChangedInProgress = true;
 
-            RaiseOnUpdateSQLs();
-
-
-            // Handler errors are shown instead of rethrown, so execution always reaches the reset
-            // below and the guard cannot stay stuck on after a failing rule.
+            // Handler errors, including those of SQL listeners, are shown instead of rethrown, so
+            // execution always reaches the reset below and the guard cannot stay stuck on after a
+            // failing rule.
             try
             {
+                RaiseOnUpdateSQLs();
+
                 if (null != OnChildValueChanged)
                 {
                     // Handlers must cope with changedField, oldValue and newValue all being null,
