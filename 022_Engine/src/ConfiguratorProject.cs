@@ -2959,7 +2959,7 @@ namespace Engine
             foreach (IGenericOutputField tempLoopVarMyField in GetAllOutputFields())
             {
                 myField = tempLoopVarMyField;
-                msgString = msgString + myField.Name + " = " + myField.Value.ToString() + Environment.NewLine;
+                msgString = msgString + myField.Name + " = " + myField.Value + Environment.NewLine;
             }
 
             //if partial trust
