@@ -471,7 +471,7 @@ namespace Engine
                     case Key.NumPad9:
                         goto case Key.NumPad0;
                     case Key.Decimal:
-                        goto case Key.NumPad0;
+                        goto case Key.OemPeriod;
                     // Deletion and caret keys pass through unchanged.
                     case Key.Back:
                         break;
@@ -497,7 +497,8 @@ namespace Engine
                         goto case Key.Subtract;
                     case Key.OemComma:
                         goto case Key.OemPeriod;
-                    // Comma is routed here too, so either separator key produces a ".".
+                    // Comma and the keypad point are routed here too, so any separator key
+                    // produces a ".".
                     case Key.OemPeriod:
                         {
                             var t = _tb.Text;
