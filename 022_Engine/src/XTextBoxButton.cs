@@ -296,10 +296,10 @@ namespace Engine
                                     // position.
                                     int decimals = newString.Length - Strings.InStr(Convert.ToString(newString), s.ToString(), CompareMethod.Text);
 
-                                    // With Precision 2 and the text "3.14", any further digit is
-                                    // rejected. A Precision of 0 rejects every digit once a
-                                    // separator is present.
-                                    if (decimals >= ParentField.Precision)
+                                    // With Precision 2 and the text "3.14", a further digit after
+                                    // the separator is rejected; digits before it edit the integer
+                                    // part. A Precision of 0 rejects every digit after a separator.
+                                    if (decimals >= ParentField.Precision && tb.SelectionStart > newString.IndexOf(s))
                                     {
                                         e.Handled = true;
                                     }

@@ -446,8 +446,9 @@ namespace Engine
                                 // point, e.g. "3.14" gives 4 - 2 = 2.
                                 var decNum = t.Length - Microsoft.VisualBasic.Strings.InStr(Convert.ToString(t), ".", Microsoft.VisualBasic.CompareMethod.Text);
                                 // With Precision 2, "3.14" already holds 2 decimals, so a further
-                                // digit is blocked; text without a point is never limited.
-                                if (decNum >= ParentField.Precision)
+                                // digit after the point is blocked; digits before it edit the
+                                // integer part, and text without a point is never limited.
+                                if (decNum >= ParentField.Precision && _tb.SelectionStart > t.IndexOf("."))
                                     e.Handled = true;
                             }
                             break;
