@@ -521,7 +521,7 @@ namespace Engine
         }
 
         // Steps the value up by 1 for ints, so "7" becomes "8", and by 0.1 for doubles.
-        // Convert.ToInt32 throws on empty or non-numeric text. The sender must be a Grid, and its
+        // Empty or non-numeric int text is taken as "0" first. The sender must be a Grid, and its
         // Path children are drawn in the pressed colour.
         private void ButtonUp_MouseDown(object sender, MouseButtonEventArgs e)
         {
@@ -529,6 +529,10 @@ namespace Engine
             double adouble;
             if (ParentField.DataType.Equals(typeof(int)))
             {
+                if (!UtilityFunctions.IsItNumeric(_tb.Text))
+                {
+                    _tb.Text = "0";
+                }
                 ot = Convert.ToInt32(_tb.Text);
                 ot = ot + 1;
                 _tb.Text = Convert.ToString(ot);
@@ -567,6 +571,10 @@ namespace Engine
             double adouble;
             if (ParentField.DataType.Equals(typeof(int)))
             {
+                if (!UtilityFunctions.IsItNumeric(_tb.Text))
+                {
+                    _tb.Text = "0";
+                }
                 ot = Convert.ToInt32(_tb.Text);
                 ot = ot - 1;
                 _tb.Text = Convert.ToString(ot);
