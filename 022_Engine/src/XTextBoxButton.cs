@@ -194,6 +194,13 @@ namespace Engine
                 // Every other key is filtered by the parent field's data type; fields that are
                 // neither double nor int accept all keys.
                 Debug.Assert(ParentField != null, "parent field needs to be declared");
+                // With Shift held the top-row digit keys type symbols such as '!' or '%', so number
+                // fields swallow them.
+                if ((Keyboard.Modifiers & ModifierKeys.Shift) != 0 && e.Key >= Key.D0 && e.Key <= Key.D9
+                    && (ParentField.DataType.Equals(typeof(double)) || ParentField.DataType.Equals(typeof(int))))
+                {
+                    e.Handled = true;
+                }
 
                 // numeric digit limited by number of decimal places
                 if (ParentField.DataType.Equals(typeof(double)))

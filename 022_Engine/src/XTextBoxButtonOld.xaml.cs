@@ -403,6 +403,13 @@ namespace Engine
 
             Debug.Assert(ParentField != null, "parent field needs to be declared");
             String ot;
+            // With Shift held the top-row digit keys type symbols such as '!' or '%', so number
+            // fields swallow them.
+            if ((Keyboard.Modifiers & ModifierKeys.Shift) != 0 && e.Key >= Key.D0 && e.Key <= Key.D9
+                && (ParentField.DataType.Equals(typeof(double)) || ParentField.DataType.Equals(typeof(int))))
+            {
+                e.Handled = true;
+            }
             // For doubles, comma, period and the keypad point all produce a period. Arrows, Delete
             // and Backspace pass, digits pass unless they would exceed the decimal limit, and every
             // other key is swallowed.

@@ -402,6 +402,13 @@ namespace Engine
             }
 
             Debug.Assert(ParentField != null, "parent field needs to be declared");
+            // With Shift held the top-row digit keys type symbols such as '!' or '%', so number
+            // fields swallow them.
+            if ((Keyboard.Modifiers & ModifierKeys.Shift) != 0 && e.Key >= Key.D0 && e.Key <= Key.D9
+                && (ParentField.DataType.Equals(typeof(double)) || ParentField.DataType.Equals(typeof(int))))
+            {
+                e.Handled = true;
+            }
 
             //How user can modify this field and what are allowed characters depends
             //on ParentField's type
