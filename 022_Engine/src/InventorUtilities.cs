@@ -74,8 +74,9 @@ namespace Engine
         /// <summary>
         /// Matches the names from nameIndex onward against the direct sub-occurrences of compOcc,
         /// ignoring case. A match recurses with the next index and falls back to the matched child
-        /// when nothing deeper is found. Exceptions while enumerating are swallowed, keeping
-        /// whatever result was already found; with no match the result is null.
+        /// when nothing deeper is found, and that result is returned at once, so later names are
+        /// not matched against compOcc again. A name with no match, or whose enumeration throws
+        /// (swallowed), is skipped; with no match the result is null.
         /// </summary>
         private static Inventor.ComponentOccurrence _GetSubOccurance(Inventor.ComponentOccurrence compOcc, string[] compDefnames, int nameIndex)
         {
@@ -92,7 +93,7 @@ namespace Engine
                             result = _GetSubOccurance(o, compDefnames, i + 1);
                             if (result == null)
                                 result = o;
-                            break;
+                            return result;
                         }
                     }
                 }
