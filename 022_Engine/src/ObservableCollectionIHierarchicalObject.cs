@@ -149,6 +149,18 @@ namespace Engine
             this.SuppressChildrenChangedEvents = previousValue;
         }
 
+        // Clear raises only a Reset, which names no old items, so the items are unsubscribed here
+        // while they are still in the collection.
+        protected override void ClearItems()
+        {
+            foreach (T item in this)
+            {
+                this.RemoveChildrenChangedEventFromItem(item);
+                this.RemovePropertyChangedEventToItem(item);
+            }
+            base.ClearItems();
+        }
+
         void ObservableCollectionIHierarchicalObject_CollectionChanged(object sender, NotifyCollectionChangedEventArgs e)
         {
 

@@ -8,8 +8,9 @@ namespace Engine.Tests
     {
         class Item : IHierarchicalObject
         {
-            public event PropertyChangedEventHandler PropertyChanged { add { } remove { } }
-            public string Name { get; set; }
+            string m_name;
+            public event PropertyChangedEventHandler PropertyChanged;
+            public string Name { get { return m_name; } set { m_name = value; PropertyChanged?.Invoke(this, new PropertyChangedEventArgs("Name")); } }
             public bool UserDefined { get; set; }
             public bool IsWatched { get; set; }
             public int CodeLineStart { get; set; }
@@ -32,6 +33,22 @@ namespace Engine.Tests
             Assert.Empty(items.Items);
             items.Add(new Item { Name = "C" });
             Assert.Equal(new[] { "C" }, items.Items.Keys);
+        }
+
+        // Items taken out by Clear() no longer report their renames through ChildNameChanged.
+        [Fact]
+        public void ClearedItemsNoLongerRaiseChildNameChanged()
+        {
+            var items = new ObservableCollectionIHierarchicalObject<Item>();
+            var item = new Item { Name = "A" };
+            items.Add(item);
+            int raised = 0;
+            items.ChildNameChanged += (sender, newName) => raised++;
+
+            items.Clear();
+            item.Name = "B";
+
+            Assert.Equal(0, raised);
         }
     }
 }
