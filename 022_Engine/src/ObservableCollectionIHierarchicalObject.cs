@@ -80,8 +80,9 @@ namespace Engine
         //if  backing with dictionary, Dictionary<string, IHierarchicalObject>
         Dictionary<string, T> m_items;
         /// <summary>
-        /// Name-to-item lookup kept in step by the CollectionChanged handler; reading it throws
-        /// when BackWithDictionary is false, even though the dictionary is always allocated.
+        /// Name-to-item lookup kept in step by the CollectionChanged handler and on renames;
+        /// reading it throws when BackWithDictionary is false, even though the dictionary is
+        /// always allocated.
         /// </summary>
         public Dictionary<string, T> Items
         {
@@ -318,6 +319,15 @@ namespace Engine
                 IHierarchicalObject hierarchicalObject = sender as IHierarchicalObject;
                 if (hierarchicalObject != null)
                     newName = hierarchicalObject.Name;
+                // The old name is not passed, so the lookup entry is found by its item and moved
+                // to the new name.
+                if (this.BackWithDictionary)
+                {
+                    string oldName = this.Items.FirstOrDefault(pair => object.Equals(pair.Value, sender)).Key;
+                    if (oldName != null)
+                        this.Items.Remove(oldName);
+                    this.Items[newName] = (T)sender;
+                }
                 RaiseChildNameChangedEvent(sender, newName);
             }
         }

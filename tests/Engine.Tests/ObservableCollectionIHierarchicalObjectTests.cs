@@ -50,5 +50,19 @@ namespace Engine.Tests
 
             Assert.Equal(0, raised);
         }
+
+        // A renamed item is found in the name lookup under its new name only.
+        [Fact]
+        public void RenameMovesTheNameLookupEntry()
+        {
+            var items = new ObservableCollectionIHierarchicalObject<Item>(true);
+            var item = new Item { Name = "A" };
+            items.Add(item);
+
+            item.Name = "B";
+
+            Assert.Equal(new[] { "B" }, items.Items.Keys);
+            Assert.Same(item, items.Items["B"]);
+        }
     }
 }
