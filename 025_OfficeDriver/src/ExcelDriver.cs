@@ -536,12 +536,13 @@ namespace OfficeDriver
             {
                 // Cells must be in sequential order according to CellReference. Determine where to insert the new cell.
                 Cell refCell = null;
-                // The first existing cell whose reference compares greater, ignoring case, becomes
-                // the insertion point. If none does, refCell stays null and the new cell goes at
-                // the end of the row.
+                // The first existing cell whose column comes later (more letters, or as many letters
+                // and greater alphabetically, ignoring case) becomes the insertion point, so AA
+                // follows Z. If none does, refCell stays null and the new cell goes at the end of the row.
                 foreach (Cell cell in row.Elements<Cell>())
                 {
-                    if (string.Compare(cell.CellReference.Value, strCellReference, true) > 0)
+                    string strColIndex = GetColumnIndexFromToken(cell.CellReference.Value);
+                    if (strColIndex.Length > strCellColIndex.Length || (strColIndex.Length == strCellColIndex.Length && string.Compare(strColIndex, strCellColIndex, true) > 0))
                     {
                         refCell = cell;
                         break;
