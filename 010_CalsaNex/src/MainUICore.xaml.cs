@@ -1067,6 +1067,9 @@ namespace CalsaNex
 
                 if (dialog.ShowDialog().Value)
                 {
+                    // close existing
+                    if (!CloseActiveProject())
+                        return;
                     iss = dialog.OpenFile();
                     App.Shared.IsOpeningFile = true;
                     App.Shared.ActiveProject = Serializer<MPCProject>.DeSerializeXML(iss);
@@ -1094,7 +1097,7 @@ namespace CalsaNex
         /// Save As leaves the project dirty and the prompt appears again. No leaves the loop and
         /// discards the changes. Cancel returns false with the project, grid and cell untouched.
         /// After the loop, the active cell, grid and project are cleared in that order, and true
-        /// tells New and OpenFile that they may go on.
+        /// tells New, OpenFile and OpenXBAP that they may go on.
         /// </summary>
         private bool CloseActiveProject()
         {
