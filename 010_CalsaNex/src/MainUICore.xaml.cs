@@ -261,17 +261,14 @@ namespace CalsaNex
             // Return handlers.
             if (ConfirmResizeGrid())
             {
-                if (ConfirmResizeGrid())
-                {
-                    // have to explictly do the binding, for some reason the RibbonToggle Button is erasing the binding
-                    BindingExpression be = (sender as RibbonComboBox).GetBindingExpression(ComboBox.TextProperty);
-                    be.UpdateSource();                    
-                }
-                else
-                {
-                    cbRows.Text = App.Shared.ActiveGrid.Rows.ToString();
-                    cbColumns.Text = App.Shared.ActiveGrid.Columns.ToString();
-                }
+                // have to explictly do the binding, for some reason the RibbonToggle Button is erasing the binding
+                BindingExpression be = (sender as RibbonComboBox).GetBindingExpression(ComboBox.TextProperty);
+                be.UpdateSource();                    
+            }
+            else
+            {
+                cbRows.Text = App.Shared.ActiveGrid.Rows.ToString();
+                cbColumns.Text = App.Shared.ActiveGrid.Columns.ToString();
             }
         }
 
