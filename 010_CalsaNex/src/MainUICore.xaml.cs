@@ -281,10 +281,11 @@ namespace CalsaNex
         /// </summary>
         public bool ConfirmResizeGrid()
         {
-            // Convert.ToInt16 throws on text that is not a whole number within the Int16 range, so
-            // a non-numeric or very large entry ends in an exception here rather than a prompt.
-            int newRows = Convert.ToInt16(cbRows.Text);
-            int newCols = Convert.ToInt16(cbColumns.Text);
+            // Text that is not a whole number within the Int16 range, such as a non-numeric or very
+            // large entry, returns false with no prompt, so the caller restores both boxes.
+            short newRows, newCols;
+            if (!Int16.TryParse(cbRows.Text, out newRows) || !Int16.TryParse(cbColumns.Text, out newCols))
+                return false;
 
             // check for occupied cells
             if (newRows < App.Shared.ActiveGrid.Rows)
