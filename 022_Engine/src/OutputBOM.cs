@@ -51,7 +51,11 @@ namespace Engine
             }
             set
             {
+                m_columns.CollectionChanged -= new NotifyCollectionChangedEventHandler(Columns_CollectionChanged);
+                m_columns.ItemChanged -= new ObservableCollectionItemEvents<BOMColumn>.ItemChangedDelagate(Columns_ItemChanged);
                 m_columns = value;
+                m_columns.CollectionChanged += new NotifyCollectionChangedEventHandler(Columns_CollectionChanged);
+                m_columns.ItemChanged += new ObservableCollectionItemEvents<BOMColumn>.ItemChangedDelagate(Columns_ItemChanged);
                 NotifyPropertyChanged("Columns");
             }
         }
