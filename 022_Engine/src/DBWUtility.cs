@@ -234,8 +234,10 @@ namespace Engine
                 sw.Close();
                 sw.Dispose();
 
-                // The output file is read right after this call returns; if it is missing,
+                // The previous run's output file is deleted first, so the file read right after
+                // this call returns is this run's; if the run writes none (e.g. cancelled),
                 // ReadAllLines throws and the method returns an empty string.
+                File.Delete(dataEntrOut);
                 sldApp.CallBack("DBWORKS.DLL@DBWorksShell", Convert.ToInt32(swCallBackType_e.swCallBackPlugin), "ExecScript dataentr.lst");
 
                 //leggo il file di uscita dell'ultima esecuzione di cat.maker
