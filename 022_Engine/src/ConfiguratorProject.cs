@@ -2783,7 +2783,7 @@ namespace Engine
             }
             else if (o is bool || o is int || o is double)
             {
-                return "=" + Convert.ToString(o);
+                return "=" + Convert.ToString(o, System.Globalization.CultureInfo.InvariantCulture);
             }
             else if (o is String)
             {
